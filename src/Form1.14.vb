@@ -402,7 +402,7 @@ Partial Public Class Form1
                         g = Graphics.FromImage(CanvasWork)
                         ' 1.5 + 0.1 gives a factor of 1.6 per unit of Rt1_3, Rt1_4 and Rt1_5 in
                         ' the vertical offset.
-                        g.DrawImage(PicSt2_Sfs2_1_Op1_0.Image, ch_Teki1_1_Px(a) - 10 - 54 + 30 - 3 * ch_Teki1_1_Rt1_2(a), ch_Teki1_1_Py(a) - 10 + 28 - (1.5 + 0.1) * ch_Teki1_1_Rt1_3(a) + (1.5 + 0.1) * ch_Teki1_1_Rt1_4(a) + (1.5 + 0.1) * ch_Teki1_1_Rt1_5(a), 80, 20)
+                        g.DrawImage(PicSt2_Sfs2_1_Op1_0.Image, ch_Teki1_1_Px(a) - 10 - 54 + 30 - 3 * ch_Teki1_1_Rt1_2(a), CSng(ch_Teki1_1_Py(a) - 10 + 28 - (1.5 + 0.1) * ch_Teki1_1_Rt1_3(a) + (1.5 + 0.1) * ch_Teki1_1_Rt1_4(a) + (1.5 + 0.1) * ch_Teki1_1_Rt1_5(a)), 80, 20)
                         g = Graphics.FromImage(CanvasWork)
                         g.DrawImage(PicSt2_Sfs2_0_Op1_0_Bkf00.Image, ch_Teki1_1_Px(a) - 10 + 46, ch_Teki1_1_Py(a) - 10 + 7, 7 * ch_Teki1_1_BkfCnt1_1(a), 36)
                         g = Graphics.FromImage(CanvasWork)

@@ -34,22 +34,22 @@ Partial Public Class Form1
                     Dim PenJikiLifeGage24 As Pen = New System.Drawing.Pen(Color.DarkOrange, 16)
                     Dim PenJikiLifeGage25 As Pen = New System.Drawing.Pen(Color.Yellow, 16)
 
-                    CanvasWork.FromImage(CanvasWork).DrawEllipse(PenJikiLifeGage22, 15, 25 + Suu13, 110, 110)
-                    CanvasWork.FromImage(CanvasWork).DrawEllipse(PenJikiLifeGage22, 20, 30 + Suu13, 100, 100)
-                    CanvasWork.FromImage(CanvasWork).DrawEllipse(PenJikiLifeGage23, 30, 40 + Suu13, 80, 80)
+                    Graphics.FromImage(CanvasWork).DrawEllipse(PenJikiLifeGage22, 15, 25 + Suu13, 110, 110)
+                    Graphics.FromImage(CanvasWork).DrawEllipse(PenJikiLifeGage22, 20, 30 + Suu13, 100, 100)
+                    Graphics.FromImage(CanvasWork).DrawEllipse(PenJikiLifeGage23, 30, 40 + Suu13, 80, 80)
                     ' The needle starts at 4.71238898038469 rad (3π/2, 270°). Because y grows
                     ' downward, that points straight up from the ring centre 70,80+Suu13. Each
                     ' count adds 18°, so 20 counts make one full clockwise turn. For example, 5
                     ' counts gives 360° and the needle points right. Its length of 50 ends on the
                     ' 100-wide ring.
-                    CanvasWork.FromImage(CanvasWork).DrawLine(PenJikiLifeGage22, 70, 80 + Suu13, 70 + 50 * System.Math.Cos(4.71238898038469 + 18 * ch_Jiki1_1_BonBon_Cnt * System.Math.PI / 180), 80 + Suu13 + 50 * System.Math.Sin(4.71238898038469 + 18 * ch_Jiki1_1_BonBon_Cnt * System.Math.PI / 180))
-                    CanvasWork.FromImage(CanvasWork).DrawString("JIKI LIFE", FontJikiLifeGage, BrushJikiLifeGage, PointJikiLifeGage)
+                    Graphics.FromImage(CanvasWork).DrawLine(PenJikiLifeGage22, 70, 80 + Suu13, CSng(70 + 50 * System.Math.Cos(4.71238898038469 + 18 * ch_Jiki1_1_BonBon_Cnt * System.Math.PI / 180)), CSng(80 + Suu13 + 50 * System.Math.Sin(4.71238898038469 + 18 * ch_Jiki1_1_BonBon_Cnt * System.Math.PI / 180)))
+                    Graphics.FromImage(CanvasWork).DrawString("JIKI LIFE", FontJikiLifeGage, BrushJikiLifeGage, PointJikiLifeGage)
                     ' The DarkOrange track is drawn before the fill so the fill stays on top.
                     ' Swapping the two calls would hide the fill.
-                    CanvasWork.FromImage(CanvasWork).DrawLine(PenJikiLifeGage24, 130, 80 + Suu13, 250, 80 + Suu13)
+                    Graphics.FromImage(CanvasWork).DrawLine(PenJikiLifeGage24, 130, 80 + Suu13, 250, 80 + Suu13)
                     ' The fill shortens by 1.5 px per count from the full 120 px. At 20 counts
                     ' (one full needle turn) it ends at 220, still 90 px long.
-                    CanvasWork.FromImage(CanvasWork).DrawLine(PenJikiLifeGage25, 130, 80 + Suu13, 250 - 1.5 * ch_Jiki1_1_BonBon_Cnt, 80 + Suu13)
+                    Graphics.FromImage(CanvasWork).DrawLine(PenJikiLifeGage25, 130, 80 + Suu13, 250 - 1.5F * ch_Jiki1_1_BonBon_Cnt, 80 + Suu13)
 
 
                     'Rem//**************** ゲームタイムゲージ　表示 *****************************************
@@ -62,17 +62,17 @@ Partial Public Class Form1
                     Dim PenGameTimeGage11 As Pen = New System.Drawing.Pen(Color.DarkOrange, 12) 'DarkOrange
                     Dim PenGameTimeGage12 As Pen = New System.Drawing.Pen(Color.Yellow, 4)
 
-                    CanvasWork.FromImage(CanvasWork).DrawString("GAME TIME", FontGameTimeGage, BrushGameTimeGage, PointGameTimeGage)
-                    CanvasWork.FromImage(CanvasWork).DrawLine(PenGameTimeGage11, 320, 80 + Suu13, 650, 80 + Suu13)
+                    Graphics.FromImage(CanvasWork).DrawString("GAME TIME", FontGameTimeGage, BrushGameTimeGage, PointGameTimeGage)
+                    Graphics.FromImage(CanvasWork).DrawLine(PenGameTimeGage11, 320, 80 + Suu13, 650, 80 + Suu13)
                     ' The fill grows 0.01 px per tick of m_GameTime. Since this is only drawn from
                     ' tick 201, it starts about 2 px long. It reaches the track end at 650 when
                     ' m_GameTime is 32000, and goes past the track after that.
-                    CanvasWork.FromImage(CanvasWork).DrawLine(PenGameTimeGage12, 330, 80 + Suu13, 330 + 0.01 * m_GameTime, 80 + Suu13)
+                    Graphics.FromImage(CanvasWork).DrawLine(PenGameTimeGage12, 330, 80 + Suu13, 330 + 0.01F * m_GameTime, 80 + Suu13)
 
                     Dim FontGameTimeProcess As System.Drawing.Font = New System.Drawing.Font("Geneva", 10, System.Drawing.FontStyle.Bold)
                     Dim BrushGameTimeProcess As SolidBrush = New SolidBrush(Color.Yellow)
                     Dim PointGameTimeProcess As System.Drawing.Point = New System.Drawing.Point(330, 90 + Suu13)
-                    CanvasWork.FromImage(CanvasWork).DrawString("PROCESS", FontGameTimeProcess, BrushGameTimeProcess, PointGameTimeProcess)
+                    Graphics.FromImage(CanvasWork).DrawString("PROCESS", FontGameTimeProcess, BrushGameTimeProcess, PointGameTimeProcess)
 
                 End If
 
@@ -92,13 +92,13 @@ Partial Public Class Form1
                     Dim PenJikiLifeGage24 As Pen = New System.Drawing.Pen(Color.DarkOrange, 16)
                     Dim PenJikiLifeGage25 As Pen = New System.Drawing.Pen(Color.OrangeRed, 16)
 
-                    CanvasWork.FromImage(CanvasWork).DrawEllipse(PenJikiLifeGage22, 15, 25 + Suu13, 110, 110)
-                    CanvasWork.FromImage(CanvasWork).DrawEllipse(PenJikiLifeGage22, 20, 30 + Suu13, 100, 100)
-                    CanvasWork.FromImage(CanvasWork).DrawEllipse(PenJikiLifeGage23, 30, 40 + Suu13, 80, 80)
-                    CanvasWork.FromImage(CanvasWork).DrawLine(PenJikiLifeGage22, 70, 80 + Suu13, 70 + 50 * System.Math.Cos(4.71238898038469 + 18 * ch_Jiki1_1_BonBon_Cnt * System.Math.PI / 180), 80 + Suu13 + 50 * System.Math.Sin(4.71238898038469 + 18 * ch_Jiki1_1_BonBon_Cnt * System.Math.PI / 180))
-                    CanvasWork.FromImage(CanvasWork).DrawString("JIKI LIFE", FontJikiLifeGage, BrushJikiLifeGage, PointJikiLifeGage)
-                    CanvasWork.FromImage(CanvasWork).DrawLine(PenJikiLifeGage24, 130, 80 + Suu13, 250, 80 + Suu13)
-                    CanvasWork.FromImage(CanvasWork).DrawLine(PenJikiLifeGage25, 130, 80 + Suu13, 250 - 1.5 * ch_Jiki1_1_BonBon_Cnt, 80 + Suu13)
+                    Graphics.FromImage(CanvasWork).DrawEllipse(PenJikiLifeGage22, 15, 25 + Suu13, 110, 110)
+                    Graphics.FromImage(CanvasWork).DrawEllipse(PenJikiLifeGage22, 20, 30 + Suu13, 100, 100)
+                    Graphics.FromImage(CanvasWork).DrawEllipse(PenJikiLifeGage23, 30, 40 + Suu13, 80, 80)
+                    Graphics.FromImage(CanvasWork).DrawLine(PenJikiLifeGage22, 70, 80 + Suu13, CSng(70 + 50 * System.Math.Cos(4.71238898038469 + 18 * ch_Jiki1_1_BonBon_Cnt * System.Math.PI / 180)), CSng(80 + Suu13 + 50 * System.Math.Sin(4.71238898038469 + 18 * ch_Jiki1_1_BonBon_Cnt * System.Math.PI / 180)))
+                    Graphics.FromImage(CanvasWork).DrawString("JIKI LIFE", FontJikiLifeGage, BrushJikiLifeGage, PointJikiLifeGage)
+                    Graphics.FromImage(CanvasWork).DrawLine(PenJikiLifeGage24, 130, 80 + Suu13, 250, 80 + Suu13)
+                    Graphics.FromImage(CanvasWork).DrawLine(PenJikiLifeGage25, 130, 80 + Suu13, 250 - 1.5F * ch_Jiki1_1_BonBon_Cnt, 80 + Suu13)
 
 
                     'Rem//**************** ゲームタイムゲージ　表示 *****************************************
@@ -112,14 +112,14 @@ Partial Public Class Form1
                     Dim PenGameTimeGage11 As Pen = New System.Drawing.Pen(Color.OrangeRed, 12)
                     Dim PenGameTimeGage12 As Pen = New System.Drawing.Pen(Color.Yellow, 4)
 
-                    CanvasWork.FromImage(CanvasWork).DrawString("GAME TIME", FontGameTimeGage, BrushGameTimeGage, PointGameTimeGage)
-                    CanvasWork.FromImage(CanvasWork).DrawLine(PenGameTimeGage11, 320, 80 + Suu13, 650, 80 + Suu13)
-                    CanvasWork.FromImage(CanvasWork).DrawLine(PenGameTimeGage12, 330, 80 + Suu13, 330 + 0.01 * m_GameTime, 80 + Suu13)
+                    Graphics.FromImage(CanvasWork).DrawString("GAME TIME", FontGameTimeGage, BrushGameTimeGage, PointGameTimeGage)
+                    Graphics.FromImage(CanvasWork).DrawLine(PenGameTimeGage11, 320, 80 + Suu13, 650, 80 + Suu13)
+                    Graphics.FromImage(CanvasWork).DrawLine(PenGameTimeGage12, 330, 80 + Suu13, 330 + 0.01F * m_GameTime, 80 + Suu13)
 
                     Dim FontGameTimeProcess As System.Drawing.Font = New System.Drawing.Font("Geneva", 10, System.Drawing.FontStyle.Bold)
                     Dim BrushGameTimeProcess As SolidBrush = New SolidBrush(Color.OrangeRed)
                     Dim PointGameTimeProcess As System.Drawing.Point = New System.Drawing.Point(330, 90 + Suu13)
-                    CanvasWork.FromImage(CanvasWork).DrawString("PROCESS", FontGameTimeProcess, BrushGameTimeProcess, PointGameTimeProcess)
+                    Graphics.FromImage(CanvasWork).DrawString("PROCESS", FontGameTimeProcess, BrushGameTimeProcess, PointGameTimeProcess)
 
                 End If
 
@@ -139,13 +139,13 @@ Partial Public Class Form1
                     Dim PenJikiLifeGage24 As Pen = New System.Drawing.Pen(Color.Blue, 16)
                     Dim PenJikiLifeGage25 As Pen = New System.Drawing.Pen(Color.Cyan, 16)
 
-                    CanvasWork.FromImage(CanvasWork).DrawEllipse(PenJikiLifeGage22, 15, 25 + Suu13, 110, 110)
-                    CanvasWork.FromImage(CanvasWork).DrawEllipse(PenJikiLifeGage22, 20, 30 + Suu13, 100, 100)
-                    CanvasWork.FromImage(CanvasWork).DrawEllipse(PenJikiLifeGage23, 30, 40 + Suu13, 80, 80)
-                    CanvasWork.FromImage(CanvasWork).DrawLine(PenJikiLifeGage22, 70, 80 + Suu13, 70 + 50 * System.Math.Cos(4.71238898038469 + 18 * ch_Jiki1_1_BonBon_Cnt * System.Math.PI / 180), 80 + Suu13 + 50 * System.Math.Sin(4.71238898038469 + 18 * ch_Jiki1_1_BonBon_Cnt * System.Math.PI / 180))
-                    CanvasWork.FromImage(CanvasWork).DrawString("JIKI LIFE", FontJikiLifeGage, BrushJikiLifeGage, PointJikiLifeGage)
-                    CanvasWork.FromImage(CanvasWork).DrawLine(PenJikiLifeGage24, 130, 80 + Suu13, 250, 80 + Suu13)
-                    CanvasWork.FromImage(CanvasWork).DrawLine(PenJikiLifeGage25, 130, 80 + Suu13, 250 - 1.5 * ch_Jiki1_1_BonBon_Cnt, 80 + Suu13)
+                    Graphics.FromImage(CanvasWork).DrawEllipse(PenJikiLifeGage22, 15, 25 + Suu13, 110, 110)
+                    Graphics.FromImage(CanvasWork).DrawEllipse(PenJikiLifeGage22, 20, 30 + Suu13, 100, 100)
+                    Graphics.FromImage(CanvasWork).DrawEllipse(PenJikiLifeGage23, 30, 40 + Suu13, 80, 80)
+                    Graphics.FromImage(CanvasWork).DrawLine(PenJikiLifeGage22, 70, 80 + Suu13, CSng(70 + 50 * System.Math.Cos(4.71238898038469 + 18 * ch_Jiki1_1_BonBon_Cnt * System.Math.PI / 180)), CSng(80 + Suu13 + 50 * System.Math.Sin(4.71238898038469 + 18 * ch_Jiki1_1_BonBon_Cnt * System.Math.PI / 180)))
+                    Graphics.FromImage(CanvasWork).DrawString("JIKI LIFE", FontJikiLifeGage, BrushJikiLifeGage, PointJikiLifeGage)
+                    Graphics.FromImage(CanvasWork).DrawLine(PenJikiLifeGage24, 130, 80 + Suu13, 250, 80 + Suu13)
+                    Graphics.FromImage(CanvasWork).DrawLine(PenJikiLifeGage25, 130, 80 + Suu13, 250 - 1.5F * ch_Jiki1_1_BonBon_Cnt, 80 + Suu13)
 
 
                     'Rem//**************** ゲームタイムゲージ　表示 *****************************************
@@ -158,14 +158,14 @@ Partial Public Class Form1
                     Dim PenGameTimeGage11 As Pen = New System.Drawing.Pen(Color.Violet, 12) 'Violet
                     Dim PenGameTimeGage12 As Pen = New System.Drawing.Pen(Color.Cyan, 4) 'Cyan
 
-                    CanvasWork.FromImage(CanvasWork).DrawString("GAME TIME", FontGameTimeGage, BrushGameTimeGage, PointGameTimeGage)
-                    CanvasWork.FromImage(CanvasWork).DrawLine(PenGameTimeGage11, 320, 80 + Suu13, 650, 80 + Suu13)
-                    CanvasWork.FromImage(CanvasWork).DrawLine(PenGameTimeGage12, 330, 80 + Suu13, 330 + 0.01 * m_GameTime, 80 + Suu13)
+                    Graphics.FromImage(CanvasWork).DrawString("GAME TIME", FontGameTimeGage, BrushGameTimeGage, PointGameTimeGage)
+                    Graphics.FromImage(CanvasWork).DrawLine(PenGameTimeGage11, 320, 80 + Suu13, 650, 80 + Suu13)
+                    Graphics.FromImage(CanvasWork).DrawLine(PenGameTimeGage12, 330, 80 + Suu13, 330 + 0.01F * m_GameTime, 80 + Suu13)
 
                     Dim FontGameTimeProcess As System.Drawing.Font = New System.Drawing.Font("Geneva", 10, System.Drawing.FontStyle.Bold)
                     Dim BrushGameTimeProcess As SolidBrush = New SolidBrush(Color.Cyan)
                     Dim PointGameTimeProcess As System.Drawing.Point = New System.Drawing.Point(330, 90 + Suu13)
-                    CanvasWork.FromImage(CanvasWork).DrawString("PROCESS", FontGameTimeProcess, BrushGameTimeProcess, PointGameTimeProcess)
+                    Graphics.FromImage(CanvasWork).DrawString("PROCESS", FontGameTimeProcess, BrushGameTimeProcess, PointGameTimeProcess)
 
                 End If
 
@@ -175,29 +175,29 @@ Partial Public Class Form1
                 Dim PointGageJiki As System.Drawing.Point = New System.Drawing.Point(200, 650)
                 Dim PenGageJiki11 As System.Drawing.Pen = New System.Drawing.Pen(Color.Red, 16)
                 Dim PenGageJiki12 As System.Drawing.Pen = New System.Drawing.Pen(Color.Yellow, 16)
-                CanvasWork.FromImage(CanvasWork).DrawString("SHOT : " & Str(ch_Jiki1_1_Shot1_1_Py_St), FontGageJiki, BrushGageJiki, PointGageJiki)
-                CanvasWork.FromImage(CanvasWork).DrawLine(PenGageJiki11, 200, 680, 396, 680)
+                Graphics.FromImage(CanvasWork).DrawString("SHOT : " & Str(ch_Jiki1_1_Shot1_1_Py_St), FontGageJiki, BrushGageJiki, PointGageJiki)
+                Graphics.FromImage(CanvasWork).DrawLine(PenGageJiki11, 200, 680, 396, 680)
                 ' The fill is 2 px per shot count on a 196 px track, so 98 fills it exactly. Str
                 ' puts a leading space before non-negative numbers, so the label reads "SHOT :
                 ' 5".
-                CanvasWork.FromImage(CanvasWork).DrawLine(PenGageJiki12, 200, 680, 200 + 2 * ch_Jiki1_1_Shot1_1_Py_St, 680)
+                Graphics.FromImage(CanvasWork).DrawLine(PenGageJiki12, 200, 680, 200 + 2 * ch_Jiki1_1_Shot1_1_Py_St, 680)
 
                 Dim FontGageJikiLife As System.Drawing.Font = New System.Drawing.Font("Geneva", 10, System.Drawing.FontStyle.Bold)
                 Dim BrushGageJikiLife As SolidBrush = New SolidBrush(Color.Yellow)
                 Dim PointGageJikiLife As System.Drawing.Point = New System.Drawing.Point(470, 650)
                 Dim PenGageJikiLife11 As System.Drawing.Pen = New System.Drawing.Pen(Color.Magenta, 16)
                 Dim PenGageJikiLife12 As System.Drawing.Pen = New System.Drawing.Pen(Color.Yellow, 16)
-                CanvasWork.FromImage(CanvasWork).DrawString("BladeCircle : " & Str(ch_Jiki1_1_BonBon_Cnt), FontGageJikiLife, BrushGageJikiLife, PointGageJikiLife)
-                CanvasWork.FromImage(CanvasWork).DrawLine(PenGageJikiLife11, 470, 680, 590, 680)
+                Graphics.FromImage(CanvasWork).DrawString("BladeCircle : " & Str(ch_Jiki1_1_BonBon_Cnt), FontGageJikiLife, BrushGageJikiLife, PointGageJikiLife)
+                Graphics.FromImage(CanvasWork).DrawLine(PenGageJikiLife11, 470, 680, 590, 680)
 
                 ' The blade gauge rises then falls on a 120 px track. Counts 0 to 10 fill 12 px
                 ' each, so 10 is full at 590. Counts 11 to 20 shrink from 590 back to 482 at 20.
                 ' Other counts show only the magenta track.
                 If ch_Jiki1_1_BonBon_Cnt >= 0 And ch_Jiki1_1_BonBon_Cnt <= 10 Then
-                    CanvasWork.FromImage(CanvasWork).DrawLine(PenGageJikiLife12, 470, 680, 470 + 12 * ch_Jiki1_1_BonBon_Cnt, 680)
+                    Graphics.FromImage(CanvasWork).DrawLine(PenGageJikiLife12, 470, 680, 470 + 12 * ch_Jiki1_1_BonBon_Cnt, 680)
                 End If
                 If ch_Jiki1_1_BonBon_Cnt >= 11 And ch_Jiki1_1_BonBon_Cnt <= 20 Then
-                    CanvasWork.FromImage(CanvasWork).DrawLine(PenGageJikiLife12, 470, 680, 590 - 12 * (ch_Jiki1_1_BonBon_Cnt - 11), 680)
+                    Graphics.FromImage(CanvasWork).DrawLine(PenGageJikiLife12, 470, 680, 590 - 12 * (ch_Jiki1_1_BonBon_Cnt - 11), 680)
                 End If
                 'Rem//*****************************************************************************
 
@@ -211,22 +211,22 @@ Partial Public Class Form1
                 Dim PenGageTeki13 As System.Drawing.Pen = New System.Drawing.Pen(Color.Magenta, 16)
 
                 'RED AreaSet
-                CanvasWork.FromImage(CanvasWork).DrawLine(PenGageTeki12, 990, 680, 1190, 680)
+                Graphics.FromImage(CanvasWork).DrawLine(PenGageTeki12, 990, 680, 1190, 680)
                 ' ch_Teki1_1_BonBon_Cnt must be allocated with at least ch_Teki1_1_MAX + 1 (57)
                 ' entries before this runs, because the loop reads indices 0 to 56 inclusive.
                 ' Every pass draws from the same start point x=1000, so the visible bar is the
                 ' farthest endpoint among all enemies.
                 For Suu14 = 0 To ch_Teki1_1_MAX
-                    CanvasWork.FromImage(CanvasWork).DrawString("BAKUHATU", FontGageTeki, BrushGageTeki, PointGageTeki)
+                    Graphics.FromImage(CanvasWork).DrawString("BAKUHATU", FontGageTeki, BrushGageTeki, PointGageTeki)
 
                     ' From 0 to 10 the bar grows 18 px per count, reaching 1180 at 10. From 11 to
                     ' 20 it shrinks from 1180 to 1018 at 20. A count outside 0 to 20 adds no fill,
                     ' leaving only the red track.
                     If ch_Teki1_1_BonBon_Cnt(Suu14) >= 0 And ch_Teki1_1_BonBon_Cnt(Suu14) <= 10 Then
-                        CanvasWork.FromImage(CanvasWork).DrawLine(PenGageTeki13, 1000, 680, 1000 + 18 * ch_Teki1_1_BonBon_Cnt(Suu14), 680)
+                        Graphics.FromImage(CanvasWork).DrawLine(PenGageTeki13, 1000, 680, 1000 + 18 * ch_Teki1_1_BonBon_Cnt(Suu14), 680)
                     End If
                     If ch_Teki1_1_BonBon_Cnt(Suu14) >= 11 And ch_Teki1_1_BonBon_Cnt(Suu14) <= 20 Then
-                        CanvasWork.FromImage(CanvasWork).DrawLine(PenGageTeki13, 1000, 680, 1180 - 18 * (ch_Teki1_1_BonBon_Cnt(Suu14) - 11), 680)
+                        Graphics.FromImage(CanvasWork).DrawLine(PenGageTeki13, 1000, 680, 1180 - 18 * (ch_Teki1_1_BonBon_Cnt(Suu14) - 11), 680)
                     End If
                 Next Suu14
 
@@ -272,28 +272,28 @@ Partial Public Class Form1
                     ' score row is 9 px below the score row, which suits the 6-pt font shared by
                     ' all six lines.
                     Dim PointScore1P As System.Drawing.Point = New System.Drawing.Point(52, 13)
-                    CanvasWork.FromImage(CanvasWork).DrawString("1P SCORE : " & Str(m_Score_p1), FontScore1P, BrushScore1P, PointScore1P)
+                    Graphics.FromImage(CanvasWork).DrawString("1P SCORE : " & Str(m_Score_p1), FontScore1P, BrushScore1P, PointScore1P)
 
                     Dim BrushHiScore1P As SolidBrush = New SolidBrush(Color.Yellow)
                     Dim PointHiScore As System.Drawing.Point = New System.Drawing.Point(52, 22)
-                    CanvasWork.FromImage(CanvasWork).DrawString("1P HISCORE : " & Str(m_HiScore_p1), FontScore1P, BrushHiScore1P, PointHiScore)
+                    Graphics.FromImage(CanvasWork).DrawString("1P HISCORE : " & Str(m_HiScore_p1), FontScore1P, BrushHiScore1P, PointHiScore)
 
                     Dim BrushScore2P As SolidBrush = New SolidBrush(Color.OrangeRed)
                     Dim PointScore2P As System.Drawing.Point = New System.Drawing.Point(252, 13)
-                    CanvasWork.FromImage(CanvasWork).DrawString("2P SCORE : " & Str(m_Score_p2), FontScore1P, BrushScore2P, PointScore2P)
+                    Graphics.FromImage(CanvasWork).DrawString("2P SCORE : " & Str(m_Score_p2), FontScore1P, BrushScore2P, PointScore2P)
 
                     Dim BrushHiScore2P As SolidBrush = New SolidBrush(Color.OrangeRed)
                     Dim PointHiScore2P As System.Drawing.Point = New System.Drawing.Point(252, 22)
-                    CanvasWork.FromImage(CanvasWork).DrawString("2P HISCORE : " & Str(m_HiScore_p2), FontScore1P, BrushHiScore2P, PointHiScore2P)
+                    Graphics.FromImage(CanvasWork).DrawString("2P HISCORE : " & Str(m_HiScore_p2), FontScore1P, BrushHiScore2P, PointHiScore2P)
 
 
                     Dim BrushScore3P As SolidBrush = New SolidBrush(Color.Cyan)
                     Dim PointScore3P As System.Drawing.Point = New System.Drawing.Point(452, 13)
-                    CanvasWork.FromImage(CanvasWork).DrawString("3P SCORE : " & Str(m_Score_p3), FontScore1P, BrushScore3P, PointScore3P)
+                    Graphics.FromImage(CanvasWork).DrawString("3P SCORE : " & Str(m_Score_p3), FontScore1P, BrushScore3P, PointScore3P)
 
                     Dim BrushHiScore3P As SolidBrush = New SolidBrush(Color.Cyan)
                     Dim PointHiScore3P As System.Drawing.Point = New System.Drawing.Point(452, 22)
-                    CanvasWork.FromImage(CanvasWork).DrawString("3P HISCORE : " & Str(m_HiScore_p3), FontScore1P, BrushHiScore3P, PointHiScore3P)
+                    Graphics.FromImage(CanvasWork).DrawString("3P HISCORE : " & Str(m_HiScore_p3), FontScore1P, BrushHiScore3P, PointHiScore3P)
 
                 End If
             End If
@@ -309,13 +309,13 @@ Partial Public Class Form1
                 If m_Jiki_No = 1 Then
                     ' The picture is stretched to the whole 1280 by 720 canvas whatever its own
                     ' size, and the picture box must hold an image.
-                    CanvasWork.FromImage(CanvasWork).DrawImage(PicJikiSelect1_0.Image, 0, 0, B1280, B720)
+                    Graphics.FromImage(CanvasWork).DrawImage(PicJikiSelect1_0.Image, 0, 0, B1280, B720)
                 End If
                 If m_Jiki_No = 2 Then
-                    CanvasWork.FromImage(CanvasWork).DrawImage(PicJikiSelect1_1.Image, 0, 0, B1280, B720)
+                    Graphics.FromImage(CanvasWork).DrawImage(PicJikiSelect1_1.Image, 0, 0, B1280, B720)
                 End If
                 If m_Jiki_No = 3 Then
-                    CanvasWork.FromImage(CanvasWork).DrawImage(PicJikiSelect1_2.Image, 0, 0, B1280, B720)
+                    Graphics.FromImage(CanvasWork).DrawImage(PicJikiSelect1_2.Image, 0, 0, B1280, B720)
                 End If
             End If
         End If
@@ -336,15 +336,15 @@ Partial Public Class Form1
             ' An angle of 0 leaves the matrix as identity. This method is the unrotated twin of
             ' Draw_2DTextCg1_1_1, with the same timing and sizes.
             myMatrix2.RotateAt(0, New Point(1280 / 2, 720 / 2))
-            ' With evaluates CanvasWork.FromImage(CanvasWork) once. Transform and DrawImage
+            ' With evaluates Graphics.FromImage(CanvasWork) once. Transform and DrawImage
             ' therefore act on the same Graphics. Splitting them into separate FromImage calls
             ' would draw without the matrix.
-            With CanvasWork.FromImage(CanvasWork)
+            With Graphics.FromImage(CanvasWork)
                 .Transform = myMatrix2
                 ' With k = m_GameTime - (1 + Suu200), the image stays centred on 640,360 while
                 ' growing 11.1 by 5.5 px per tick. At k = 0 it has zero size. At k = 35 it is
                 ' 388.5 by 192.5, just short of the 400 by 200 hold size.
-                .DrawImage(ImageCg, 640 - 5.55 * (m_GameTime - (1 + Suu200)), 360 - 2.75 * (m_GameTime - (1 + Suu200)), 11.1 * (m_GameTime - (1 + Suu200)), 5.5 * (m_GameTime - (1 + Suu200)))
+                .DrawImage(ImageCg, 640 - 5.55F * (m_GameTime - (1 + Suu200)), 360 - 2.75F * (m_GameTime - (1 + Suu200)), 11.1F * (m_GameTime - (1 + Suu200)), 5.5F * (m_GameTime - (1 + Suu200)))
             End With
             'Rem///*****拡大イメージエンド***************************************
         End If
@@ -352,19 +352,19 @@ Partial Public Class Form1
         If m_GameTime >= 37 + Suu200 And m_GameTime <= 163 + Suu200 Then
             ' The hold phase draws 400 by 200 at 440,260, centred on 640,360. The phases together
             ' cover ticks 1 to 200 after Suu200: 36 grow, 127 hold, 37 shrink.
-            CanvasWork.FromImage(CanvasWork).DrawImage(ImageCg, 440, 260, 400, 200)
+            Graphics.FromImage(CanvasWork).DrawImage(ImageCg, 440, 260, 400, 200)
         End If
 
         If m_GameTime >= 164 + Suu200 And m_GameTime <= 200 + Suu200 Then
             'Rem //*******縮小イメージ表示************************
             Dim myMatrix2 As New System.Drawing.Drawing2D.Matrix
             myMatrix2.RotateAt(0, New Point(1280 / 2, 720 / 2))
-            With CanvasWork.FromImage(CanvasWork)
+            With Graphics.FromImage(CanvasWork)
                 .Transform = myMatrix2
                 ' This reverses the grow step from the 400 by 200 hold frame, keeping the centre
                 ' at 640,360. At the last tick (k = 36) the image is 0.4 by 2 px. The width never
                 ' goes negative inside this range.
-                .DrawImage(ImageCg, 440 + 5.55 * (m_GameTime - (164 + Suu200)), 260 + 2.75 * (m_GameTime - (164 + Suu200)), 400 - 11.1 * (m_GameTime - (164 + Suu200)), 200 - 5.5 * (m_GameTime - (164 + Suu200)))
+                .DrawImage(ImageCg, 440 + 5.55F * (m_GameTime - (164 + Suu200)), 260 + 2.75F * (m_GameTime - (164 + Suu200)), 400 - 11.1F * (m_GameTime - (164 + Suu200)), 200 - 5.5F * (m_GameTime - (164 + Suu200)))
             End With
             'Rem///*****縮小イメージエンド***************************************
         End If
@@ -384,15 +384,15 @@ Partial Public Class Form1
             ' The image spins 10° per tick about the screen centre, reaching 350° at k = 35. The
             ' hold phase then draws it upright with no transform.
             myMatrix2.RotateAt(10 * (m_GameTime - (1 + Suu200)), New Point(1280 / 2, 720 / 2))
-            With CanvasWork.FromImage(CanvasWork)
+            With Graphics.FromImage(CanvasWork)
                 .Transform = myMatrix2
-                .DrawImage(ImageCg, 640 - 5.55 * (m_GameTime - (1 + Suu200)), 360 - 2.75 * (m_GameTime - (1 + Suu200)), 11.1 * (m_GameTime - (1 + Suu200)), 5.5 * (m_GameTime - (1 + Suu200)))
+                .DrawImage(ImageCg, 640 - 5.55F * (m_GameTime - (1 + Suu200)), 360 - 2.75F * (m_GameTime - (1 + Suu200)), 11.1F * (m_GameTime - (1 + Suu200)), 5.5F * (m_GameTime - (1 + Suu200)))
             End With
             'Rem///*****回転付き拡大イメージエンド***************************************
         End If
 
         If m_GameTime >= 37 + Suu200 And m_GameTime <= 163 + Suu200 Then
-            CanvasWork.FromImage(CanvasWork).DrawImage(ImageCg, 440, 260, 400, 200)
+            Graphics.FromImage(CanvasWork).DrawImage(ImageCg, 440, 260, 400, 200)
         End If
 
         If m_GameTime >= 164 + Suu200 And m_GameTime <= 200 + Suu200 Then
@@ -400,9 +400,9 @@ Partial Public Class Form1
             Dim myMatrix2 As New System.Drawing.Drawing2D.Matrix
             ' The shrink spins the opposite way at -10° per tick, reaching -360° at k = 36.
             myMatrix2.RotateAt(-10 * (m_GameTime - (164 + Suu200)), New Point(1280 / 2, 720 / 2))
-            With CanvasWork.FromImage(CanvasWork)
+            With Graphics.FromImage(CanvasWork)
                 .Transform = myMatrix2
-                .DrawImage(ImageCg, 440 + 5.55 * (m_GameTime - (164 + Suu200)), 260 + 2.75 * (m_GameTime - (164 + Suu200)), 400 - 11.1 * (m_GameTime - (164 + Suu200)), 200 - 5.5 * (m_GameTime - (164 + Suu200)))
+                .DrawImage(ImageCg, 440 + 5.55F * (m_GameTime - (164 + Suu200)), 260 + 2.75F * (m_GameTime - (164 + Suu200)), 400 - 11.1F * (m_GameTime - (164 + Suu200)), 200 - 5.5F * (m_GameTime - (164 + Suu200)))
             End With
             'Rem///*****回転付き縮小イメージエンド***************************************
         End If

@@ -3,7 +3,6 @@ Imports System.Math
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Public BW640 As Integer, BH360 As Integer
 
 #Region "Back"
 

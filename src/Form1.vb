@@ -11,12 +11,6 @@ Partial Public Class Form1
     'ディスプレイサイズ
     '**************************
     '768x480  1280x720  1366x768 (1.366)
-    Public WG1366 As Integer    '1366
-    ''' <summary>
-    ''' WG1366 and HG768 are plain variables, not constants, so the number in each name is not
-    ''' enforced. Like every Integer field here, they hold 0 until something assigns them.
-    ''' </summary>
-    Public HG768 As Integer    '768
 
     ''' <summary>
     ''' Public Const values are fixed at compile time and copied into any assembly that reads them,
@@ -25,12 +19,6 @@ Partial Public Class Form1
     ''' </summary>
     Public Const B1280 As Integer = 1280   '1280x720 基準サイズ
     Public Const B720 As Integer = 720     '1280x720 基準サイズ
-    ''' <summary>
-    ''' BW640 and BH360 are variables too, unlike B1280 and B720 above. Nothing keeps them at half
-    ''' of those constants.
-    ''' </summary>
-    Public BW640 As Integer         '640
-    Public BH360 As Integer         '360
 
     'ユニバーサル数
 
@@ -49,7 +37,6 @@ Partial Public Class Form1
 
     '描画ブレンディング有Onなし 多分イメージサイズが128x90限定　今んとこ　今は透明Off
     'フィルター有Onなし 　　　　　　今は透明On
-    Public m_Filter_On As Integer
 
     'アイテム有無
     'アイテムLvl
@@ -192,7 +179,6 @@ Partial Public Class Form1
     'No_階層No_有効No_[ch_Teki]変数
     '------------------------------------------------------------
     '[敵]
-    Public Const ch_Teki1_1_MAX As Integer = 56
     '------------------------------------------------------------
     'No_階層No_有効No_[ch_Teki]変数
     'ch_Teki1_1_Px
@@ -200,7 +186,6 @@ Partial Public Class Form1
     'No_階層No_有効No_[ch_Teki_Bkf]変数
     'ch_Teki1_1_Bkf1_1_Hn1_1_Px()
     '------------------------------------------------------------
-    Public Const ch_Teki1_1_Bkf1_1_Hn1_1_MAX As Integer = 23
     'No_階層No_有効No_[ch_Teki_Bakuhatuen]変数
     'ch_Teki1_1_Bakuhatuen1_1_0_x(,)
     '------------------------------------------------------------
