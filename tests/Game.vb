@@ -1,0 +1,40 @@
+Imports System.Reflection
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Starts Form1 as the program does and reaches its private state by reflection.
+''' </summary>
+Public Module Game
+
+    Private Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic
+
+    Public Function StartForm() As Form1
+        Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
+        Dim f As New Form1()
+        f.Show()
+        Return f
+    End Function
+
+    ''' <summary>A field, or a control that the designer declared WithEvents (a property).</summary>
+    Public Function GetValue(f As Form1, name As String) As Object
+        Dim field = GetType(Form1).GetField(name, Flags)
+        If field IsNot Nothing Then Return field.GetValue(f)
+        Return GetType(Form1).GetProperty(name, Flags).GetValue(f)
+    End Function
+
+    Public Sub SetValue(f As Form1, name As String, value As Object)
+        GetType(Form1).GetField(name, Flags).SetValue(f, value)
+    End Sub
+
+    Public Function CallSub(f As Form1, name As String, ParamArray args() As Object) As Object
+        Return GetType(Form1).GetMethod(name, Flags).Invoke(f, args)
+    End Function
+
+    Public Sub Tick(f As Form1, Optional count As Integer = 1)
+        For i As Integer = 1 To count
+            CallSub(f, "Timer1_Tick", f, EventArgs.Empty)
+        Next
+    End Sub
+
+End Module
