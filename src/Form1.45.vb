@@ -432,7 +432,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub BackNo3ToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub BackNo3ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BackNo3ToolStripMenuItem.Click
         ' Same pattern as entries 1 and 2, with 3 as the stored number.
         If BackNo3ToolStripMenuItem.Checked Then m_Back_No = 3
         BackNo1ToolStripMenuItem.Checked = False : BackNo2ToolStripMenuItem.Checked = False
@@ -441,7 +441,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub BackNo4ToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub BackNo4ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BackNo4ToolStripMenuItem.Click
         If BackNo4ToolStripMenuItem.Checked Then m_Back_No = 4
         BackNo1ToolStripMenuItem.Checked = False : BackNo2ToolStripMenuItem.Checked = False
         BackNo3ToolStripMenuItem.Checked = False : BackNo5ToolStripMenuItem.Checked = False : BackNo6ToolStripMenuItem.Checked = False
@@ -449,7 +449,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub BackNo5ToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub BackNo5ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BackNo5ToolStripMenuItem.Click
         If BackNo5ToolStripMenuItem.Checked Then m_Back_No = 5
         BackNo1ToolStripMenuItem.Checked = False : BackNo2ToolStripMenuItem.Checked = False
         BackNo3ToolStripMenuItem.Checked = False : BackNo4ToolStripMenuItem.Checked = False : BackNo6ToolStripMenuItem.Checked = False
@@ -457,7 +457,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub BackNo6ToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub BackNo6ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BackNo6ToolStripMenuItem.Click
         If BackNo6ToolStripMenuItem.Checked Then m_Back_No = 6
         BackNo1ToolStripMenuItem.Checked = False : BackNo2ToolStripMenuItem.Checked = False
         BackNo3ToolStripMenuItem.Checked = False : BackNo4ToolStripMenuItem.Checked = False : BackNo5ToolStripMenuItem.Checked = False
@@ -465,25 +465,25 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub BackNo7ToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub BackNo7ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BackNo7ToolStripMenuItem.Click
         If BackNo7ToolStripMenuItem.Checked Then m_Back_No = 7
         BackNo1ToolStripMenuItem.Checked = False : BackNo2ToolStripMenuItem.Checked = False
         BackNo3ToolStripMenuItem.Checked = False : BackNo4ToolStripMenuItem.Checked = False : BackNo5ToolStripMenuItem.Checked = False
         BackNo6ToolStripMenuItem.Checked = False
 
     End Sub
-    Private Sub ScoreToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ScoreToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ScoreToolStripMenuItem.Click
         ' m_Score_On mirrors the check mark: 1 shows the score and 0 hides it.
         If ScoreToolStripMenuItem.Checked Then m_Score_On = 1
         If Not ScoreToolStripMenuItem.Checked Then m_Score_On = 0
     End Sub
 
-    Private Sub StaffRollKazarigataToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub StaffRollKazarigataToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles StaffRollKazarigataToolStripMenuItem.Click
         ' m_Kz_Staff_Roll_On mirrors the check mark in the same 1 or 0 form.
         If StaffRollKazarigataToolStripMenuItem.Checked Then m_Kz_Staff_Roll_On = 1
         If Not StaffRollKazarigataToolStripMenuItem.Checked Then m_Kz_Staff_Roll_On = 0
     End Sub
-    Private Sub AutoPlay1ToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub AutoPlay1ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AutoPlay1ToolStripMenuItem.Click
         ' Unlike speed, lives and background, unchecking the current auto-play mode writes 0, so a
         ' mode with no entry checked reads as off. Modes are 1 to 3, and 0 means off.
         If AutoPlay1ToolStripMenuItem.Checked Then m_AutoPlay_On = 1
@@ -493,7 +493,7 @@ Partial Public Class Form1
         AutoPlayOffToolStripMenuItem.Checked = False
     End Sub
 
-    Private Sub AutoPlay2ToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub AutoPlay2ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AutoPlay2ToolStripMenuItem.Click
         ' Mode 2 is stored as 2. Unchecking it falls back to 0 rather than to the previous mode.
         If AutoPlay2ToolStripMenuItem.Checked Then m_AutoPlay_On = 2
         If Not AutoPlay2ToolStripMenuItem.Checked Then m_AutoPlay_On = 0
@@ -502,7 +502,7 @@ Partial Public Class Form1
         AutoPlayOffToolStripMenuItem.Checked = False
     End Sub
 
-    Private Sub AutoPlay3ToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub AutoPlay3ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AutoPlay3ToolStripMenuItem.Click
         ' Mode 3 follows the same rule: 3 while checked, 0 once unchecked.
         If AutoPlay3ToolStripMenuItem.Checked Then m_AutoPlay_On = 3
         If Not AutoPlay3ToolStripMenuItem.Checked Then m_AutoPlay_On = 0
@@ -511,7 +511,7 @@ Partial Public Class Form1
         AutoPlayOffToolStripMenuItem.Checked = False
     End Sub
 
-    Private Sub AutoPlayOffToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub AutoPlayOffToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AutoPlayOffToolStripMenuItem.Click
         ' Both branches write 0, so this handler always leaves auto-play off, whether the click
         ' checked or unchecked the Off entry.
         If AutoPlayOffToolStripMenuItem.Checked Then m_AutoPlay_On = 0

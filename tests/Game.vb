@@ -36,5 +36,26 @@ Public Module Game
             CallSub(f, "Timer1_Tick", f, EventArgs.Empty)
         Next
     End Sub
+    Public Sub ClickItem(f As Form1, name As String)
+        DirectCast(GetValue(f, name), ToolStripMenuItem).PerformClick()
+    End Sub
+
+    Public Function Checked(f As Form1, name As String) As Boolean
+        Return DirectCast(GetValue(f, name), ToolStripMenuItem).Checked
+    End Function
+
+    ''' <summary>Draws with one of the form's Draw/Display subs on an empty canvas and counts the pixels it painted.</summary>
+    Public Function PaintedPixels(f As Form1, name As String, ParamArray more() As Object) As Integer
+        Using canvas As New Bitmap(1280, 720)
+            CallSub(f, name, New Object() {canvas}.Concat(more).ToArray())
+            Dim count = 0
+            For x = 0 To 1279 Step 2
+                For y = 0 To 719 Step 2
+                    If canvas.GetPixel(x, y).A <> 0 Then count += 1
+                Next
+            Next
+            Return count
+        End Using
+    End Function
 
 End Module
