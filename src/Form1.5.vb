@@ -178,8 +178,8 @@ Partial Public Class Form1
             End If
 
             If m_GameTime >= -201 - B1280 * 0 And m_GameTime <= 200 + B1280 * 0 Then
-                ' While the ship enters, X is capped at BW640 - 800. With BW640 at 640 that is
-                ' -160, still left of the screen, since InitJiki1_1 starts X at -800.
+                ' While the ship enters, X is capped at BW640 - 800, which is 480 with BW640 at
+                ' 1280 (B1280).
                 If ch_Jiki1_1_Px >= BW640 - 800 Then ch_Jiki1_1_Px = BW640 - 800 'Ｘ開始後停止
             End If
 
