@@ -120,10 +120,10 @@ Partial Public Class Form1
         For i As Integer = 0 To ch_Jiki1_1_Bakuhatuen1_1_0_MAX
             'チェインが10~40のボンボン時間中
             If ch_Jiki1_1_BonBon_Cnt >= 10 And ch_Jiki1_1_BonBon_Cnt <= 40 Then
-                ' While the count is 10 to 40 and the player state is at least 2, every free
-                ' particle respawns at Px + 60, Py + 25, so particles stream out continuously
-                ' until the window closes.
-                If ch_Jiki1_1_Bakuhatuen1_1_0_active(i) = 0 And ch_Jiki1_1_Active >= 2 Then
+                ' While the count is 10 to 40 and the ship is active, every free particle
+                ' respawns at Px + 60, Py + 25, so particles stream out continuously until the
+                ' window closes.
+                If ch_Jiki1_1_Bakuhatuen1_1_0_active(i) = 0 And ch_Jiki1_1_Active >= 1 Then
                     '爆発①(ch_Jiki1_Bakuhatuen1_1_0(ポインタ)は0~79)
                     ch_Jiki1_1_Bakuhatuen1_1_0_x(i) = ch_Jiki1_1_Px + 60
                     ch_Jiki1_1_Bakuhatuen1_1_0_y(i) = ch_Jiki1_1_Py + 25

@@ -44,10 +44,36 @@ Public Module Game
         Return DirectCast(GetValue(f, name), ToolStripMenuItem).Checked
     End Function
 
-    ''' <summary>Draws with one of the form's Draw/Display subs on an empty canvas and counts the pixels it painted.</summary>
+    Public Sub Press(f As Form1, key As Keys)
+        CallSub(f, "OnKeyDown", New KeyEventArgs(key))
+    End Sub
+
+    Public Sub Release(f As Form1, key As Keys)
+        CallSub(f, "OnKeyUp", New KeyEventArgs(key))
+    End Sub
+
+    Public Sub MoveMouse(f As Form1, x As Integer, y As Integer)
+        CallSub(f, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, x, y, 0))
+    End Sub
+
+    Public Function Flat(color As Color) As Bitmap
+        Dim b As New Bitmap(128, 128)
+        Using g = Graphics.FromImage(b)
+            g.Clear(color)
+        End Using
+        Return b
+    End Function
+
+    ''' <summary>Draws with one of the form's Draw/Display subs on an empty canvas.</summary>
+    Public Function Render(f As Form1, name As String, ParamArray more() As Object) As Bitmap
+        Dim canvas As New Bitmap(1280, 720)
+        CallSub(f, name, New Object() {canvas}.Concat(more).ToArray())
+        Return canvas
+    End Function
+
+    ''' <summary>Counts the pixels (every second one) that a Draw/Display sub paints on an empty canvas.</summary>
     Public Function PaintedPixels(f As Form1, name As String, ParamArray more() As Object) As Integer
-        Using canvas As New Bitmap(1280, 720)
-            CallSub(f, name, New Object() {canvas}.Concat(more).ToArray())
+        Using canvas = Render(f, name, more)
             Dim count = 0
             For x = 0 To 1279 Step 2
                 For y = 0 To 719 Step 2

@@ -96,13 +96,12 @@ Public Class MenuTests
     <Fact>
     Public Sub MousePlayOffAndOnStopAndStartTheShipFollowingTheMouse()
         Using f = StartForm()
-            Dim moveMouse = Sub(x As Integer, y As Integer) CallSub(f, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, x, y, 0))
             ClickItem(f, "MousePlayOffToolStripMenuItem")
-            moveMouse(400, 300)
+            MoveMouse(f, 400, 300)
             Assert.NotEqual(400 - 90, GetValue(f, "ch_Jiki1_1_Px"))
             ClickItem(f, "MousePlayOnToolStripMenuItem")
             Assert.False(Checked(f, "MousePlayOffToolStripMenuItem"))
-            moveMouse(400, 300)
+            MoveMouse(f, 400, 300)
             Assert.Equal(400 - 90, GetValue(f, "ch_Jiki1_1_Px"))
             Assert.Equal(300 - 20, GetValue(f, "ch_Jiki1_1_Py"))
         End Using
