@@ -70,7 +70,8 @@ Public Class MenuTests
             ClickItem(f, "VersionNoToolStripMenuItem")
             Dim window = Application.OpenForms.OfType(Of Version1)().Single()
             Assert.True(window.Visible)
-            Assert.Contains(Application.ProductVersion, window.Controls(0).Text)
+            Dim version = Reflection.CustomAttributeExtensions.GetCustomAttribute(Of Reflection.AssemblyInformationalVersionAttribute)(GetType(Form1).Assembly)
+            Assert.Equal("Version " & version.InformationalVersion, window.Controls(0).Text)
             window.Close()
         End Using
     End Sub
