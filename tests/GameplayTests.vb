@@ -226,10 +226,11 @@ Public Class GameplayTests
         Using f = StartForm()
             Tick(f, 3)
             Assert.Equal(-1597, GetValue(f, "m_GameTime"))
-            For Each change In {203, 9603, 14603}
-                StartStage(f, change - 2, 100, 300)
+            For Each change In {(203, 1), (9603, 2), (14603, 3)}
+                StartStage(f, change.Item1 - 2, 100, 300)
                 Tick(f, 2)
-                Assert.Equal(change, GetValue(f, "m_GameTime"))
+                Assert.Equal(change.Item1, GetValue(f, "m_GameTime"))
+                Assert.True(IO.File.Exists("sound/SoundBgm02_" & change.Item2 & ".wav"))
             Next
         End Using
     End Sub
