@@ -195,6 +195,10 @@ Public Class GameplayTests
                 Press(f, pair.Item2)
                 Assert.Equal(1, GetValue(f, pair.Item3))
             Next
+            SetValue(f, "m_GameTime", 300)
+            Assert.True(PaintedPixels(f, "Draw_Gage1_1_1") > 0)
+            Press(f, Keys.F1)
+            Assert.Equal(0, PaintedPixels(f, "Draw_Gage1_1_1"))
             CallSub(f, "OnDoubleClick", EventArgs.Empty)
             Assert.Equal(0, GetValue(f, "Tenmetu"))
             Press(f, Keys.F11)
