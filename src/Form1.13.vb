@@ -112,7 +112,8 @@ Partial Public Class Form1
         ' The body is drawn without a transform, between the two copies of each swinging pair. The
         ' copies drawn above end up behind it, and those drawn below end up in front. Moving a
         ' draw across this one changes its layer.
-        Graphics.FromImage(CanvasWork).DrawImage(PicSt2_Robo0_0.Image, ch_Teki1_1_Px(ti1_1) - 167, ch_Teki1_1_Py(ti1_1) - 114, 364, 258)
+        Dim CanvasHG As Graphics = Graphics.FromImage(CanvasWork)
+        CanvasHG.DrawImage(PicSt2_Robo0_0.Image, ch_Teki1_1_Px(ti1_1) - 167, ch_Teki1_1_Py(ti1_1) - 114, 364, 258)
 
         Dim g42 As Drawing2D.Matrix = New Drawing2D.Matrix()                              '座標変換行列のインスタンス生成(g42)
         ' This mirrors g39: same pivot and images, opposite angle. At Rtk1_2 = 0 both copies
@@ -145,21 +146,21 @@ Partial Public Class Form1
         ' These upper parts have no transform: they bob by +3*(Rt1_2+Rt1_3) but do not swing. Each
         ' offset chain extends the previous part's chain by one term, so changing an early term
         ' moves every part after it.
-        Graphics.FromImage(CanvasWork).DrawImage(PicSt2_Fbs2_2.Image, ch_Teki1_1_Px(ti1_1) - 167 - 109 + 136 - 9, ch_Teki1_1_Py(ti1_1) - 114 + 88 - 25 - 67 + 3 * ch_Teki1_1_Rt1_2(ti1_1) + 3 * ch_Teki1_1_Rt1_3(ti1_1), 140, 90)
+        CanvasHG.DrawImage(PicSt2_Fbs2_2.Image, ch_Teki1_1_Px(ti1_1) - 167 - 109 + 136 - 9, ch_Teki1_1_Py(ti1_1) - 114 + 88 - 25 - 67 + 3 * ch_Teki1_1_Rt1_2(ti1_1) + 3 * ch_Teki1_1_Rt1_3(ti1_1), 140, 90)
 
-        Graphics.FromImage(CanvasWork).DrawImage(PicSt2_Fbs2_1.Image, ch_Teki1_1_Px(ti1_1) - 167 - 109 + 136, ch_Teki1_1_Py(ti1_1) - 114 + 88 - 25 + 3 * ch_Teki1_1_Rt1_2(ti1_1) + 3 * ch_Teki1_1_Rt1_3(ti1_1), 100, 50)
+        CanvasHG.DrawImage(PicSt2_Fbs2_1.Image, ch_Teki1_1_Px(ti1_1) - 167 - 109 + 136, ch_Teki1_1_Py(ti1_1) - 114 + 88 - 25 + 3 * ch_Teki1_1_Rt1_2(ti1_1) + 3 * ch_Teki1_1_Rt1_3(ti1_1), 100, 50)
 
-        Graphics.FromImage(CanvasWork).DrawImage(PicSt2_Fbs2_3.Image, ch_Teki1_1_Px(ti1_1) - 167 - 109 + 136 - 9 - 84, ch_Teki1_1_Py(ti1_1) - 114 + 88 - 25 - 67 + 30 + 3 * ch_Teki1_1_Rt1_2(ti1_1) + 3 * ch_Teki1_1_Rt1_3(ti1_1), 150, 60)
+        CanvasHG.DrawImage(PicSt2_Fbs2_3.Image, ch_Teki1_1_Px(ti1_1) - 167 - 109 + 136 - 9 - 84, ch_Teki1_1_Py(ti1_1) - 114 + 88 - 25 - 67 + 30 + 3 * ch_Teki1_1_Rt1_2(ti1_1) + 3 * ch_Teki1_1_Rt1_3(ti1_1), 150, 60)
 
-        Graphics.FromImage(CanvasWork).DrawImage(PicSt2_Fbs2_4.Image, ch_Teki1_1_Px(ti1_1) - 167 - 109 + 136 - 9 - 84 - 34, ch_Teki1_1_Py(ti1_1) - 114 + 88 - 25 - 67 + 30 - 13 + 3 * ch_Teki1_1_Rt1_2(ti1_1) + 3 * ch_Teki1_1_Rt1_3(ti1_1), 120, 60)
+        CanvasHG.DrawImage(PicSt2_Fbs2_4.Image, ch_Teki1_1_Px(ti1_1) - 167 - 109 + 136 - 9 - 84 - 34, ch_Teki1_1_Py(ti1_1) - 114 + 88 - 25 - 67 + 30 - 13 + 3 * ch_Teki1_1_Rt1_2(ti1_1) + 3 * ch_Teki1_1_Rt1_3(ti1_1), 120, 60)
 
-        Graphics.FromImage(CanvasWork).DrawImage(PicSt2_Fbs2_5_Bkf00.Image, ch_Teki1_1_Px(ti1_1) - 167 - 109 + 136 - 9 - 84 - 34 + 114 + 184, ch_Teki1_1_Py(ti1_1) - 114 + 88 - 25 - 67 + 30 - 13 - 39 + 25 + 3 * ch_Teki1_1_Rt1_2(ti1_1) + 3 * ch_Teki1_1_Rt1_3(ti1_1), 80 - 8 * ch_Teki1_1_BkfCnt1_1(ti1_1), 52)
+        CanvasHG.DrawImage(PicSt2_Fbs2_5_Bkf00.Image, ch_Teki1_1_Px(ti1_1) - 167 - 109 + 136 - 9 - 84 - 34 + 114 + 184, ch_Teki1_1_Py(ti1_1) - 114 + 88 - 25 - 67 + 30 - 13 - 39 + 25 + 3 * ch_Teki1_1_Rt1_2(ti1_1) + 3 * ch_Teki1_1_Rt1_3(ti1_1), 80 - 8 * ch_Teki1_1_BkfCnt1_1(ti1_1), 52)
 
-        Graphics.FromImage(CanvasWork).DrawImage(PicSt2_Fbs2_5.Image, ch_Teki1_1_Px(ti1_1) - 167 - 109 + 136 - 9 - 84 - 34 + 114, ch_Teki1_1_Py(ti1_1) - 114 + 88 - 25 - 67 + 30 - 13 - 39 + 3 * ch_Teki1_1_Rt1_2(ti1_1) + 3 * ch_Teki1_1_Rt1_3(ti1_1), 200, 100)
+        CanvasHG.DrawImage(PicSt2_Fbs2_5.Image, ch_Teki1_1_Px(ti1_1) - 167 - 109 + 136 - 9 - 84 - 34 + 114, ch_Teki1_1_Py(ti1_1) - 114 + 88 - 25 - 67 + 30 - 13 - 39 + 3 * ch_Teki1_1_Rt1_2(ti1_1) + 3 * ch_Teki1_1_Rt1_3(ti1_1), 200, 100)
 
-        Graphics.FromImage(CanvasWork).DrawImage(PicSt2_Fbs2_6_Bkf00.Image, ch_Teki1_1_Px(ti1_1) - 167 - 109 + 136 - 9 - 84 - 34 + 114 - 105 + 408, ch_Teki1_1_Py(ti1_1) - 114 + 88 - 25 - 67 + 30 - 13 - 39 - 63 + 20 + 3 * ch_Teki1_1_Rt1_2(ti1_1) + 3 * ch_Teki1_1_Rt1_3(ti1_1), 60 - 6 * ch_Teki1_1_BkfCnt1_1(ti1_1), 48)
+        CanvasHG.DrawImage(PicSt2_Fbs2_6_Bkf00.Image, ch_Teki1_1_Px(ti1_1) - 167 - 109 + 136 - 9 - 84 - 34 + 114 - 105 + 408, ch_Teki1_1_Py(ti1_1) - 114 + 88 - 25 - 67 + 30 - 13 - 39 - 63 + 20 + 3 * ch_Teki1_1_Rt1_2(ti1_1) + 3 * ch_Teki1_1_Rt1_3(ti1_1), 60 - 6 * ch_Teki1_1_BkfCnt1_1(ti1_1), 48)
 
-        Graphics.FromImage(CanvasWork).DrawImage(PicSt2_Fbs2_6.Image, ch_Teki1_1_Px(ti1_1) - 167 - 109 + 136 - 9 - 84 - 34 + 114 - 105, ch_Teki1_1_Py(ti1_1) - 114 + 88 - 25 - 67 + 30 - 13 - 39 - 63 + 3 * ch_Teki1_1_Rt1_2(ti1_1) + 3 * ch_Teki1_1_Rt1_3(ti1_1), 420, 100)
+        CanvasHG.DrawImage(PicSt2_Fbs2_6.Image, ch_Teki1_1_Px(ti1_1) - 167 - 109 + 136 - 9 - 84 - 34 + 114 - 105, ch_Teki1_1_Py(ti1_1) - 114 + 88 - 25 - 67 + 30 - 13 - 39 - 63 + 3 * ch_Teki1_1_Rt1_2(ti1_1) + 3 * ch_Teki1_1_Rt1_3(ti1_1), 420, 100)
 
         Dim g45 As Drawing2D.Matrix = New Drawing2D.Matrix()                              '座標変換行列のインスタンス生成(g45)
         ' This mirrors g29: same pivot, angle negated.
@@ -190,7 +191,7 @@ Partial Public Class Form1
 
         CanvasHG46.DrawImage(PicSt2_Fbs2_0.Image, ch_Teki1_1_Px(ti1_1) - 167 - 109 + 136 - 447, ch_Teki1_1_Py(ti1_1) - 114 + 88 - 25 + 25, 520, 100)
 
-        Graphics.FromImage(CanvasWork).DrawImage(PicSt2_Fbs2_11.Image, ch_Teki1_1_Px(ti1_1) - 167 + 227 - 18 - 59, ch_Teki1_1_Py(ti1_1) - 114 + 152 + 65 - 10 - 3 * ch_Teki1_1_Rt1_2(ti1_1) - 3 * ch_Teki1_1_Rt1_3(ti1_1), 316, 154)
+        CanvasHG.DrawImage(PicSt2_Fbs2_11.Image, ch_Teki1_1_Px(ti1_1) - 167 + 227 - 18 - 59, ch_Teki1_1_Py(ti1_1) - 114 + 152 + 65 - 10 - 3 * ch_Teki1_1_Rt1_2(ti1_1) - 3 * ch_Teki1_1_Rt1_3(ti1_1), 316, 154)
 
         Dim g28 As Drawing2D.Matrix = New Drawing2D.Matrix()                              '座標変換行列のインスタンス生成(g28)
         ' This mirrors g30: same pivot, angle negated.
@@ -219,9 +220,35 @@ Partial Public Class Form1
 
         CanvasHG27.DrawImage(PicSt2_Fbs2_13.Image, ch_Teki1_1_Px(ti1_1) - 167 + 227 - 18 - 59 + 107 + 32, ch_Teki1_1_Py(ti1_1) - 114 + 152 + 65 - 10 + 43 - 3 * ch_Teki1_1_Rt1_2(ti1_1) - 3 * ch_Teki1_1_Rt1_3(ti1_1), 360, 180)
 
-        Graphics.FromImage(CanvasWork).DrawImage(PicSt2_Fbs2_10.Image, ch_Teki1_1_Px(ti1_1) - 167 + 227 - 18, ch_Teki1_1_Py(ti1_1) - 114 + 152 + 65 - 3 * ch_Teki1_1_Rt1_2(ti1_1) - 3 * ch_Teki1_1_Rt1_3(ti1_1), 240, 80)
+        CanvasHG.DrawImage(PicSt2_Fbs2_10.Image, ch_Teki1_1_Px(ti1_1) - 167 + 227 - 18, ch_Teki1_1_Py(ti1_1) - 114 + 152 + 65 - 3 * ch_Teki1_1_Rt1_2(ti1_1) - 3 * ch_Teki1_1_Rt1_3(ti1_1), 240, 80)
 
-        Graphics.FromImage(CanvasWork).DrawImage(PicSt2_Fbs2_9.Image, ch_Teki1_1_Px(ti1_1) - 167 + 227, ch_Teki1_1_Py(ti1_1) - 114 + 152 - 3 * ch_Teki1_1_Rt1_2(ti1_1) - 3 * ch_Teki1_1_Rt1_3(ti1_1), 120, 120)
+        CanvasHG.DrawImage(PicSt2_Fbs2_9.Image, ch_Teki1_1_Px(ti1_1) - 167 + 227, ch_Teki1_1_Py(ti1_1) - 114 + 152 - 3 * ch_Teki1_1_Rt1_2(ti1_1) - 3 * ch_Teki1_1_Rt1_3(ti1_1), 120, 120)
+
+        CanvasHG.Dispose()
+        CanvasHG29.Dispose()
+        CanvasHG30.Dispose()
+        CanvasHG31.Dispose()
+        CanvasHG38.Dispose()
+        CanvasHG37.Dispose()
+        CanvasHG39.Dispose()
+        CanvasHG42.Dispose()
+        CanvasHG43.Dispose()
+        CanvasHG45.Dispose()
+        CanvasHG46.Dispose()
+        CanvasHG28.Dispose()
+        CanvasHG27.Dispose()
+        g29.Dispose()
+        g30.Dispose()
+        g31.Dispose()
+        g38.Dispose()
+        g37.Dispose()
+        g39.Dispose()
+        g42.Dispose()
+        g43.Dispose()
+        g45.Dispose()
+        g46.Dispose()
+        g28.Dispose()
+        g27.Dispose()
     End Sub
 
 
