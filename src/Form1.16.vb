@@ -29,6 +29,8 @@ Partial Public Class Form1
                         If ie0 = 18 Then
                             Graph1.DrawImage(PicSt2_Sfs0_6_Val00.Image, New Rectangle(New Point(ch_Teki1_1_C_V1_Val0_0_0_x(ie0, ie1) - 25, ch_Teki1_1_C_V1_Val0_0_0_y(ie0, ie1) - 10), New Size(50, 20)), New Rectangle(New Point(0, 0), New Size(50, 20)), GraphicsUnit.Pixel)
                         End If
+                        Graph1.Dispose()
+                        Mat1.Dispose()
                     End If
                 Next
             Next
@@ -42,6 +44,8 @@ Partial Public Class Form1
                         Graph1 = Graphics.FromImage(CanvasWork)
                         Graph1.Transform = Mat1
                         Graph1.DrawImage(PicSt2_Sfs1_9_Val00.Image, New Rectangle(New Point(ch_Teki1_1_C_V1_Val0_0_0_x(ie0, ie1) - 22, ch_Teki1_1_C_V1_Val0_0_0_y(ie0, ie1) - 12), New Size(44, 24)), New Rectangle(New Point(0, 0), New Size(44, 24)), GraphicsUnit.Pixel)
+                        Graph1.Dispose()
+                        Mat1.Dispose()
                     End If
                 Next
             Next
@@ -54,6 +58,8 @@ Partial Public Class Form1
                         Graph1 = Graphics.FromImage(CanvasWork)
                         Graph1.Transform = Mat1
                         Graph1.DrawImage(PicSt2_Fbs2_4_Val00.Image, New Rectangle(New Point(ch_Teki1_1_C_V1_Val0_0_0_x(ie0, ie1) - 28, ch_Teki1_1_C_V1_Val0_0_0_y(ie0, ie1) - 22), New Size(ch_Teki1_1_MAX, 44)), New Rectangle(New Point(0, 0), New Size(ch_Teki1_1_MAX, 44)), GraphicsUnit.Pixel)
+                        Graph1.Dispose()
+                        Mat1.Dispose()
                     End If
                 Next
             Next
@@ -263,6 +269,8 @@ Partial Public Class Form1
                         If ie0 = 18 Then
                             Graph1.DrawImage(PicSt2_Sfs0_3_Val00.Image, New Rectangle(New Point(ch_Teki1_1_C_V1_Val1_0_0_x(ie0, ie1) - 24, ch_Teki1_1_C_V1_Val1_0_0_y(ie0, ie1) - 10), New Size(48, 20)), New Rectangle(New Point(0, 0), New Size(48, 20)), GraphicsUnit.Pixel)
                         End If
+                        Graph1.Dispose()
+                        Mat1.Dispose()
 
                     End If
                 Next
@@ -487,6 +495,8 @@ Partial Public Class Form1
                         If ie0 = 33 Then
                             Graph1.DrawImage(PicSt2_Sfs2_3_Val00.Image, New Rectangle(New Point(ch_Teki1_1_V2_Val0_0_0_x(ie0, ie1) - 29, ch_Teki1_1_V2_Val0_0_0_y(ie0, ie1) - 11), New Size(58, 22)), New Rectangle(New Point(0, 0), New Size(58, 22)), GraphicsUnit.Pixel)
                         End If
+                        Graph1.Dispose()
+                        Mat1.Dispose()
 
                     End If
                 Next
