@@ -222,6 +222,8 @@ Partial Public Class Form1
                             g1.DrawImage(PicSt2_Sfs2_1_Val00.Image, New Rectangle(New Point(ch_Teki1_1_V2_Val1_0_0_x(i, j) - 26, ch_Teki1_1_V2_Val1_0_0_y(i, j) - 11), New Size(52, 22)), New Rectangle(New Point(0, 0), New Size(52, 22)), GraphicsUnit.Pixel) '描画
 
                         End If
+                        g1.Dispose()
+                        myMatrix.Dispose()
 
                     End If
                 Next
@@ -438,6 +440,8 @@ Partial Public Class Form1
                             g1.DrawImage(PicSt2_Sfs2_1_Val00.Image, New Rectangle(New Point(ch_Teki1_1_MJ_V2_Val1_0_0_x(i, j) - 26, ch_Teki1_1_MJ_V2_Val1_0_0_y(i, j) - 11), New Size(52, 22)), New Rectangle(New Point(0, 0), New Size(52, 22)), GraphicsUnit.Pixel) '描画
 
                         End If
+                        g1.Dispose()
+                        myMatrix.Dispose()
 
                     End If
                 Next
