@@ -481,6 +481,8 @@ Partial Public Class Form1
                             ' As above, ch_Teki1_1_MAX is used as the 56 px width.
                             g.DrawImage(PicSt2_Sfs2_5_Val00.Image, New Rectangle(New Point(ch_Teki1_1_V3_Val0_0_0_x(ie0, ie1) - 28, ch_Teki1_1_V3_Val0_0_0_y(ie0, ie1) - 10), New Size(ch_Teki1_1_MAX, 20)), New Rectangle(New Point(0, 00), New Size(ch_Teki1_1_MAX, 20)), GraphicsUnit.Pixel)
                         End If
+                        g.Dispose()
+                        m.Dispose()
                     End If
 
 
@@ -504,6 +506,8 @@ Partial Public Class Form1
                         If ie0 = 36 Or ie0 = 37 Then
                             g.DrawImage(PicSt2_Sfs2_1_Op1_0_Val00.Image, New Rectangle(New Point(ch_Teki1_1_V3_Val0_0_0_x(ie0, ie1) - 30, ch_Teki1_1_V3_Val0_0_0_y(ie0, ie1) - 11), New Size(60, 22)), New Rectangle(New Point(0, 00), New Size(60, 22)), GraphicsUnit.Pixel)
                         End If
+                        g.Dispose()
+                        m.Dispose()
                     End If
 
                 Next ie1
@@ -527,6 +531,8 @@ Partial Public Class Form1
                         If ie0 = ch_Teki1_1_MAX Then
                             g.DrawImage(PicSt2_Fbs2_6_Val00.Image, New Rectangle(New Point(ch_Teki1_1_V3_Val0_0_0_x(ie0, ie1) - 27, ch_Teki1_1_V3_Val0_0_0_y(ie0, ie1) - 27), New Size(54, 54)), New Rectangle(New Point(0, 00), New Size(54, 54)), GraphicsUnit.Pixel)
                         End If
+                        g.Dispose()
+                        m.Dispose()
                     End If
                 Next ie1
             Next ie0
