@@ -280,6 +280,8 @@ Partial Public Class Form1
 
                         End If
 
+                        _textureG0.Dispose()
+                        Mtx20.Dispose()
 
                     End If
                 Next
@@ -326,6 +328,8 @@ Partial Public Class Form1
                                     New Size(58, 24)), GraphicsUnit.Pixel)
 
                         End If
+                        _textureG0.Dispose()
+                        Mtx20.Dispose()
                     End If
                 Next
                 ie0b += 1
@@ -367,6 +371,8 @@ Partial Public Class Form1
 
                         End If
 
+                        _textureG0.Dispose()
+                        Mtx20.Dispose()
                     End If
                 Next
                 ie0c += 1
