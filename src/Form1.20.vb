@@ -72,6 +72,8 @@ Partial Public Class Form1
                             ' and -12 offsets.
                             g.DrawImage(PicSt2_Sfs2_0_Val00.Image, New Rectangle(New Point(ch_Teki1_1_V3_Val2_0_0_x(ie0, ie1) - 29, ch_Teki1_1_V3_Val2_0_0_y(ie0, ie1) - 12), New Size(58, 24)), New Rectangle(New Point(0, 0), New Size(58, 24)), GraphicsUnit.Pixel)
                         End If
+                        g.Dispose()
+                        matrix.Dispose()
                     End If
                 Next ie1
             Next ie0
@@ -262,6 +264,8 @@ Partial Public Class Form1
                         If ie0 >= 33 And ie0 <= 33 Then
                             g.DrawImage(PicSt2_Sfs2_0_Val00.Image, New Rectangle(New Point(ch_Teki1_1_V3_Val3_0_0_x(ie0, ie1) - 29, ch_Teki1_1_V3_Val3_0_0_y(ie0, ie1) - 12), New Size(58, 24)), New Rectangle(New Point(0, 0), New Size(58, 24)), GraphicsUnit.Pixel)
                         End If
+                        g.Dispose()
+                        matrix.Dispose()
                     End If
 
                 Next ie1
