@@ -29,6 +29,8 @@ Partial Public Class Form1
                             g.DrawImage(PicSt2_Robo0_2_Val01.Image, New Rectangle(New Point(CInt(ch_Teki1_1_MJ_V3_Val0_0_0_x(Kazu0, Kazu1) - 27), CInt(ch_Teki1_1_MJ_V3_Val0_0_0_y(Kazu0, Kazu1) - 12)), New Size(54, 24)), New Rectangle(New Point(0, 0), New Size(54, 24)), GraphicsUnit.Pixel)
 
                         End If
+                        g.Dispose()
+                        rot.Dispose()
 
                     End If
                 Next
@@ -43,6 +45,8 @@ Partial Public Class Form1
                         g.Transform = rot
 
                         g.DrawImage(PicSt2_Sfs2_2_Op0_0_Val01.Image, New Rectangle(New Point(CInt(ch_Teki1_1_MJ_V3_Val0_0_0_x(Kazu0, Kazu1) - 25), CInt(ch_Teki1_1_MJ_V3_Val0_0_0_y(Kazu0, Kazu1) - 12)), New Size(50, 24)), New Rectangle(New Point(0, 0), New Size(50, 24)), GraphicsUnit.Pixel)
+                        g.Dispose()
+                        rot.Dispose()
 
                     End If
                 Next
@@ -339,6 +343,8 @@ Partial Public Class Form1
                         g.Transform = rot
 
                         g.DrawImage(PicSt2_Robo0_0_Val00.Image, New Rectangle(New Point(CInt(ch_Teki1_1_V5_Val0_0_0_x(Kazu0, Kazu1) - 26), CInt(ch_Teki1_1_V5_Val0_0_0_y(Kazu0, Kazu1) - 32)), New Size(52, ch_Teki1_1_Bakuhatuen1_1_0_MAX)), New Rectangle(New Point(0, 0), New Size(52, ch_Teki1_1_Bakuhatuen1_1_0_MAX)), GraphicsUnit.Pixel)
+                        g.Dispose()
+                        rot.Dispose()
 
                     End If
                 Next
@@ -354,6 +360,8 @@ Partial Public Class Form1
                         g.Transform = rot
 
                         g.DrawImage(PicSt2_Sfs2_2_Op0_0_Val00.Image, New Rectangle(New Point(CInt(ch_Teki1_1_V5_Val0_0_0_x(Kazu0, Kazu1) - 28), CInt(ch_Teki1_1_V5_Val0_0_0_y(Kazu0, Kazu1) - 12)), New Size(ch_Teki1_1_MAX, 24)), New Rectangle(New Point(0, 0), New Size(ch_Teki1_1_MAX, 24)), GraphicsUnit.Pixel)
+                        g.Dispose()
+                        rot.Dispose()
 
                     End If
                 Next
@@ -369,6 +377,8 @@ Partial Public Class Form1
                         g.Transform = rot
 
                         g.DrawImage(PicSt2_Robo0_0_Val02.Image, New Rectangle(New Point(CInt(ch_Teki1_1_V5_Val0_0_0_x(Kazu0, Kazu1) - 27), CInt(ch_Teki1_1_V5_Val0_0_0_y(Kazu0, Kazu1) - 12)), New Size(54, 24)), New Rectangle(New Point(0, 0), New Size(54, 24)), GraphicsUnit.Pixel)
+                        g.Dispose()
+                        rot.Dispose()
 
                     End If
                 Next
