@@ -117,6 +117,8 @@ Partial Public Class Form1
                         g.Transform = matrix
 
                         g.DrawImage(PicSt2_Sfs4_7_Val00.Image, New Rectangle(New Point(CInt(ch_Teki1_1_V5_Val1_0_0_x(i0, i1) - 28), CInt(ch_Teki1_1_V5_Val1_0_0_y(i0, i1) - 11)), New Size(ch_Teki1_1_MAX, 22)), New Rectangle(New Point(0, 0), New Size(ch_Teki1_1_MAX, 22)), GraphicsUnit.Pixel)
+                        g.Dispose()
+                        matrix.Dispose()
 
                     End If
                 Next i1
@@ -133,6 +135,8 @@ Partial Public Class Form1
                         ' The 74×50 image is placed with its centre on (x, y), so it turns about
                         ' its middle.
                         g.DrawImage(PicSt2_Fbs2_7_Val00.Image, New Rectangle(New Point(CInt(ch_Teki1_1_V5_Val1_0_0_x(i0, i1) - 37), CInt(ch_Teki1_1_V5_Val1_0_0_y(i0, i1) - 25)), New Size(74, 50)), New Rectangle(New Point(0, 0), New Size(74, 50)), GraphicsUnit.Pixel)
+                        g.Dispose()
+                        matrix.Dispose()
                     End If
                 Next i1
             Next i0
@@ -338,6 +342,8 @@ Partial Public Class Form1
                         g.Transform = matrix
 
                         g.DrawImage(PicSt2_Robo0_0_Val00.Image, New Rectangle(New Point(CInt(ch_Teki1_1_MJ_V5_Val0_0_0_x(i0, i1) - 26), CInt(ch_Teki1_1_MJ_V5_Val0_0_0_y(i0, i1) - 32)), New Size(52, ch_Teki1_1_Bakuhatuen1_1_0_MAX)), New Rectangle(New Point(0, 0), New Size(52, ch_Teki1_1_Bakuhatuen1_1_0_MAX)), GraphicsUnit.Pixel)
+                        g.Dispose()
+                        matrix.Dispose()
 
                     End If
                 Next i1
@@ -353,6 +359,8 @@ Partial Public Class Form1
                         g.Transform = matrix
                         ' The 48×22 image is centred on (x, y), which is the rotation point.
                         g.DrawImage(PicSt2_Robo0_0_Val03.Image, New Rectangle(New Point(CInt(ch_Teki1_1_MJ_V5_Val0_0_0_x(i0, i1) - 24), CInt(ch_Teki1_1_MJ_V5_Val0_0_0_y(i0, i1) - 11)), New Size(48, 22)), New Rectangle(New Point(0, 0), New Size(48, 22)), GraphicsUnit.Pixel)
+                        g.Dispose()
+                        matrix.Dispose()
                     End If
                 Next i1
             Next i0
