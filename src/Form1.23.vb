@@ -137,6 +137,8 @@ Partial Public Class Form1
                         Dim canvasGraphics As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(CanvasWork)
                         canvasGraphics.Transform = rotMatrix
                         canvasGraphics.DrawImage(Me.PicSt2_Sfs4_7_Val00.Image, New Rectangle(New Point(ch_Teki1_1_MJ_V5_Val1_0_0_x(tekiNo, tamaNo) - 28, ch_Teki1_1_MJ_V5_Val1_0_0_y(tekiNo, tamaNo) - 11), New Size(ch_Teki1_1_MAX, 22)), New Rectangle(New Point(0, 0), New Size(ch_Teki1_1_MAX, 22)), GraphicsUnit.Pixel)
+                        canvasGraphics.Dispose()
+                        rotMatrix.Dispose()
                     End If
                 Next tamaNo
             Next tekiNo
@@ -151,6 +153,8 @@ Partial Public Class Form1
                         ' Offsets of half the 74 by 50 size centre the sprite on the bullet's
                         ' point.
                         canvasGraphics.DrawImage(Me.PicSt2_Fbs2_7_Val00.Image, New Rectangle(New Point(ch_Teki1_1_MJ_V5_Val1_0_0_x(tekiNo, tamaNo) - 37, ch_Teki1_1_MJ_V5_Val1_0_0_y(tekiNo, tamaNo) - 25), New Size(74, 50)), New Rectangle(New Point(0, 0), New Size(74, 50)), GraphicsUnit.Pixel)
+                        canvasGraphics.Dispose()
+                        rotMatrix.Dispose()
                     End If
                 Next tamaNo
             Next tekiNo
@@ -413,6 +417,8 @@ Partial Public Class Form1
                         Dim canvasGraphics As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(CanvasWork)
                         canvasGraphics.Transform = rotMatrix
                         canvasGraphics.DrawImage(Me.PicSt2_Sfs0_7_Val00.Image, New Rectangle(New Point(ch_Teki1_1_V7_Val0_0_0_x(tekiNo, tamaNo) - 29, ch_Teki1_1_V7_Val0_0_0_y(tekiNo, tamaNo) - 12), New Size(58, 24)), New Rectangle(New Point(0, 0), New Size(58, 24)), GraphicsUnit.Pixel)
+                        canvasGraphics.Dispose()
+                        rotMatrix.Dispose()
                     End If
                 Next tamaNo
             Next tekiNo
@@ -425,6 +431,8 @@ Partial Public Class Form1
                         Dim canvasGraphics As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(CanvasWork)
                         canvasGraphics.Transform = rotMatrix
                         canvasGraphics.DrawImage(Me.PicSt2_Robo0_2_Val00.Image, New Rectangle(New Point(ch_Teki1_1_V7_Val0_0_0_x(tekiNo, tamaNo) - 27, ch_Teki1_1_V7_Val0_0_0_y(tekiNo, tamaNo) - 13), New Size(54, 26)), New Rectangle(New Point(0, 0), New Size(54, 26)), GraphicsUnit.Pixel)
+                        canvasGraphics.Dispose()
+                        rotMatrix.Dispose()
                     End If
                 Next tamaNo
             Next tekiNo
@@ -437,6 +445,8 @@ Partial Public Class Form1
                         Dim canvasGraphics As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(CanvasWork)
                         canvasGraphics.Transform = rotMatrix
                         canvasGraphics.DrawImage(Me.PicSt2_Fbs2_12_Val00.Image, New Rectangle(New Point(ch_Teki1_1_V7_Val0_0_0_x(tekiNo, tamaNo) - 39, ch_Teki1_1_V7_Val0_0_0_y(tekiNo, tamaNo) - 23), New Size(78, 46)), New Rectangle(New Point(0, 0), New Size(78, 46)), GraphicsUnit.Pixel)
+                        canvasGraphics.Dispose()
+                        rotMatrix.Dispose()
                     End If
                 Next tamaNo
             Next tekiNo
