@@ -227,6 +227,8 @@ Partial Public Class Form1
                         'Canvasに画像を描く
                         '中心から、ずれる
                         g1.DrawImage(PicSt2_Robo0_2_Val00.Image, New Rectangle(New Point(CInt(ch_Teki1_1_V7_Val1_0_0_x(i0, i1) - 27), CInt(ch_Teki1_1_V7_Val1_0_0_y(i0, i1) - 13)), New Size(18 * 3, 13 * 2)), New Rectangle(New Point(0, 0), New Size(18 * 3, 13 * 2)), GraphicsUnit.Pixel)
+                        g1.Dispose()
+                        m.Dispose()
 
 
                     End If
@@ -429,6 +431,8 @@ Partial Public Class Form1
                         'Canvasに画像を描く
                         '中心から、ずれる
                         g1.DrawImage(PicSt2_Fbs2_12_Val00.Image, New Rectangle(New Point(CInt(ch_Teki1_1_MJ_V7_Val0_0_0_x(i0, i1) - 39), CInt(ch_Teki1_1_MJ_V7_Val0_0_0_y(i0, i1) - 23)), New Size(39 * 2, 23 * 2)), New Rectangle(New Point(0, 0), New Size(39 * 2, 23 * 2)), GraphicsUnit.Pixel)
+                        g1.Dispose()
+                        m.Dispose()
 
 
                     End If
