@@ -226,6 +226,8 @@ Partial Public Class Form1
 						' The destination rectangle is centred on (x, y) by subtracting half its
 						' size (60x22 -> 30, 11). This matches the rotation centre.
 						wg.DrawImage(PicSt2_Sfs1_10_Val00.Image, New Rectangle(New Point(ch_Teki1_1_V9_Val0_0_0_x(ie0, ie1) - 30, ch_Teki1_1_V9_Val0_0_0_y(ie0, ie1) - 11), New Size(60, 22)), New Rectangle(New Point(0, 0), New Size(60, 22)), GraphicsUnit.Pixel)
+						wg.Dispose()
+						wTranspose.Dispose()
 					End If
 				Next
 			Next
@@ -243,6 +245,8 @@ Partial Public Class Form1
 						If ie0 >= 29 And ie0 <= 32 Then 'SFS4
 							wg.DrawImage(PicSt2_Sfs4_5_Val00.Image, New Rectangle(New Point(ch_Teki1_1_V9_Val0_0_0_x(ie0, ie1) - 26, ch_Teki1_1_V9_Val0_0_0_y(ie0, ie1) - 11), New Size(52, 22)), New Rectangle(New Point(0, 0), New Size(52, 22)), GraphicsUnit.Pixel)
 						End If
+						wg.Dispose()
+						wTranspose.Dispose()
 					End If
 				Next
 			Next
@@ -259,6 +263,8 @@ Partial Public Class Form1
 						If ie0 = 33 Then 'SFS2
 							wg.DrawImage(PicSt2_Sfs2_8_Val00.Image, New Rectangle(New Point(ch_Teki1_1_V9_Val0_0_0_x(ie0, ie1) - 31, ch_Teki1_1_V9_Val0_0_0_y(ie0, ie1) - 13), New Size(62, 26)), New Rectangle(New Point(0, 0), New Size(62, 26)), GraphicsUnit.Pixel)
 						End If
+						wg.Dispose()
+						wTranspose.Dispose()
 					End If
 				Next
 			Next
@@ -273,6 +279,8 @@ Partial Public Class Form1
 						wg.Transform = wTranspose
 						
 						wg.DrawImage(PicSt2_Fbs2_0_Val00.Image, New Rectangle(New Point(ch_Teki1_1_V9_Val0_0_0_x(ie0, ie1) - 24, ch_Teki1_1_V9_Val0_0_0_y(ie0, ie1) - 22), New Size(48, 44)), New Rectangle(New Point(0, 0), New Size(48, 44)), GraphicsUnit.Pixel)
+						wg.Dispose()
+						wTranspose.Dispose()
 						
 					End If
 				Next
