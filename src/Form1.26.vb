@@ -84,6 +84,8 @@ Partial Public Class Form1
 						If i = 33 Then
 							gg.DrawImage(PicSt2_Sfs2_8_Val00.Image, New Rectangle((New Point(CInt(ch_Teki1_1_V9_Val1_0_0_x(i, j) - 31), CInt(ch_Teki1_1_V9_Val1_0_0_y(i, j) - 13))), New System.Drawing.Size(62, 26)), New Rectangle((New Point(0, 0)), New System.Drawing.Size(62, 26)), GraphicsUnit.Pixel)
 						End If
+						gg.Dispose()
+						MTX.Dispose()
 					End If
 				Next 
 			Next 
@@ -260,6 +262,8 @@ Partial Public Class Form1
 						gg = Graphics.FromImage(CanvasWork)
 						gg.Transform = MTX
 						gg.DrawImage(PicSt2_Fbs2_0_Val00.Image, New Rectangle((New Point(CInt(ch_Teki1_1_MJ_V9_Val0_0_0_x(i, j) - 24), CInt(ch_Teki1_1_MJ_V9_Val0_0_0_y(i, j) - 22))), New System.Drawing.Size(48, 44)), New Rectangle((New Point(0, 0)), New System.Drawing.Size(48, 44)), GraphicsUnit.Pixel)
+						gg.Dispose()
+						MTX.Dispose()
 					End If
 				Next 
 			Next 
