@@ -181,6 +181,8 @@ Partial Public Class Form1
                         ' The destination is offset by half the sprite size (36x20 gives -18,
                         ' -10), so the image is centred on the rotation point.
                         g.DrawImage(PicZak1y_Val02.Image, New Rectangle(New Point(ch_Teki1_1_D_V1_Val0_0_0_x(Kazu0, Kazu1) - 18, ch_Teki1_1_D_V1_Val0_0_0_y(Kazu0, Kazu1) - 10), New Size(36, 20)), New Rectangle(New Point(0, 0), New Size(36, 20)), GraphicsUnit.Pixel)
+                        g.Dispose()
+                        mg.Dispose()
                     End If
                 Next
             Next
@@ -193,6 +195,8 @@ Partial Public Class Form1
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.Transform = mg
                         g.DrawImage(PicZak2y_Val02.Image, New Rectangle(New Point(ch_Teki1_1_D_V1_Val0_0_0_x(Kazu0, Kazu1) - 22, ch_Teki1_1_D_V1_Val0_0_0_y(Kazu0, Kazu1) - 12), New Size(44, 24)), New Rectangle(New Point(0, 0), New Size(44, 24)), GraphicsUnit.Pixel)
+                        g.Dispose()
+                        mg.Dispose()
                     End If
                 Next
             Next
@@ -212,6 +216,8 @@ Partial Public Class Form1
                         If (Kazu0 = 19) Or (Kazu0 = 20) Then
                             g.DrawImage(PicSt2_Sfs0_0_Op0_0_Val01.Image, New Rectangle(New Point(ch_Teki1_1_D_V1_Val0_0_0_x(Kazu0, Kazu1) - 25, ch_Teki1_1_D_V1_Val0_0_0_y(Kazu0, Kazu1) - 11), New Size(50, 22)), New Rectangle(New Point(0, 0), New Size(50, 22)), GraphicsUnit.Pixel)
                         End If
+                        g.Dispose()
+                        mg.Dispose()
                     End If
                 Next
             Next
@@ -224,6 +230,8 @@ Partial Public Class Form1
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.Transform = mg
                         g.DrawImage(PicSt2_Sfs1_0_Op0_0_Val00.Image, New Rectangle(New Point(ch_Teki1_1_D_V1_Val0_0_0_x(Kazu0, Kazu1) - 23, ch_Teki1_1_D_V1_Val0_0_0_y(Kazu0, Kazu1) - 10), New Size(46, 20)), New Rectangle(New Point(0, 0), New Size(46, 20)), GraphicsUnit.Pixel)
+                        g.Dispose()
+                        mg.Dispose()
                     End If
                 Next
             Next
@@ -447,6 +455,8 @@ Partial Public Class Form1
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.Transform = mg
                         g.DrawImage(PicZak1y_Val03.Image, New Rectangle(New Point(ch_Teki1_1_U_V1_Val0_0_0_x(Kazu0, Kazu1) - 16, ch_Teki1_1_U_V1_Val0_0_0_y(Kazu0, Kazu1) - 9), New Size(32, 18)), New Rectangle(New Point(0, 0), New Size(32, 18)), GraphicsUnit.Pixel)
+                        g.Dispose()
+                        mg.Dispose()
                     End If
                 Next
             Next
@@ -459,6 +469,8 @@ Partial Public Class Form1
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.Transform = mg
                         g.DrawImage(PicZak2y_Val03.Image, New Rectangle(New Point(ch_Teki1_1_U_V1_Val0_0_0_x(Kazu0, Kazu1) - 21, ch_Teki1_1_U_V1_Val0_0_0_y(Kazu0, Kazu1) - 10), New Size(42, 20)), New Rectangle(New Point(0, 0), New Size(42, 20)), GraphicsUnit.Pixel)
+                        g.Dispose()
+                        mg.Dispose()
                     End If
                 Next
             Next
