@@ -86,9 +86,8 @@ Partial Public Class Form1
     ''' </summary>
     Public Sub SetTeki1_1_V18_108_En_Val0_0_0(ByVal Kazu0 As Integer)
 
-        ' Because m_Back_No must equal 1, this fires only in stage 1, even though Put and Draw
-        ' accept 1 to 7.
-        If (m_Back_No = 1 And
+        ' This fires in stages 1 to 7, the range that Put and Draw accept.
+        If (m_Back_No >= 1 And
             m_Back_No <= 7 And
             ((Kazu0 >= 0 And Kazu0 <= 17) Or
              Kazu0 = ch_Teki1_1_MAX) _
@@ -250,6 +249,8 @@ Partial Public Class Form1
                                                                             New Size(38, 20)),
                                                               GraphicsUnit.Pixel)
                         End If
+                        g.Dispose()
+                        myMatrix.Dispose()
 
                     End If
                 Next
@@ -271,6 +272,8 @@ Partial Public Class Form1
                                                                   New Rectangle(New Point(0, 0),
                                                                                 New Size(40, 18)),
                                                                   GraphicsUnit.Pixel)
+                        g.Dispose()
+                        myMatrix.Dispose()
 
                     End If
                 Next
@@ -378,11 +381,11 @@ Partial Public Class Form1
     End Sub
     ''' <summary>
     ''' Uses the same 200-call timing as the Val0_0_0 version, but only for enemy index
-    ''' ch_Teki1_1_MAX and only when m_Back_No is 1.
+    ''' ch_Teki1_1_MAX and only when m_Back_No is 1 to 7.
     ''' </summary>
     Public Sub SetTeki1_1_V18_108_En_Val1_0_0(ByVal Kazu0 As Integer)
 
-        If (m_Back_No = 1 And
+        If (m_Back_No >= 1 And
             m_Back_No <= 7 And
             Kazu0 = ch_Teki1_1_MAX
            ) Then
@@ -505,6 +508,8 @@ Partial Public Class Form1
                                                                    New Rectangle(New Point(0, 0),
                                                                                  New Size(40, 20)),
                                                                    GraphicsUnit.Pixel)
+                        g.Dispose()
+                        myMatrix.Dispose()
 
                     End If
                 Next
