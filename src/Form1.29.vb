@@ -9,7 +9,7 @@ Partial Public Class Form1
     '-----------------------------------------------------------------------------------------------------------------------
     Public Sub SetTeki1_1_V18_108_En_Val2_0_0(ByVal Kazu0 As Integer)
 
-        If m_Back_No = 1 And m_Back_No <= 7 Then
+        If m_Back_No >= 1 And m_Back_No <= 7 Then
             ' Only the enemy at index ch_Teki1_1_MAX advances this counter and launches rings. The
             ' counter of any other index never changes here.
             If Kazu0 = ch_Teki1_1_MAX Then
@@ -115,7 +115,7 @@ Partial Public Class Form1
 
                     If ch_Teki1_1_V18_108_En_Val2_0_0_active(I, J) = 1 Then
                         Dim myMatrix As New Drawing2D.Matrix()
-                        myMatrix.RotateAt(CInt((135 + ch_Teki1_1_V18_108_En_Val2_0_0_dr(I, J)) * 180 / Math.PI), New Point(CInt(ch_Teki1_1_V18_108_En_Val2_0_0_x(I, J)), CInt(ch_Teki1_1_V18_108_En_Val2_0_0_y(I, J))))
+                        myMatrix.RotateAt(CInt(135 + ch_Teki1_1_V18_108_En_Val2_0_0_dr(I, J) * 180 / Math.PI), New Point(CInt(ch_Teki1_1_V18_108_En_Val2_0_0_x(I, J)), CInt(ch_Teki1_1_V18_108_En_Val2_0_0_y(I, J))))
 
                         DrawWork = Graphics.FromImage(CanvasWork)
 
@@ -123,6 +123,8 @@ Partial Public Class Form1
                         DrawWork.DrawImage(PicSt2_Fbs2_0_Val01.Image,
                     New Rectangle(New Point(CInt(ch_Teki1_1_V18_108_En_Val2_0_0_x(I, J) - 20), CInt(ch_Teki1_1_V18_108_En_Val2_0_0_y(I, J) - 9)), New Size(40, 18)),
                                           New Rectangle(New Point(0, 0), New Size(40, 18)), GraphicsUnit.Pixel)
+                        DrawWork.Dispose()
+                        myMatrix.Dispose()
                         'キャンバスに描く
                     End If
                 Next
@@ -231,7 +233,7 @@ Partial Public Class Form1
 
     Public Sub SetTeki1_1_MJ_V18_108_En_Val2_0_0(ByVal Kazu0 As Integer)
 
-        If m_Back_No = 1 And m_Back_No <= 7 Then
+        If m_Back_No >= 1 And m_Back_No <= 7 Then
             If Kazu0 = ch_Teki1_1_MAX Then
                 ch_Teki1_1_MJ_V18_108_En_Val2_0_0_cnt(Kazu0) += 1
                 ' The counter rises by one per call. Rings of 18 mines launch at counts 10, 15,
@@ -344,7 +346,7 @@ Partial Public Class Form1
                         Dim myMatrix As New Drawing2D.Matrix()
                         ' Rotation is about the mine's own centre. dr is turned from radians into
                         ' degrees, and CInt rounds that to whole degrees.
-                        myMatrix.RotateAt(CInt((135 + ch_Teki1_1_MJ_V18_108_En_Val2_0_0_dr(I, J)) * 180 / Math.PI), New Point(CInt(ch_Teki1_1_MJ_V18_108_En_Val2_0_0_x(I, J)), CInt(ch_Teki1_1_MJ_V18_108_En_Val2_0_0_y(I, J))))
+                        myMatrix.RotateAt(CInt(135 + ch_Teki1_1_MJ_V18_108_En_Val2_0_0_dr(I, J) * 180 / Math.PI), New Point(CInt(ch_Teki1_1_MJ_V18_108_En_Val2_0_0_x(I, J)), CInt(ch_Teki1_1_MJ_V18_108_En_Val2_0_0_y(I, J))))
 
                         DrawWork = Graphics.FromImage(CanvasWork)
 
@@ -357,6 +359,8 @@ Partial Public Class Form1
                         DrawWork.DrawImage(PicSt2_Fbs2_0_Val01.Image,
                     New Rectangle(New Point(CInt(ch_Teki1_1_MJ_V18_108_En_Val2_0_0_x(I, J) - 20), CInt(ch_Teki1_1_MJ_V18_108_En_Val2_0_0_y(I, J) - 9)), New Size(40, 18)),
                                           New Rectangle(New Point(0, 0), New Size(40, 18)), GraphicsUnit.Pixel)
+                        DrawWork.Dispose()
+                        myMatrix.Dispose()
                         'キャンバスに描く
                     End If
                 Next
@@ -456,7 +460,7 @@ Partial Public Class Form1
 
     Public Sub SetTeki1_1_V18_108_En_Val3_0_0(ByVal Kazu0 As Integer)
 
-        If m_Back_No = 1 And m_Back_No <= 7 Then
+        If m_Back_No >= 1 And m_Back_No <= 7 Then
             If Kazu0 = ch_Teki1_1_MAX Then
                 ' Same launch timeline as the MJ mines: rings at counts 10, 15, 30, 35, 50 and 55,
                 ' repeating every 200 calls.

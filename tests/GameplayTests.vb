@@ -217,6 +217,8 @@ Public Class GameplayTests
             SetValue(f, "m_Back_No", 6)
             Press(f, Keys.L)
             Assert.Equal(7, GetValue(f, "m_Back_No"))
+            CallSub(f, "SetTeki1_1_V18_108_En_Val2_0_0", 56)
+            Assert.Equal(1, DirectCast(GetValue(f, "ch_Teki1_1_V18_108_En_Val2_0_0_cnt"), Integer())(56))
             Press(f, Keys.L)
             Assert.Equal(1, GetValue(f, "m_Back_No"))
 
