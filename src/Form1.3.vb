@@ -187,7 +187,7 @@ Partial Public Class Form1
         PicSt2_Sfs2_0_Op0_0.Image = Image.FromFile("images/St2_Sfs2_0_Op0_0.png")
         PicSt2_Sfs2_1_Op0_0.Image = Image.FromFile("images/St2_Sfs2_1_Op0_0.png")
         PicSt2_Sfs2_2_Op0_0.Image = Image.FromFile("images/St2_Sfs2_2_Op0_0.png")
-        PicSt2_Sfs2_0_Op0_0_Bkf00.Image = Image.FromFile("images/St2_Sfs1_0_Op0_0_Bkf00.png")
+        PicSt2_Sfs2_0_Op0_0_Bkf00.Image = Image.FromFile("images/St2_Sfs2_0_Op0_0_Bkf00.png")
         PicSt2_Sfs2_2_Op0_0_Val00.Image = Image.FromFile("images/St2_Sfs2_2_Op0_0_Val00.png")
         PicSt2_Sfs2_2_Op0_0_Val01.Image = Image.FromFile("images/St2_Sfs2_2_Op0_0_Val01.png")
         PicSt2_Sfs2_0_Op1_0.Image = Image.FromFile("images/St2_Sfs2_0_Op1_0.png")
