@@ -37,7 +37,7 @@ Partial Public Class Form1
                         myMatrix = New System.Drawing.Drawing2D.Matrix()
                         'キャラクターの座標を中心に25度回転する。
                         '(135度の方向を0度として計算)
-                        myMatrix.RotateAt(CInt((135 + ch_Teki1_1_V18_108_En_Val3_0_0_dr(ky, kx)) * 180 / Math.PI), New PointF(CInt(ch_Teki1_1_V18_108_En_Val3_0_0_x(ky, kx)), CInt(ch_Teki1_1_V18_108_En_Val3_0_0_y(ky, kx))))
+                        myMatrix.RotateAt(CInt(135 + ch_Teki1_1_V18_108_En_Val3_0_0_dr(ky, kx) * 180 / Math.PI), New PointF(CInt(ch_Teki1_1_V18_108_En_Val3_0_0_x(ky, kx)), CInt(ch_Teki1_1_V18_108_En_Val3_0_0_y(ky, kx))))
                         '回転用座標を割り当てる
                         g = Graphics.FromImage(CanvasWork)
                         ' The transform must be set before DrawImage so the sprite is turned about
@@ -49,6 +49,8 @@ Partial Public Class Form1
                         '中心座標から中心点を割り出す。
                         'V18_108_En_Val3_0_0.png　46×26  　c(23, 13)
                         Call g.DrawImage(PicSt2_Fbs2_12_Val01.Image, New Rectangle(New Point(CInt(ch_Teki1_1_V18_108_En_Val3_0_0_x(ky, kx) - 23), CInt(ch_Teki1_1_V18_108_En_Val3_0_0_y(ky, kx) - 13)), New Size(46, 26)), New Rectangle(New Point(0, 0), New Size(46, 26)), GraphicsUnit.Pixel)
+                        g.Dispose()
+                        myMatrix.Dispose()
                     End If
                 Next kx
             Next ky
@@ -179,7 +181,7 @@ Partial Public Class Form1
 	Public Sub SetTeki1_1_MJ_V18_108_En_Val3_0_0(ByVal Kazu0 As Integer)
         Dim Kazu1 As Integer
 		
-        If m_Back_No = 1 And m_Back_No <= 7 Then
+        If m_Back_No >= 1 And m_Back_No <= 7 Then
             '========================================================================================
             'ここから自動発射設定============================================================================
             'キャラクター：ボス＝ステージ２にて使用する！
@@ -318,7 +320,7 @@ Partial Public Class Form1
                         myMatrix = New System.Drawing.Drawing2D.Matrix()
                         'キャラクターの座標を中心に25度回転する。
                         '(135度の方向を0度として計算)
-                        myMatrix.RotateAt(CInt((135 + ch_Teki1_1_MJ_V18_108_En_Val3_0_0_dr(ky, kx)) * 180 / Math.PI), New PointF(CInt(ch_Teki1_1_MJ_V18_108_En_Val3_0_0_x(ky, kx)), CInt(ch_Teki1_1_MJ_V18_108_En_Val3_0_0_y(ky, kx))))
+                        myMatrix.RotateAt(CInt(135 + ch_Teki1_1_MJ_V18_108_En_Val3_0_0_dr(ky, kx) * 180 / Math.PI), New PointF(CInt(ch_Teki1_1_MJ_V18_108_En_Val3_0_0_x(ky, kx)), CInt(ch_Teki1_1_MJ_V18_108_En_Val3_0_0_y(ky, kx))))
                         '回転用座標を割り当てる
                         g = Graphics.FromImage(CanvasWork)
                         ' The 23 and 13 offsets are half of the 46x26 sprite, which keeps the
@@ -328,6 +330,8 @@ Partial Public Class Form1
                         '中心座標から中心点を割り出す。
                         'V18_108_En_Val3_0_0.png　46×26  　c(23, 13)
                         Call g.DrawImage(PicSt2_Fbs2_12_Val01.Image, New Rectangle(New Point(CInt(ch_Teki1_1_MJ_V18_108_En_Val3_0_0_x(ky, kx) - 23), CInt(ch_Teki1_1_MJ_V18_108_En_Val3_0_0_y(ky, kx) - 13)), New Size(46, 26)), New Rectangle(New Point(0, 0), New Size(46, 26)), GraphicsUnit.Pixel)
+                        g.Dispose()
+                        myMatrix.Dispose()
                     End If
                 Next kx
             Next ky
@@ -451,7 +455,7 @@ Partial Public Class Form1
 	Public Sub SetTeki1_1_V18_108_En_Val4_0_0(ByVal Kazu0 As Integer)
         Dim Kazu1 As Integer
 		
-        If m_Back_No = 1 And m_Back_No <= 7 Then
+        If m_Back_No >= 1 And m_Back_No <= 7 Then
             '========================================================================================
             'ここから自動発射設定============================================================================
             'キャラクター：ボス＝ステージ２にて使用する！
@@ -583,7 +587,7 @@ Partial Public Class Form1
                         myMatrix = New System.Drawing.Drawing2D.Matrix()
                         'キャラクターの座標を中心に25度回転する。
                         '(135度の方向を0度として計算)
-                        myMatrix.RotateAt(CInt((135 + ch_Teki1_1_V18_108_En_Val4_0_0_dr(ky, kx)) * 180 / Math.PI), New PointF(CInt(ch_Teki1_1_V18_108_En_Val4_0_0_x(ky, kx)), CInt(ch_Teki1_1_V18_108_En_Val4_0_0_y(ky, kx))))
+                        myMatrix.RotateAt(CInt(135 + ch_Teki1_1_V18_108_En_Val4_0_0_dr(ky, kx) * 180 / Math.PI), New PointF(CInt(ch_Teki1_1_V18_108_En_Val4_0_0_x(ky, kx)), CInt(ch_Teki1_1_V18_108_En_Val4_0_0_y(ky, kx))))
                         '回転用座標を割り当てる
                         g = Graphics.FromImage(CanvasWork)
                         ' The transform must be in place before DrawImage so the sprite turns
@@ -593,6 +597,8 @@ Partial Public Class Form1
                         '中心座標から中心点を割り出す。
                         'V18_108_En_Val3_0_0.png　44×22  　c(22, 11)
                         Call g.DrawImage(PicSt2_Fbs2_7_Val01.Image, New Rectangle(New Point(CInt(ch_Teki1_1_V18_108_En_Val4_0_0_x(ky, kx) - 22), CInt(ch_Teki1_1_V18_108_En_Val4_0_0_y(ky, kx) - 11)), New Size(44, 22)), New Rectangle(New Point(0, 0), New Size(44, 22)), GraphicsUnit.Pixel)
+                        g.Dispose()
+                        myMatrix.Dispose()
                     End If
                 Next kx
             Next ky
