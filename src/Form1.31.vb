@@ -61,7 +61,7 @@ Partial Public Class Form1
     ''' a burst skips any slot whose earlier bullet is still on screen.
     ''' </summary>
     Public Sub SetTeki1_1_MJ_V18_108_En_Val4_0_0(ByVal Kazu0 As Integer)
-        If m_Back_No = 1 And m_Back_No <= 7 Then
+        If m_Back_No >= 1 And m_Back_No <= 7 Then
             If Kazu0 = ch_Teki1_1_MAX Then
                 ch_Teki1_1_MJ_V18_108_En_Val4_0_0_cnt(Kazu0) = ch_Teki1_1_MJ_V18_108_En_Val4_0_0_cnt(Kazu0) + 1
                 If ch_Teki1_1_MJ_V18_108_En_Val4_0_0_cnt(Kazu0) = 10 Then
@@ -170,7 +170,7 @@ Partial Public Class Form1
                         Dim myMatrix As System.Drawing.Drawing2D.Matrix = New System.Drawing.Drawing2D.Matrix()
                         ' The rotation pivots on the bullet's own position, so the sprite turns in
                         ' place. CInt rounds the angle to whole degrees.
-                        myMatrix.RotateAt(CInt((135.0# + ch_Teki1_1_MJ_V18_108_En_Val4_0_0_dr(Kazu0, Kazu1)) * 180.0# / Math.PI), New Point(CInt(ch_Teki1_1_MJ_V18_108_En_Val4_0_0_x(Kazu0, Kazu1)), CInt(ch_Teki1_1_MJ_V18_108_En_Val4_0_0_y(Kazu0, Kazu1))))
+                        myMatrix.RotateAt(CInt(135.0# + ch_Teki1_1_MJ_V18_108_En_Val4_0_0_dr(Kazu0, Kazu1) * 180.0# / Math.PI), New Point(CInt(ch_Teki1_1_MJ_V18_108_En_Val4_0_0_x(Kazu0, Kazu1)), CInt(ch_Teki1_1_MJ_V18_108_En_Val4_0_0_y(Kazu0, Kazu1))))
                         ' A new Graphics is made per bullet, so each bullet's transform applies
                         ' only to its own draw.
                         g = System.Drawing.Graphics.FromImage(CanvasWork)
@@ -179,6 +179,8 @@ Partial Public Class Form1
                         ' the image are copied unscaled. 88/4 = 22 and 44/4 = 11 are half that
                         ' width and height, which centres the sprite on (x, y).
                         g.DrawImage(PicSt2_Fbs2_7_Val01.Image, New System.Drawing.Rectangle(New System.Drawing.Point(CInt(ch_Teki1_1_MJ_V18_108_En_Val4_0_0_x(Kazu0, Kazu1) - (88.0# / 4.0#)), CInt(ch_Teki1_1_MJ_V18_108_En_Val4_0_0_y(Kazu0, Kazu1) - (44.0# / 4.0#))), New System.Drawing.Size(CInt(88.0# / 2.0#), CInt(44.0# / 2.0#))), New System.Drawing.Rectangle(New Point(0, 0), New System.Drawing.Size(CInt(88.0# / 2.0#), CInt(44.0# / 2.0#))), GraphicsUnit.Pixel)
+                        g.Dispose()
+                        myMatrix.Dispose()
                     End If
                 Next Kazu1
             Next Kazu0
