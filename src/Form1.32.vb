@@ -32,6 +32,8 @@ Partial Public Class Form1
                         g.DrawImage(PicZak1y_Val04.Image, _
                         New Rectangle(New Point(CType(ch_Teki1_1_Bw_U_V1_Val0_0_0_x(Kazu0, Kazu1) - 18, Integer), CType(ch_Teki1_1_Bw_U_V1_Val0_0_0_y(Kazu0, Kazu1) - 10, Integer)), _
                         New Size(36, 20)), New Rectangle(New Point(0, 0), New Size(36, 20)), GraphicsUnit.Pixel)
+                        g.Dispose()
+                        mtx.Dispose()
                     End If
                 Next
             Next
@@ -53,6 +55,8 @@ Partial Public Class Form1
                         g.DrawImage(PicZak2y_Val04.Image, _
                         New Rectangle(New Point(CType(ch_Teki1_1_Bw_U_V1_Val0_0_0_x(Kazu0, Kazu1) - 21, Integer), CType(ch_Teki1_1_Bw_U_V1_Val0_0_0_y(Kazu0, Kazu1) - 11, Integer)), _
                         New Size(42, 22)), New Rectangle(New Point(0, 0), New Size(42, 22)), GraphicsUnit.Pixel)
+                        g.Dispose()
+                        mtx.Dispose()
                     End If
                 Next
             Next
@@ -74,6 +78,8 @@ Partial Public Class Form1
                         g.DrawImage(PicSt2_Sfs0_8_Val00.Image, _
                         New Rectangle(New Point(CType(ch_Teki1_1_Bw_U_V1_Val0_0_0_x(Kazu0, Kazu1) - 27, Integer), CType(ch_Teki1_1_Bw_U_V1_Val0_0_0_y(Kazu0, Kazu1) - 10, Integer)), _
                         New Size(54, 20)), New Rectangle(New Point(0, 0), New Size(54, 20)), GraphicsUnit.Pixel)
+                        g.Dispose()
+                        mtx.Dispose()
                     End If
                 Next
             Next
@@ -95,6 +101,8 @@ Partial Public Class Form1
                         g.DrawImage(PicSt2_Sfs0_0_Op0_0_Val02.Image, _
                         New Rectangle(New Point(CType(ch_Teki1_1_Bw_U_V1_Val0_0_0_x(Kazu0, Kazu1) - 27, Integer), CType(ch_Teki1_1_Bw_U_V1_Val0_0_0_y(Kazu0, Kazu1) - 10, Integer)), _
                         New Size(54, 20)), New Rectangle(New Point(0, 0), New Size(54, 20)), GraphicsUnit.Pixel)
+                        g.Dispose()
+                        mtx.Dispose()
                     End If
                 Next
             Next
@@ -122,6 +130,8 @@ Partial Public Class Form1
                         If Kazu0 = 25 Then g.DrawImage(PicSt2_Sfs1_0_Op0_0_Val01.Image, _
                         New Rectangle(New Point(CType(ch_Teki1_1_Bw_U_V1_Val0_0_0_x(Kazu0, Kazu1) - 28, Integer), CType(ch_Teki1_1_Bw_U_V1_Val0_0_0_y(Kazu0, Kazu1) - 12, Integer)), _
                         New Size(ch_Teki1_1_MAX, 24)), New Rectangle(New Point(0, 0), New Size(ch_Teki1_1_MAX, 24)), GraphicsUnit.Pixel)
+                        g.Dispose()
+                        mtx.Dispose()
 
                     End If
                 Next
@@ -144,6 +154,8 @@ Partial Public Class Form1
                         If Kazu0 = 27 Then g.DrawImage(PicSt2_Sfs1_0_Op0_0_Val01.Image, _
                         New Rectangle(New Point(CType(ch_Teki1_1_Bw_U_V1_Val0_0_0_x(Kazu0, Kazu1) - 28, Integer), CType(ch_Teki1_1_Bw_U_V1_Val0_0_0_y(Kazu0, Kazu1) - 12, Integer)), _
                         New Size(ch_Teki1_1_MAX, 24)), New Rectangle(New Point(0, 0), New Size(ch_Teki1_1_MAX, 24)), GraphicsUnit.Pixel)
+                        g.Dispose()
+                        mtx.Dispose()
 
                     End If
                 Next
@@ -337,6 +349,8 @@ Partial Public Class Form1
                         g.DrawImage(PicSt2_Sfs0_8_Val00.Image, _
                         New Rectangle(New Point(CType(ch_Teki1_1_Bw_U_V1_Val1_0_0_x(Kazu0, Kazu1) - 27, Integer), CType(ch_Teki1_1_Bw_U_V1_Val1_0_0_y(Kazu0, Kazu1) - 10, Integer)), _
                         New Size(54, 20)), New Rectangle(New Point(0, 0), New Size(54, 20)), GraphicsUnit.Pixel)
+                        g.Dispose()
+                        mtx.Dispose()
                     End If
                 Next
             Next
