@@ -105,6 +105,8 @@ Partial Public Class Form1
                         ' Copies the top-left 54×20 of the image centred on the bullet, covering x
                         ' - 27..x + 27 and y - 10..y + 10.
                         g.DrawImage(PicSt2_Sfs0_8_Val00.Image, New Rectangle(New Point(CInt(ch_Teki1_1_Bw_U_V1_Val2_0_0_x(Kazu0, Kazu1) - 27), CInt(ch_Teki1_1_Bw_U_V1_Val2_0_0_y(Kazu0, Kazu1) - 30 + 20)), New Size(54, 20)), New Rectangle(New Point(0, 0), New Size(54, 20)), GraphicsUnit.Pixel)
+                        g.Dispose()
+                        mtx.Dispose()
                     End If
                 Next
             Next
