@@ -23,6 +23,8 @@ Partial Public Class Form1
                         ' The destination rectangle is the sprite size centred on (x, y), so the
                         ' offsets are half of 36 by 20.
                         my_gl.DrawImage(PicZak1y_Val05.Image, New Rectangle(New Point(CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_x(ie0, ie1) - 18.0#), CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_y(ie0, ie1) - 10.0#)), New Size(36, 20)), New Rectangle(New Point(0, 0), New Size(36, 20)), GraphicsUnit.Pixel)
+                        my_gl.Dispose()
+                        myMatrix.Dispose()
                     End If
                 Next ie1
             Next ie0
@@ -44,6 +46,8 @@ Partial Public Class Form1
                         If ie0 = 18 Then
                             my_gl.DrawImage(PicSt2_Sfs0_1_Val00.Image, New Rectangle(New Point(CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_x(ie0, ie1) - 23.0#), CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_y(ie0, ie1) - 10.0#)), New Size(46, 20)), New Rectangle(New Point(0, 0), New Size(46, 20)), GraphicsUnit.Pixel)
                         End If
+                        my_gl.Dispose()
+                        myMatrix.Dispose()
                     End If
                 Next ie1
             Next ie0
@@ -57,6 +61,8 @@ Partial Public Class Form1
                         my_gl = Graphics.FromImage(CanvasWork)
                         my_gl.Transform = myMatrix
                         my_gl.DrawImage(PicSt2_Sfs0_0_Op0_0_Val02.Image, New Rectangle(New Point(CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_x(ie0, ie1) - 27.0#), CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_y(ie0, ie1) - 10.0#)), New Size(54, 20)), New Rectangle(New Point(0, 0), New Size(54, 20)), GraphicsUnit.Pixel)
+                        my_gl.Dispose()
+                        myMatrix.Dispose()
                     End If
                 Next ie1
             Next ie0
@@ -70,6 +76,8 @@ Partial Public Class Form1
                         my_gl = Graphics.FromImage(CanvasWork)
                         my_gl.Transform = myMatrix
                         my_gl.DrawImage(PicSt2_Sfs1_5_Val01.Image, New Rectangle(New Point(CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_x(ie0, ie1) - 30.0#), CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_y(ie0, ie1) - 12.0#)), New Size(60, 24)), New Rectangle(New Point(0, 0), New Size(60, 24)), GraphicsUnit.Pixel)
+                        my_gl.Dispose()
+                        myMatrix.Dispose()
                     End If
                 Next ie1
             Next ie0
@@ -82,6 +90,8 @@ Partial Public Class Form1
                         my_gl = Graphics.FromImage(CanvasWork)
                         my_gl.Transform = myMatrix
                         my_gl.DrawImage(PicSt2_Sfs1_0_Op0_0_Val01.Image, New Rectangle(New Point(CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_x(ie0, ie1) - 28.0#), CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_y(ie0, ie1) - 12.0#)), New Size(ch_Teki1_1_MAX, 24)), New Rectangle(New Point(0, 0), New Size(ch_Teki1_1_MAX, 24)), GraphicsUnit.Pixel)
+                        my_gl.Dispose()
+                        myMatrix.Dispose()
                     End If
                 Next ie1
             Next ie0
@@ -94,6 +104,8 @@ Partial Public Class Form1
                         my_gl = Graphics.FromImage(CanvasWork)
                         my_gl.Transform = myMatrix
                         my_gl.DrawImage(PicSt2_Sfs1_0_Op0_0_Val01.Image, New Rectangle(New Point(CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_x(ie0, ie1) - 28.0#), CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_y(ie0, ie1) - 12.0#)), New Size(ch_Teki1_1_MAX, 24)), New Rectangle(New Point(0, 0), New Size(ch_Teki1_1_MAX, 24)), GraphicsUnit.Pixel)
+                        my_gl.Dispose()
+                        myMatrix.Dispose()
                     End If
                 Next ie1
             Next ie0
@@ -341,6 +353,8 @@ Partial Public Class Form1
                         If ie0 = 33 Then
                             my_gl.DrawImage(PicSt2_Sfs2_1_Val01.Image, New Rectangle(New Point(CInt(ch_Teki1_1_BW_U_V3_Val0_0_0_x(ie0, ie1) - 33.0#), CInt(ch_Teki1_1_BW_U_V3_Val0_0_0_y(ie0, ie1) - 14.0#)), New Size(66, 28)), New Rectangle(New Point(0, 0), New Size(66, 28)), GraphicsUnit.Pixel)
                         End If
+                        my_gl.Dispose()
+                        myMatrix.Dispose()
 
                     End If
 
