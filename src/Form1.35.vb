@@ -162,6 +162,8 @@ Partial Public Class Form1
                                                New Rectangle(New Point(0, 0), New Size(66, 28)),
                                                GraphicsUnit.Pixel)
                         End If
+                        g.Dispose()
+                        aff.Dispose()
 
                     End If
 
@@ -396,6 +398,8 @@ Partial Public Class Form1
                                                New Rectangle(New Point(0, 0), New Size(66, 28)),
                                                GraphicsUnit.Pixel)
                         End If
+                        g.Dispose()
+                        aff.Dispose()
 
                     End If
 
