@@ -125,6 +125,8 @@ Partial Public Class Form1
                         ' The 66×28 sprite is offset by half its size so (x, y) is its centre.
                         g.DrawImage(PicSt2_Sfs2_1_Val02.Image, New Rectangle(New Point(ch_Teki1_1_MJ_BW_D_V3_Val0_0_0_x(ie0, ie1) - 33, ch_Teki1_1_MJ_BW_D_V3_Val0_0_0_y(ie0, ie1) - 14), New Size(66, 28)), New Rectangle(New Point(0, 0), New Size(66, 28)), GraphicsUnit.Pixel)
                     End If
+                    g.Dispose()
+                    taf.Dispose()
                 End If
             Next
         End If
@@ -334,6 +336,8 @@ Partial Public Class Form1
                         ' Changing that constant resizes this sprite and moves it off centre.
                         g.DrawImage(PicSt2_Sfs2_2_Val00.Image, New Rectangle(New Point(ch_Teki1_1_BW_D_V3_Val1_0_0_x(ie0, ie1) - 28, ch_Teki1_1_BW_D_V3_Val1_0_0_y(ie0, ie1) - 12), New Size(ch_Teki1_1_MAX, 24)), New Rectangle(New Point(0, 0), New Size(ch_Teki1_1_MAX, 24)), GraphicsUnit.Pixel)
                     End If
+                    g.Dispose()
+                    taf.Dispose()
                 End If
             Next
         End If
