@@ -91,6 +91,8 @@ Partial Public Class Form1
                                                                       GraphicsUnit.Pixel)
 
                         End If
+                        Graphics2D.Dispose()
+                        Mtx.Dispose()
 
                     End If
                 Next j
