@@ -154,6 +154,7 @@ Partial Public Class Form1
             Dim g2 As Graphics
             g2 = Graphics.FromImage(CanvasWork)
             g2.DrawImage(ImageCg2, 340, 60, 600, 600)
+            g2.Dispose()
 
         End If
 
@@ -172,6 +173,8 @@ Partial Public Class Form1
             ' Cg2 shrinks toward 640,360 while turning the other way. At offset 200 (k = 36) it is
             ' 2 px wide at about 639,359.
             g5.DrawImage(ImageCg2, CInt(340 + 8.3 * (m_GameTime - (37 + 127 + Suu200))), CInt(60 + 8.3 * (m_GameTime - (37 + 127 + Suu200))), CInt(600 - 16.6 * (m_GameTime - (37 + 127 + Suu200))), CInt(600 - 16.6 * (m_GameTime - (37 + 127 + Suu200))))
+            g5.Dispose()
+            mt5.Dispose()
 
 
         End If
@@ -188,6 +191,8 @@ Partial Public Class Form1
             g4.Transform = mt4
 
             g4.DrawImage(ImageCg1, CInt(640 - 8.3 * (m_GameTime - (1 + Suu200))), CInt(360 - 8.3 * (m_GameTime - (1 + Suu200))), CInt(16.6 * (m_GameTime - (1 + Suu200))), CInt(16.6 * (m_GameTime - (1 + Suu200))))
+            g4.Dispose()
+            mt4.Dispose()
 
         End If
 
@@ -196,6 +201,7 @@ Partial Public Class Form1
             Dim g1 As Graphics
             g1 = Graphics.FromImage(CanvasWork)
             g1.DrawImage(ImageCg1, 340, 60, 600, 600)
+            g1.Dispose()
 
         End If
 
@@ -208,24 +214,28 @@ Partial Public Class Form1
                 Dim g1 As Graphics
                 g1 = Graphics.FromImage(CanvasWork)
                 g1.DrawImage(ImageCg1, 340 - 70 * (m_GameTime - (51 + Suu200)), 60, 600, 600)
+                g1.Dispose()
             End If
 
             If M_St = 1 Then
                 Dim g1 As Graphics
                 g1 = Graphics.FromImage(CanvasWork)
                 g1.DrawImage(ImageCg1, 340, 60 - 50 * (m_GameTime - (51 + Suu200)), 600, 600)
+                g1.Dispose()
             End If
 
             If M_St = 2 Then
                 Dim g1 As Graphics
                 g1 = Graphics.FromImage(CanvasWork)
                 g1.DrawImage(ImageCg1, 340 + 70 * (m_GameTime - (51 + Suu200)), 60, 600, 600)
+                g1.Dispose()
             End If
 
             If M_St = 3 Then
                 Dim g1 As Graphics
                 g1 = Graphics.FromImage(CanvasWork)
                 g1.DrawImage(ImageCg1, 340, 60 + 50 * (m_GameTime - (51 + Suu200)), 600, 600)
+                g1.Dispose()
             End If
 
         End If
@@ -297,6 +307,7 @@ Partial Public Class Form1
                     g1 = Graphics.FromImage(CanvasWork)
                     ' Next(20) - Next(20) gives -19 to +19 px on each axis.
                     g1.DrawImage(ImageCg1, ch_StaffRoll1_1_Px - 177 - 31 + 34 + Randam1.Next(20) - Randam1.Next(20), CInt(ch_StaffRoll1_1_Py + 160 * aa - 54.0 + 6 + 3 + Randam1.Next(20) - Randam1.Next(20)), 360, 120)
+                    g1.Dispose()
                 Else
                     Dim g1 As Graphics
                     g1 = Graphics.FromImage(CanvasWork)
@@ -304,6 +315,7 @@ Partial Public Class Form1
 
                     ' Rows outside the band are drawn at 422x114, and inside it at 360x120.
                     g1.DrawImage(ImageCg1, ch_StaffRoll1_1_Px - 177 - 31 + 34, CInt(ch_StaffRoll1_1_Py + 160 * aa - 54.0 + 6 + 3), 422, 114)
+                    g1.Dispose()
                 End If
             Next
         End If
@@ -322,12 +334,14 @@ Partial Public Class Form1
                     Dim g1 As Graphics
                     g1 = Graphics.FromImage(CanvasWork)
                     g1.DrawImage(ImageCg1, ch_StaffRoll1_1_Px - 177 + Randam1.Next(20) - Randam1.Next(20), CInt(ch_StaffRoll1_1_Py + 160 * aa - 54.0 + 6 + Randam1.Next(20) - Randam1.Next(20)), 360, 120)
+                    g1.Dispose()
                 Else
                     Dim g1 As Graphics
                     g1 = Graphics.FromImage(CanvasWork)
 
 
                     g1.DrawImage(ImageCg1, ch_StaffRoll1_1_Px - 177, CInt(ch_StaffRoll1_1_Py + 160 * aa - 54.0 + 6), 360, 120)
+                    g1.Dispose()
                 End If
             Next
         End If
@@ -344,11 +358,13 @@ Partial Public Class Form1
                     Dim g1 As Graphics
                     g1 = Graphics.FromImage(CanvasWork)
                     g1.DrawImage(ImageCg1, ch_StaffRoll1_1_Px - 177 - 8 + Randam1.Next(20) - Randam1.Next(20), CInt(ch_StaffRoll1_1_Py + 160 * aa - 54.0 + 6 + Randam1.Next(20) - Randam1.Next(20)), 360, 120)
+                    g1.Dispose()
                 Else
                     Dim g1 As Graphics
                     g1 = Graphics.FromImage(CanvasWork)
 
                     g1.DrawImage(ImageCg1, ch_StaffRoll1_1_Px - 177 - 8, CInt(ch_StaffRoll1_1_Py + 160 * aa - 54.0 + 6), 360, 120)
+                    g1.Dispose()
                 End If
             Next
         End If
