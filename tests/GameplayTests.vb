@@ -36,6 +36,12 @@ Public Class GameplayTests
             Tick(f)
             Assert.Equal(1, DirectCast(GetValue(f, "ch_Teki1_1_Active"), Integer())(56))
 
+            SetValue(f, "m_GameTime", 10600)
+            CallSub(f, "MoveBack0_0_0")
+            SetValue(f, "m_GameTime", 10601)
+            CallSub(f, "MoveBack0_0_0")
+            Assert.Equal(-1, GetValue(f, "ch_Back0_0_0_Px"))
+
             SetValue(f, "m_GameTime", 10698)
             Tick(f, 2)
             Assert.Equal(819, GetValue(f, "ch_StaffRoll1_1_Py"))
