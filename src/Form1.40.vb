@@ -47,80 +47,96 @@ Partial Public Class Form1
                         Dim pt As New Point(ch_StaffRoll1_1_Px + r1.Next(10) - r1.Next(10), ch_StaffRoll1_1_Py + r1.Next(10) - r1.Next(10))
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("STAFF ROLL", fnt1, sb, pt)
+                        g.Dispose()
                     Else
                         Dim pt As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py)
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("STAFF ROLL", fnt1, sb, pt)
+                        g.Dispose()
                     End If
                     '２行目
                     If (ch_StaffRoll1_1_Py >= 0) And (ch_StaffRoll1_1_Py <= 160) Then
                         Dim pt As New Point(ch_StaffRoll1_1_Px + r1.Next(10) - r1.Next(10), ch_StaffRoll1_1_Py + 160 + r1.Next(10) - r1.Next(10))
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("Programing   H. Nakazawa", fnt1, sb, pt)
+                        g.Dispose()
                     Else
                         Dim pt As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py + 160)
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("Programing   H. Nakazawa", fnt1, sb, pt)
+                        g.Dispose()
                     End If
                     '３行目
                     If (ch_StaffRoll1_1_Py >= -160) And (ch_StaffRoll1_1_Py <= 0) Then
                         Dim pt As New Point(ch_StaffRoll1_1_Px + r1.Next(10) - r1.Next(10), ch_StaffRoll1_1_Py + 320 + r1.Next(10) - r1.Next(10))
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("CG   Hiroshi Nakazawa", fnt1, sb, pt)
+                        g.Dispose()
                     Else
                         Dim pt As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py + 320)
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("CG   Hiroshi Nakazawa", fnt1, sb, pt)
+                        g.Dispose()
                     End If
                     '４行目
                     If (ch_StaffRoll1_1_Py >= -320) And (ch_StaffRoll1_1_Py <= -160) Then
                         Dim pt As New Point(ch_StaffRoll1_1_Px + r1.Next(10) - r1.Next(10), ch_StaffRoll1_1_Py + 480 + r1.Next(10) - r1.Next(10))
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("BGM  Kazuna Echo", fnt1, sb, pt)
+                        g.Dispose()
                     Else
                         Dim pt As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py + 480)
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("BGM  Kazuna Echo", fnt1, sb, pt)
+                        g.Dispose()
                     End If
                     '５行目
                     If (ch_StaffRoll1_1_Py >= -480) And (ch_StaffRoll1_1_Py <= -320) Then
                         Dim pt As New Point(ch_StaffRoll1_1_Px + r1.Next(10) - r1.Next(10), ch_StaffRoll1_1_Py + 640 + r1.Next(10) - r1.Next(10))
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("Produce  Kazunori Beam", fnt1, sb, pt)
+                        g.Dispose()
                     Else
                         Dim pt As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py + 640)
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("Produce  Kazunori Beam", fnt1, sb, pt)
+                        g.Dispose()
                     End If
                     '６行目
                     If (ch_StaffRoll1_1_Py >= -640) And (ch_StaffRoll1_1_Py <= -480) Then
                         Dim pt As New Point(ch_StaffRoll1_1_Px + r1.Next(10) - r1.Next(10), ch_StaffRoll1_1_Py + 800 + r1.Next(10) - r1.Next(10))
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("Text  Momiji", fnt1, sb, pt)
+                        g.Dispose()
                     Else
                         Dim pt As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py + 800)
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("Text  Momiji", fnt1, sb, pt)
+                        g.Dispose()
                     End If
                     '７行目
                     If (ch_StaffRoll1_1_Py >= -800) And (ch_StaffRoll1_1_Py <= -640) Then
                         Dim pt As New Point(ch_StaffRoll1_1_Px + r1.Next(10) - r1.Next(10), ch_StaffRoll1_1_Py + 960 + r1.Next(10) - r1.Next(10))
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("Test Play   Sora Flash", fnt1, sb, pt)
+                        g.Dispose()
                     Else
                         Dim pt As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py + 960)
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("Test Play   Sora Flash", fnt1, sb, pt)
+                        g.Dispose()
                     End If
                     '８行目
                     If (ch_StaffRoll1_1_Py >= -960) And (ch_StaffRoll1_1_Py <= -800) Then
                         Dim pt As New Point(ch_StaffRoll1_1_Px + r1.Next(10) - r1.Next(10), ch_StaffRoll1_1_Py + 1120 + r1.Next(10) - r1.Next(10))
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("Hp  SKYFINCH ARCADE", fnt1, sb, pt)
+                        g.Dispose()
                     Else
                         Dim pt As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py + 1120)
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("Hp  SKYFINCH ARCADE", fnt1, sb, pt)
+                        g.Dispose()
                     End If
                     '９行目
                     If (ch_StaffRoll1_1_Py >= -1120) And (ch_StaffRoll1_1_Py <= -960) Then
@@ -129,51 +145,64 @@ Partial Public Class Form1
                         Dim pt As New Point(ch_StaffRoll1_1_Px + r1.Next(10) - r1.Next(10), ch_StaffRoll1_1_Py + B1280 + r1.Next(10) - r1.Next(10))
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("Hp  SKYFINCH SHOOTERS", fnt1, sb, pt)
+                        g.Dispose()
                     Else
                         Dim pt As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py + B1280)
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("Hp  SKYFINCH SHOOTERS", fnt1, sb, pt)
+                        g.Dispose()
                     End If
                     '１０行目
                     If (ch_StaffRoll1_1_Py >= -1280) And (ch_StaffRoll1_1_Py <= -1120) Then
                         Dim pt As New Point(ch_StaffRoll1_1_Px + r1.Next(10) - r1.Next(10), ch_StaffRoll1_1_Py + 1440 + r1.Next(10) - r1.Next(10))
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("Hp  SKYFINCH BEAT PARADE", fnt1, sb, pt)
+                        g.Dispose()
                     Else
                         Dim pt As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py + 1440)
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("Hp  SKYFINCH BEAT PARADE", fnt1, sb, pt)
+                        g.Dispose()
                     End If
                     '１１行目
                     If (ch_StaffRoll1_1_Py >= -1440) And (ch_StaffRoll1_1_Py <= -1280) Then
                         Dim pt As New Point(ch_StaffRoll1_1_Px + r1.Next(10) - r1.Next(10), ch_StaffRoll1_1_Py + 1600 + r1.Next(10) - r1.Next(10))
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("Blog  SKYFINCH NOTES", fnt1, sb, pt)
+                        g.Dispose()
                     Else
                         Dim pt As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py + 1600)
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("Blog  SKYFINCH NOTES", fnt1, sb, pt)
+                        g.Dispose()
                     End If
                     '１２行目
                     If (ch_StaffRoll1_1_Py >= -1600) And (ch_StaffRoll1_1_Py <= -1440) Then
                         Dim pt As New Point(ch_StaffRoll1_1_Px + r1.Next(10) - r1.Next(10), ch_StaffRoll1_1_Py + 1760 + r1.Next(10) - r1.Next(10))
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("Ci-en  SKYFINCH", fnt1, sb, pt)
+                        g.Dispose()
                     Else
                         Dim pt As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py + 1760)
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("Ci-en  SKYFINCH", fnt1, sb, pt)
+                        g.Dispose()
                     End If
                     '１３行目
                     If (ch_StaffRoll1_1_Py >= -1760) And (ch_StaffRoll1_1_Py <= -1600) Then
                         Dim pt As New Point(ch_StaffRoll1_1_Px + r1.Next(10) - r1.Next(10), ch_StaffRoll1_1_Py + 1920 + r1.Next(10) - r1.Next(10))
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("(c)2025  SKYFINCH", fnt1, sb, pt)
+                        g.Dispose()
                     Else
                         Dim pt As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py + 1920)
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("(c)2025  SKYFINCH", fnt1, sb, pt)
+                        g.Dispose()
                     End If
+                    fnt1.Dispose()
+                    fnt2.Dispose()
+                    sb.Dispose()
                 End If
                 '自機２
                 If m_Jiki_No = 2 Then
@@ -190,131 +219,160 @@ Partial Public Class Form1
                         Dim pt As New Point(ch_StaffRoll1_1_Px + r1.Next(10) - r1.Next(10), ch_StaffRoll1_1_Py + r1.Next(10) - r1.Next(10))
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("STAFF ROLL", fnt1, sb, pt)
+                        g.Dispose()
                     Else
                         Dim pt As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py)
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("STAFF ROLL", fnt1, sb, pt)
+                        g.Dispose()
                     End If
                     '２行目
                     If (ch_StaffRoll1_1_Py >= 0) And (ch_StaffRoll1_1_Py <= 160) Then
                         Dim pt As New Point(ch_StaffRoll1_1_Px + r1.Next(10) - r1.Next(10), ch_StaffRoll1_1_Py + 160 + r1.Next(10) - r1.Next(10))
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("Programing   H. Nakazawa", fnt1, sb, pt)
+                        g.Dispose()
                     Else
                         Dim pt As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py + 160)
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("Programing   H. Nakazawa", fnt1, sb, pt)
+                        g.Dispose()
                     End If
                     '３行目
                     If (ch_StaffRoll1_1_Py >= -160) And (ch_StaffRoll1_1_Py <= 0) Then
                         Dim pt As New Point(ch_StaffRoll1_1_Px + r1.Next(10) - r1.Next(10), ch_StaffRoll1_1_Py + 320 + r1.Next(10) - r1.Next(10))
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("CG   Hiroshi Nakazawa", fnt1, sb, pt)
+                        g.Dispose()
                     Else
                         Dim pt As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py + 320)
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("CG   Hiroshi Nakazawa", fnt1, sb, pt)
+                        g.Dispose()
                     End If
                     '４行目
                     If (ch_StaffRoll1_1_Py >= -320) And (ch_StaffRoll1_1_Py <= -160) Then
                         Dim pt As New Point(ch_StaffRoll1_1_Px + r1.Next(10) - r1.Next(10), ch_StaffRoll1_1_Py + 480 + r1.Next(10) - r1.Next(10))
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("BGM  Kazuna Echo", fnt1, sb, pt)
+                        g.Dispose()
                     Else
                         Dim pt As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py + 480)
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("BGM  Kazuna Echo", fnt1, sb, pt)
+                        g.Dispose()
                     End If
                     '５行目
                     If (ch_StaffRoll1_1_Py >= -480) And (ch_StaffRoll1_1_Py <= -320) Then
                         Dim pt As New Point(ch_StaffRoll1_1_Px + r1.Next(10) - r1.Next(10), ch_StaffRoll1_1_Py + 640 + r1.Next(10) - r1.Next(10))
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("Produce  Kazunori Beam", fnt1, sb, pt)
+                        g.Dispose()
                     Else
                         Dim pt As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py + 640)
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("Produce  Kazunori Beam", fnt1, sb, pt)
+                        g.Dispose()
                     End If
                     '６行目
                     If (ch_StaffRoll1_1_Py >= -640) And (ch_StaffRoll1_1_Py <= -480) Then
                         Dim pt As New Point(ch_StaffRoll1_1_Px + r1.Next(10) - r1.Next(10), ch_StaffRoll1_1_Py + 800 + r1.Next(10) - r1.Next(10))
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("Text  Momiji", fnt1, sb, pt)
+                        g.Dispose()
                     Else
                         Dim pt As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py + 800)
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("Text  Momiji", fnt1, sb, pt)
+                        g.Dispose()
                     End If
                     '７行目
                     If (ch_StaffRoll1_1_Py >= -800) And (ch_StaffRoll1_1_Py <= -640) Then
                         Dim pt As New Point(ch_StaffRoll1_1_Px + r1.Next(10) - r1.Next(10), ch_StaffRoll1_1_Py + 960 + r1.Next(10) - r1.Next(10))
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("Test Play   Sora Flash", fnt1, sb, pt)
+                        g.Dispose()
                     Else
                         Dim pt As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py + 960)
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("Test Play   Sora Flash", fnt1, sb, pt)
+                        g.Dispose()
                     End If
                     '８行目
                     If (ch_StaffRoll1_1_Py >= -960) And (ch_StaffRoll1_1_Py <= -800) Then
                         Dim pt As New Point(ch_StaffRoll1_1_Px + r1.Next(10) - r1.Next(10), ch_StaffRoll1_1_Py + 1120 + r1.Next(10) - r1.Next(10))
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("Hp  SKYFINCH ARCADE", fnt1, sb, pt)
+                        g.Dispose()
                     Else
                         Dim pt As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py + 1120)
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("Hp  SKYFINCH ARCADE", fnt1, sb, pt)
+                        g.Dispose()
                     End If
                     '９行目
                     If (ch_StaffRoll1_1_Py >= -1120) And (ch_StaffRoll1_1_Py <= -960) Then
                         Dim pt As New Point(ch_StaffRoll1_1_Px + r1.Next(10) - r1.Next(10), ch_StaffRoll1_1_Py + B1280 + r1.Next(10) - r1.Next(10))
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("Hp  SKYFINCH SHOOTERS", fnt1, sb, pt)
+                        g.Dispose()
                     Else
                         Dim pt As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py + B1280)
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("Hp  SKYFINCH SHOOTERS", fnt1, sb, pt)
+                        g.Dispose()
                     End If
                     '１０行目
                     If (ch_StaffRoll1_1_Py >= -1280) And (ch_StaffRoll1_1_Py <= -1120) Then
                         Dim pt As New Point(ch_StaffRoll1_1_Px + r1.Next(10) - r1.Next(10), ch_StaffRoll1_1_Py + 1440 + r1.Next(10) - r1.Next(10))
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("Hp  SKYFINCH BEAT PARADE", fnt1, sb, pt)
+                        g.Dispose()
                     Else
                         Dim pt As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py + 1440)
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("Hp  SKYFINCH BEAT PARADE", fnt1, sb, pt)
+                        g.Dispose()
                     End If
                     '１１行目
                     If (ch_StaffRoll1_1_Py >= -1440) And (ch_StaffRoll1_1_Py <= -1280) Then
                         Dim pt As New Point(ch_StaffRoll1_1_Px + r1.Next(10) - r1.Next(10), ch_StaffRoll1_1_Py + 1600 + r1.Next(10) - r1.Next(10))
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("Blog  SKYFINCH NOTES", fnt1, sb, pt)
+                        g.Dispose()
                     Else
                         Dim pt As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py + 1600)
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("Blog  SKYFINCH NOTES", fnt1, sb, pt)
+                        g.Dispose()
                     End If
                     '１２行目
                     If (ch_StaffRoll1_1_Py >= -1600) And (ch_StaffRoll1_1_Py <= -1440) Then
                         Dim pt As New Point(ch_StaffRoll1_1_Px + r1.Next(10) - r1.Next(10), ch_StaffRoll1_1_Py + 1760 + r1.Next(10) - r1.Next(10))
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("Ci-en  SKYFINCH", fnt1, sb, pt)
+                        g.Dispose()
                     Else
                         Dim pt As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py + 1760)
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("Ci-en  SKYFINCH", fnt1, sb, pt)
+                        g.Dispose()
                     End If
                     '１３行目
                     If (ch_StaffRoll1_1_Py >= -1760) And (ch_StaffRoll1_1_Py <= -1600) Then
                         Dim pt As New Point(ch_StaffRoll1_1_Px + r1.Next(10) - r1.Next(10), ch_StaffRoll1_1_Py + 1920 + r1.Next(10) - r1.Next(10))
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("(c)2025  SKYFINCH", fnt1, sb, pt)
+                        g.Dispose()
                     Else
                         Dim pt As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py + 1920)
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("(c)2025  SKYFINCH", fnt1, sb, pt)
+                        g.Dispose()
                     End If
+                    fnt1.Dispose()
+                    fnt2.Dispose()
+                    sb.Dispose()
                 End If
                 '自機３
                 If m_Jiki_No = 3 Then
@@ -331,131 +389,160 @@ Partial Public Class Form1
                         Dim pt As New Point(ch_StaffRoll1_1_Px + r1.Next(10) - r1.Next(10), ch_StaffRoll1_1_Py + r1.Next(10) - r1.Next(10))
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("STAFF ROLL", fnt1, sb, pt)
+                        g.Dispose()
                     Else
                         Dim pt As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py)
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("STAFF ROLL", fnt1, sb, pt)
+                        g.Dispose()
                     End If
                     '２行目
                     If (ch_StaffRoll1_1_Py >= 0) And (ch_StaffRoll1_1_Py <= 160) Then
                         Dim pt As New Point(ch_StaffRoll1_1_Px + r1.Next(10) - r1.Next(10), ch_StaffRoll1_1_Py + 160 + r1.Next(10) - r1.Next(10))
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("Programing   H. Nakazawa", fnt1, sb, pt)
+                        g.Dispose()
                     Else
                         Dim pt As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py + 160)
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("Programing   H. Nakazawa", fnt1, sb, pt)
+                        g.Dispose()
                     End If
                     '３行目
                     If (ch_StaffRoll1_1_Py >= -160) And (ch_StaffRoll1_1_Py <= 0) Then
                         Dim pt As New Point(ch_StaffRoll1_1_Px + r1.Next(10) - r1.Next(10), ch_StaffRoll1_1_Py + 320 + r1.Next(10) - r1.Next(10))
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("CG   Hiroshi Nakazawa", fnt1, sb, pt)
+                        g.Dispose()
                     Else
                         Dim pt As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py + 320)
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("CG   Hiroshi Nakazawa", fnt1, sb, pt)
+                        g.Dispose()
                     End If
                     '４行目
                     If (ch_StaffRoll1_1_Py >= -320) And (ch_StaffRoll1_1_Py <= -160) Then
                         Dim pt As New Point(ch_StaffRoll1_1_Px + r1.Next(10) - r1.Next(10), ch_StaffRoll1_1_Py + 480 + r1.Next(10) - r1.Next(10))
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("BGM  Kazuna Echo", fnt1, sb, pt)
+                        g.Dispose()
                     Else
                         Dim pt As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py + 480)
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("BGM  Kazuna Echo", fnt1, sb, pt)
+                        g.Dispose()
                     End If
                     '５行目
                     If (ch_StaffRoll1_1_Py >= -480) And (ch_StaffRoll1_1_Py <= -320) Then
                         Dim pt As New Point(ch_StaffRoll1_1_Px + r1.Next(10) - r1.Next(10), ch_StaffRoll1_1_Py + 640 + r1.Next(10) - r1.Next(10))
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("Produce  Kazunori Beam", fnt1, sb, pt)
+                        g.Dispose()
                     Else
                         Dim pt As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py + 640)
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("Produce  Kazunori Beam", fnt1, sb, pt)
+                        g.Dispose()
                     End If
                     '６行目
                     If (ch_StaffRoll1_1_Py >= -640) And (ch_StaffRoll1_1_Py <= -480) Then
                         Dim pt As New Point(ch_StaffRoll1_1_Px + r1.Next(10) - r1.Next(10), ch_StaffRoll1_1_Py + 800 + r1.Next(10) - r1.Next(10))
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("Text  Momiji", fnt1, sb, pt)
+                        g.Dispose()
                     Else
                         Dim pt As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py + 800)
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("Text  Momiji", fnt1, sb, pt)
+                        g.Dispose()
                     End If
                     '７行目
                     If (ch_StaffRoll1_1_Py >= -800) And (ch_StaffRoll1_1_Py <= -640) Then
                         Dim pt As New Point(ch_StaffRoll1_1_Px + r1.Next(10) - r1.Next(10), ch_StaffRoll1_1_Py + 960 + r1.Next(10) - r1.Next(10))
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("Test Play   Sora Flash", fnt1, sb, pt)
+                        g.Dispose()
                     Else
                         Dim pt As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py + 960)
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("Test Play   Sora Flash", fnt1, sb, pt)
+                        g.Dispose()
                     End If
                     '８行目
                     If (ch_StaffRoll1_1_Py >= -960) And (ch_StaffRoll1_1_Py <= -800) Then
                         Dim pt As New Point(ch_StaffRoll1_1_Px + r1.Next(10) - r1.Next(10), ch_StaffRoll1_1_Py + 1120 + r1.Next(10) - r1.Next(10))
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("Hp  SKYFINCH ARCADE", fnt1, sb, pt)
+                        g.Dispose()
                     Else
                         Dim pt As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py + 1120)
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("Hp  SKYFINCH ARCADE", fnt1, sb, pt)
+                        g.Dispose()
                     End If
                     '９行目
                     If (ch_StaffRoll1_1_Py >= -1120) And (ch_StaffRoll1_1_Py <= -960) Then
                         Dim pt As New Point(ch_StaffRoll1_1_Px + r1.Next(10) - r1.Next(10), ch_StaffRoll1_1_Py + B1280 + r1.Next(10) - r1.Next(10))
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("Hp  SKYFINCH SHOOTERS", fnt1, sb, pt)
+                        g.Dispose()
                     Else
                         Dim pt As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py + B1280)
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("Hp  SKYFINCH SHOOTERS", fnt1, sb, pt)
+                        g.Dispose()
                     End If
                     '１０行目
                     If (ch_StaffRoll1_1_Py >= -1280) And (ch_StaffRoll1_1_Py <= -1120) Then
                         Dim pt As New Point(ch_StaffRoll1_1_Px + r1.Next(10) - r1.Next(10), ch_StaffRoll1_1_Py + 1440 + r1.Next(10) - r1.Next(10))
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("Hp  SKYFINCH BEAT PARADE", fnt1, sb, pt)
+                        g.Dispose()
                     Else
                         Dim pt As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py + 1440)
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("Hp  SKYFINCH BEAT PARADE", fnt1, sb, pt)
+                        g.Dispose()
                     End If
                     '１１行目
                     If (ch_StaffRoll1_1_Py >= -1440) And (ch_StaffRoll1_1_Py <= -1280) Then
                         Dim pt As New Point(ch_StaffRoll1_1_Px + r1.Next(10) - r1.Next(10), ch_StaffRoll1_1_Py + 1600 + r1.Next(10) - r1.Next(10))
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("Blog  SKYFINCH NOTES", fnt1, sb, pt)
+                        g.Dispose()
                     Else
                         Dim pt As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py + 1600)
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("Blog  SKYFINCH NOTES", fnt1, sb, pt)
+                        g.Dispose()
                     End If
                     '１２行目
                     If (ch_StaffRoll1_1_Py >= -1600) And (ch_StaffRoll1_1_Py <= -1440) Then
                         Dim pt As New Point(ch_StaffRoll1_1_Px + r1.Next(10) - r1.Next(10), ch_StaffRoll1_1_Py + 1760 + r1.Next(10) - r1.Next(10))
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("Ci-en  SKYFINCH", fnt1, sb, pt)
+                        g.Dispose()
                     Else
                         Dim pt As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py + 1760)
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("Ci-en  SKYFINCH", fnt1, sb, pt)
+                        g.Dispose()
                     End If
                     '１３行目
                     If (ch_StaffRoll1_1_Py >= -1760) And (ch_StaffRoll1_1_Py <= -1600) Then
                         Dim pt As New Point(ch_StaffRoll1_1_Px + r1.Next(10) - r1.Next(10), ch_StaffRoll1_1_Py + 1920 + r1.Next(10) - r1.Next(10))
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("(c)2025  SKYFINCH", fnt1, sb, pt)
+                        g.Dispose()
                     Else
                         Dim pt As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py + 1920)
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.DrawString("(c)2025  SKYFINCH", fnt1, sb, pt)
+                        g.Dispose()
                     End If
+                    fnt1.Dispose()
+                    fnt2.Dispose()
+                    sb.Dispose()
                 End If
                 ' The horizontal position is left unchanged, so the roll moves only vertically.
                 ch_StaffRoll1_1_Px += 0
