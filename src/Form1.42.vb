@@ -29,6 +29,7 @@ Partial Public Class Form1
                                   CInt(360 - 3.3 * (ch_GameOver_Scnt - 41)), _
                                   CInt(13.3 * (ch_GameOver_Scnt - 41)), _
                                   CInt(6.6 * (ch_GameOver_Scnt - 41)))
+            canvas.Dispose()
 
 
         End If
@@ -42,6 +43,7 @@ Partial Public Class Form1
             Dim canvas As Graphics = Graphics.FromImage(CanvasWork)
             '画像を描画する
             canvas.DrawImage(Img, 440, 260, 400, 200)
+            canvas.Dispose()
         End If
 
         'ｶｳﾝﾄ数の範囲指定３（[151]～「180]）
@@ -56,6 +58,7 @@ Partial Public Class Form1
                                   CInt(260 + 3.3 * (ch_GameOver_Scnt - 151)), _
                                   CInt(400 - 13.3 * (ch_GameOver_Scnt - 151)), _
                                   CInt(200 - 6.6 * (ch_GameOver_Scnt - 151)))
+            canvas.Dispose()
         End If
 
         'ｶｳﾝﾄが「181」以上になったら抜ける。
@@ -119,6 +122,9 @@ Pre_Exit:  '抜け先（ 「Exit Sub」では抜けない場合)
 
             '文字の描画
             canvas.DrawString("GAME OVER", fnt, solidBrush1, point1)
+            canvas.Dispose()
+            solidBrush1.Dispose()
+            fnt.Dispose()
 
         End If
 
@@ -180,6 +186,9 @@ Pre_Exit:  '抜け先（ 「Exit Sub」では抜けない場合)
             canvas.DrawString("JIKI SUU : ▶ * " & _
                               Str(m_Jiki_Suu), _
                               fnt2, solidBrush2, point2)
+            canvas.Dispose()
+            solidBrush2.Dispose()
+            fnt2.Dispose()
 
         End If
 
@@ -202,6 +211,9 @@ Pre_Exit:  '抜け先（ 「Exit Sub」では抜けない場合)
             canvas.DrawString("JIKI SUU : ▶ * " & _
                               Str(m_Jiki_Suu), _
                               fnt2, solidBrush2, point2)
+            canvas.Dispose()
+            solidBrush2.Dispose()
+            fnt2.Dispose()
 
 
         End If
@@ -225,6 +237,9 @@ Pre_Exit:  '抜け先（ 「Exit Sub」では抜けない場合)
             canvas.DrawString("JIKI SUU : ▶ * " & _
                               Str(m_Jiki_Suu), _
                               fnt2, solidBrush2, point2)
+            canvas.Dispose()
+            solidBrush2.Dispose()
+            fnt2.Dispose()
 
         End If
 
@@ -313,6 +328,7 @@ Pre_Exit:  '抜け先（ 「Exit Sub」では抜けない場合)
                                     New Rectangle( _
                                     New Point(16 * (m_Jiki_No - 1), 0), New Size(16, 16)), _
                                     GraphicsUnit.Pixel)
+            can.Dispose()
         End If
 
         If m_Jiki_Suu = 5 Then
@@ -352,6 +368,7 @@ Pre_Exit:  '抜け先（ 「Exit Sub」では抜けない場合)
                                     New Point(16 * (m_Jiki_No - 1), 0), New Size(16, 16)), _
                                     GraphicsUnit.Pixel)
 
+            can.Dispose()
         End If
 
         If m_Jiki_Suu = 4 Then
@@ -385,6 +402,7 @@ Pre_Exit:  '抜け先（ 「Exit Sub」では抜けない場合)
                                     New Point(16 * (m_Jiki_No - 1), 0), New Size(16, 16)), _
                                     GraphicsUnit.Pixel)
 
+            can.Dispose()
         End If
 
         If m_Jiki_Suu = 3 Then
@@ -412,6 +430,7 @@ Pre_Exit:  '抜け先（ 「Exit Sub」では抜けない場合)
                                     New Point(16 * (m_Jiki_No - 1), 0), New Size(16, 16)), _
                                     GraphicsUnit.Pixel)
 
+            can.Dispose()
         End If
 
         If m_Jiki_Suu = 2 Then
@@ -432,6 +451,7 @@ Pre_Exit:  '抜け先（ 「Exit Sub」では抜けない場合)
                                     New Rectangle( _
                                     New Point(16 * (m_Jiki_No - 1), 0), New Size(16, 16)), _
                                     GraphicsUnit.Pixel)
+            can.Dispose()
         End If
 
         If m_Jiki_Suu = 1 Then
@@ -446,6 +466,7 @@ Pre_Exit:  '抜け先（ 「Exit Sub」では抜けない場合)
                                     New Rectangle( _
                                     New Point(16 * (m_Jiki_No - 1), 0), New Size(16, 16)), _
                                     GraphicsUnit.Pixel)
+            can.Dispose()
         End If
 
         '多重ループはさむ
@@ -472,9 +493,12 @@ Pre_Exit:  '抜け先（ 「Exit Sub」では抜けない場合)
                 '文字の表示
                 canvas.DrawString("JIKI SUU : ", _
                                   fnt3, solidBrush3, point3)
+                canvas.Dispose()
 
 
             End If
+            solidBrush3.Dispose()
+            fnt3.Dispose()
 
         End If
 
@@ -497,9 +521,12 @@ Pre_Exit:  '抜け先（ 「Exit Sub」では抜けない場合)
                 '文字の表示
                 canvas.DrawString("JIKI SUU : ", _
                                   fnt3, solidBrush3, point3)
+                canvas.Dispose()
 
 
             End If
+            solidBrush3.Dispose()
+            fnt3.Dispose()
 
 
         End If
@@ -523,9 +550,12 @@ Pre_Exit:  '抜け先（ 「Exit Sub」では抜けない場合)
                 '文字の表示
                 canvas.DrawString("JIKI SUU : ", _
                                   fnt3, solidBrush3, point3)
+                canvas.Dispose()
 
 
             End If
+            solidBrush3.Dispose()
+            fnt3.Dispose()
 
 
         End If
