@@ -10,13 +10,14 @@ Partial Public Class Form1
     ''' </summary>
     Sub DrawOp_Cg1_1_1(ByVal CanvasWork As Bitmap, ByVal Img00_00 As Image, ByVal Img00_01 As Image,
                        ByVal Img02 As Image, ByVal Img03 As Image)
+        Using g As Graphics = Graphics.FromImage(CanvasWork)
 
         '（左からスライド）
 
         If m_GameTime >= -1600 And m_GameTime <= -1201 Then
             ' Clears the whole canvas for the opening. It must run before any title layer, or it
             ' would paint over them.
-            Graphics.FromImage(CanvasWork).FillRectangle(Brushes.Black, 0, 0, B1280, B720)
+            g.FillRectangle(Brushes.Black, 0, 0, B1280, B720)
         End If
 
         If m_GameTime >= -1600 And m_GameTime <= -1564 Then
@@ -27,8 +28,8 @@ Partial Public Class Form1
             ' over.
             RotateMap.RotateAt(10 * (m_GameTime + 1600), New Point(640, 360))
             RotateCnv = Graphics.FromImage(CanvasWork)
-            ' The transform belongs only to this Graphics, so the plain FromImage calls elsewhere
-            ' still draw unrotated.
+            ' The transform belongs only to this Graphics, so the draws through g elsewhere
+            ' stay unrotated.
             RotateCnv.Transform = RotateMap
 
             ' The rect grows from the centre point. At t = 36 it is x = 640 - 17.7*36 = 2.8 -> 3,
@@ -38,10 +39,12 @@ Partial Public Class Form1
                                 CInt(360 - 10 * (m_GameTime + 1600)),
                                 CInt(35.4 * (m_GameTime + 1600)),
                                 20 * (m_GameTime + 1600))
+            RotateCnv.Dispose()
+            RotateMap.Dispose()
         End If
 
         If m_GameTime >= -1563 And m_GameTime <= -1364 Then
-            Graphics.FromImage(CanvasWork).DrawImage(Img00_00, 0, 0, B1280, B720)
+            g.DrawImage(Img00_00, 0, 0, B1280, B720)
         End If
 
         ' Img00_01 spins in over Img00_00, which is still drawn up to -1364, so these two blocks
@@ -58,10 +61,12 @@ Partial Public Class Form1
                                 CInt(360 - 10 * (m_GameTime + 1400)),
                                 CInt(35.4 * (m_GameTime + 1400)),
                                 20 * (m_GameTime + 1400))
+            RotateCnv.Dispose()
+            RotateMap.Dispose()
         End If
 
         If m_GameTime >= -1363 And m_GameTime <= -1200 Then
-            Graphics.FromImage(CanvasWork).DrawImage(Img00_01, 0, 0, B1280, B720)
+            g.DrawImage(Img00_01, 0, 0, B1280, B720)
         End If
 
         If m_GameTime >= -1500 And m_GameTime <= -1464 Then
@@ -78,25 +83,27 @@ Partial Public Class Form1
                                 CInt(360 - 3.8 * (m_GameTime + 1500)),
                                 CInt(18.32 * (m_GameTime + 1500)),
                                 CInt(7.6 * (m_GameTime + 1500)))
+            RotateCnv.Dispose()
+            RotateMap.Dispose()
         End If
 
         If m_GameTime >= -1463 And m_GameTime <= -1421 Then
-            Graphics.FromImage(CanvasWork).DrawImage(Img03, 310, 220, 660, 280)
+            g.DrawImage(Img03, 310, 220, 660, 280)
         End If
         If m_GameTime >= -1420 And m_GameTime <= -1410 Then
             ' Slides right 31 px per tick for ten ticks: 310 + 31*10 = 620, the x used from -1410
             ' on.
-            Graphics.FromImage(CanvasWork).DrawImage(Img03, 310 + 31 * (m_GameTime + 1420), 220, 660, 280)
+            g.DrawImage(Img03, 310 + 31 * (m_GameTime + 1420), 220, 660, 280)
         End If
         If m_GameTime >= -1410 And m_GameTime <= -1321 Then
-            Graphics.FromImage(CanvasWork).DrawImage(Img03, 620, 220, 660, 280)
+            g.DrawImage(Img03, 620, 220, 660, 280)
         End If
         If m_GameTime >= -1322 And m_GameTime <= -1301 Then
             ' Drops 10 px per tick: 220 + 10*21 = 430 at -1301, the y held from -1300.
-            Graphics.FromImage(CanvasWork).DrawImage(Img03, 620, 220 + 10 * (m_GameTime + 1322), 660, 280)
+            g.DrawImage(Img03, 620, 220 + 10 * (m_GameTime + 1322), 660, 280)
         End If
         If m_GameTime >= -1300 And m_GameTime <= -1201 Then
-            Graphics.FromImage(CanvasWork).DrawImage(Img03, 620, 430, 660, 280)
+            g.DrawImage(Img03, 620, 430, 660, 280)
         End If
 
         If m_GameTime >= -1500 And m_GameTime <= -1464 Then
@@ -115,25 +122,28 @@ Partial Public Class Form1
                                 CInt(360 - 4.16 * (m_GameTime + 1500)),
                                 CInt(18.32 * (m_GameTime + 1500)),
                                 CInt(8.32 * (m_GameTime + 1500)))
+            RotateCnv.Dispose()
+            RotateMap.Dispose()
         End If
 
         If m_GameTime >= -1463 And m_GameTime <= -1431 Then
-            Graphics.FromImage(CanvasWork).DrawImage(Img02, 310, 210, 660, 300)
+            g.DrawImage(Img02, 310, 210, 660, 300)
         End If
         If m_GameTime >= -1430 And m_GameTime <= -1420 Then
-            Graphics.FromImage(CanvasWork).DrawImage(Img02, 310 + 31 * (m_GameTime + 1430), 210, 660, 300)
+            g.DrawImage(Img02, 310 + 31 * (m_GameTime + 1430), 210, 660, 300)
         End If
         If m_GameTime >= -1420 And m_GameTime <= -1321 Then
-            Graphics.FromImage(CanvasWork).DrawImage(Img02, 620, 210, 660, 300)
+            g.DrawImage(Img02, 620, 210, 660, 300)
         End If
         If m_GameTime >= -1322 And m_GameTime <= -1301 Then
             ' Rises 10 px per tick: 210 - 10*21 = 0 at -1301, the y held from -1300.
-            Graphics.FromImage(CanvasWork).DrawImage(Img02, 620, 210 - 10 * (m_GameTime + 1322), 660, 300)
+            g.DrawImage(Img02, 620, 210 - 10 * (m_GameTime + 1322), 660, 300)
         End If
         If m_GameTime >= -1300 And m_GameTime <= -1201 Then
-            Graphics.FromImage(CanvasWork).DrawImage(Img02, 620, 0, 660, 300)
+            g.DrawImage(Img02, 620, 0, 660, 300)
         End If
 
+        End Using
     End Sub
 
     ''' <summary>
@@ -306,8 +316,12 @@ Partial Public Class Form1
         DisplayOp_Cg1_1_1(CanvasWork)
 
         ' A fresh bitmap is built every tick and stretched to fill the form.
+        Dim OldBackImage As Image = BackgroundImage
         BackgroundImage = CanvasWork
         BackgroundImageLayout = ImageLayout.Stretch
+        If OldBackImage IsNot Nothing Then
+            OldBackImage.Dispose()
+        End If
 
         Refresh()
 
@@ -578,7 +592,7 @@ Partial Public Class Form1
 
             Case Keys.W
 
-                D2_1D = 1
+                D2_1D = 0
 
             Case Keys.E
 
