@@ -740,7 +740,7 @@ Partial Public Class Form1
         PicTx1_CdCg00.Name = "PicTx1_CdCg00"
         PicTx1_CdCg00.Size = New System.Drawing.Size(17, 17)
         PicTx1_CdCg00.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
-        PicTx1_CdCg00.TabIndex = ch_Jiki1_1_Shot1_1_MAX
+        PicTx1_CdCg00.TabIndex = 249
         PicTx1_CdCg00.TabStop = False
         PicTx1_CdCg00.Visible = False
         PicTx1_EndCd00.Location = New System.Drawing.Point(0, 147)
