@@ -9,43 +9,53 @@ Partial Public Class Form1
     Sub DisplayBack2_0_0_Wd00_Ptn1_1_1(ByVal CanvasWork As Bitmap, ByVal Img As Image)
         ' Y = Py + 720 - 236 puts the bottom edge of the 236-high image at Py + 720. Copies repeat
         ' every 640 pixels from 0 to 1920.
-        Graphics.FromImage(CanvasWork).DrawImage(Img, New Rectangle(New Point(ch_Back3_0_0_Wdu00_Px, ch_Back3_0_0_Wdu00_Py + B720 - 236), New Size(182, 236)), New Rectangle(New Point(0, 0), New Size(182, 236)), GraphicsUnit.Pixel)
-        Graphics.FromImage(CanvasWork).DrawImage(Img, New Rectangle(New Point(ch_Back3_0_0_Wdu00_Px + 640, ch_Back3_0_0_Wdu00_Py + B720 - 236), New Size(182, 236)), New Rectangle(New Point(0, 0), New Size(182, 236)), GraphicsUnit.Pixel)
-        Graphics.FromImage(CanvasWork).DrawImage(Img, New Rectangle(New Point(ch_Back3_0_0_Wdu00_Px + B1280, ch_Back3_0_0_Wdu00_Py + B720 - 236), New Size(182, 236)), New Rectangle(New Point(0, 0), New Size(182, 236)), GraphicsUnit.Pixel)
-        Graphics.FromImage(CanvasWork).DrawImage(Img, New Rectangle(New Point(ch_Back3_0_0_Wdu00_Px + 1920, ch_Back3_0_0_Wdu00_Py + B720 - 236), New Size(182, 236)), New Rectangle(New Point(0, 0), New Size(182, 236)), GraphicsUnit.Pixel)
+        Using g As Graphics = Graphics.FromImage(CanvasWork)
+            g.DrawImage(Img, New Rectangle(New Point(ch_Back3_0_0_Wdu00_Px, ch_Back3_0_0_Wdu00_Py + B720 - 236), New Size(182, 236)), New Rectangle(New Point(0, 0), New Size(182, 236)), GraphicsUnit.Pixel)
+            g.DrawImage(Img, New Rectangle(New Point(ch_Back3_0_0_Wdu00_Px + 640, ch_Back3_0_0_Wdu00_Py + B720 - 236), New Size(182, 236)), New Rectangle(New Point(0, 0), New Size(182, 236)), GraphicsUnit.Pixel)
+            g.DrawImage(Img, New Rectangle(New Point(ch_Back3_0_0_Wdu00_Px + B1280, ch_Back3_0_0_Wdu00_Py + B720 - 236), New Size(182, 236)), New Rectangle(New Point(0, 0), New Size(182, 236)), GraphicsUnit.Pixel)
+            g.DrawImage(Img, New Rectangle(New Point(ch_Back3_0_0_Wdu00_Px + 1920, ch_Back3_0_0_Wdu00_Py + B720 - 236), New Size(182, 236)), New Rectangle(New Point(0, 0), New Size(182, 236)), GraphicsUnit.Pixel)
+        End Using
     End Sub
     Sub DisplayBack2_0_0_Wu00_Ptn1_1_1(ByVal CanvasWork As Bitmap, ByVal Img As Image)
         ' The same copies are shifted 70 pixels right of the matching Wd00 draws.
-        Graphics.FromImage(CanvasWork).DrawImage(Img, New Rectangle(New Point(ch_Back3_0_0_Wdu00_Px + 70, ch_Back3_0_0_Wdu00_Py + B720 - 236), New Size(182, 236)), New Rectangle(New Point(0, 0), New Size(182, 236)), GraphicsUnit.Pixel)
-        Graphics.FromImage(CanvasWork).DrawImage(Img, New Rectangle(New Point(ch_Back3_0_0_Wdu00_Px + 70 + 640, ch_Back3_0_0_Wdu00_Py + B720 - 236), New Size(182, 236)), New Rectangle(New Point(0, 0), New Size(182, 236)), GraphicsUnit.Pixel)
-        Graphics.FromImage(CanvasWork).DrawImage(Img, New Rectangle(New Point(ch_Back3_0_0_Wdu00_Px + 70 + B1280, ch_Back3_0_0_Wdu00_Py + B720 - 236), New Size(182, 236)), New Rectangle(New Point(0, 0), New Size(182, 236)), GraphicsUnit.Pixel)
-        Graphics.FromImage(CanvasWork).DrawImage(Img, New Rectangle(New Point(ch_Back3_0_0_Wdu00_Px + 70 + 1920, ch_Back3_0_0_Wdu00_Py + B720 - 236), New Size(182, 236)), New Rectangle(New Point(0, 0), New Size(182, 236)), GraphicsUnit.Pixel)
+        Using g As Graphics = Graphics.FromImage(CanvasWork)
+            g.DrawImage(Img, New Rectangle(New Point(ch_Back3_0_0_Wdu00_Px + 70, ch_Back3_0_0_Wdu00_Py + B720 - 236), New Size(182, 236)), New Rectangle(New Point(0, 0), New Size(182, 236)), GraphicsUnit.Pixel)
+            g.DrawImage(Img, New Rectangle(New Point(ch_Back3_0_0_Wdu00_Px + 70 + 640, ch_Back3_0_0_Wdu00_Py + B720 - 236), New Size(182, 236)), New Rectangle(New Point(0, 0), New Size(182, 236)), GraphicsUnit.Pixel)
+            g.DrawImage(Img, New Rectangle(New Point(ch_Back3_0_0_Wdu00_Px + 70 + B1280, ch_Back3_0_0_Wdu00_Py + B720 - 236), New Size(182, 236)), New Rectangle(New Point(0, 0), New Size(182, 236)), GraphicsUnit.Pixel)
+            g.DrawImage(Img, New Rectangle(New Point(ch_Back3_0_0_Wdu00_Px + 70 + 1920, ch_Back3_0_0_Wdu00_Py + B720 - 236), New Size(182, 236)), New Rectangle(New Point(0, 0), New Size(182, 236)), GraphicsUnit.Pixel)
+        End Using
     End Sub
     Sub DisplayBack2_0_0_Bou01_Ptn1_1_1(ByVal CanvasWork As Bitmap, ByVal Img As Image)
         ' The source strip is 1280 wide and is copied in four 320-wide slices. The strip is then
         ' repeated at +1280, filling 2560 pixels.
-        Graphics.FromImage(CanvasWork).DrawImage(Img, New Rectangle(New Point(ch_Back2_0_0_Bou00_Px, ch_Back2_0_0_Bou00_Py), New Size(320, 164)), New Rectangle(New Point(0, 0), New Size(320, 164)), GraphicsUnit.Pixel)
-        Graphics.FromImage(CanvasWork).DrawImage(Img, New Rectangle(New Point(ch_Back2_0_0_Bou00_Px + 320, ch_Back2_0_0_Bou00_Py), New Size(320, 164)), New Rectangle(New Point(320, 0), New Size(320, 164)), GraphicsUnit.Pixel)
-        Graphics.FromImage(CanvasWork).DrawImage(Img, New Rectangle(New Point(ch_Back2_0_0_Bou00_Px + 640, ch_Back2_0_0_Bou00_Py), New Size(320, 164)), New Rectangle(New Point(640, 0), New Size(320, 164)), GraphicsUnit.Pixel)
-        Graphics.FromImage(CanvasWork).DrawImage(Img, New Rectangle(New Point(ch_Back2_0_0_Bou00_Px + 960, ch_Back2_0_0_Bou00_Py), New Size(320, 164)), New Rectangle(New Point(960, 0), New Size(320, 164)), GraphicsUnit.Pixel)
-        Graphics.FromImage(CanvasWork).DrawImage(Img, New Rectangle(New Point(ch_Back2_0_0_Bou00_Px + B1280, ch_Back2_0_0_Bou00_Py), New Size(320, 164)), New Rectangle(New Point(0, 0), New Size(320, 164)), GraphicsUnit.Pixel)
-        Graphics.FromImage(CanvasWork).DrawImage(Img, New Rectangle(New Point(ch_Back2_0_0_Bou00_Px + 1600, ch_Back2_0_0_Bou00_Py), New Size(320, 164)), New Rectangle(New Point(320, 0), New Size(320, 164)), GraphicsUnit.Pixel)
-        Graphics.FromImage(CanvasWork).DrawImage(Img, New Rectangle(New Point(ch_Back2_0_0_Bou00_Px + 1920, ch_Back2_0_0_Bou00_Py), New Size(320, 164)), New Rectangle(New Point(640, 0), New Size(320, 164)), GraphicsUnit.Pixel)
-        Graphics.FromImage(CanvasWork).DrawImage(Img, New Rectangle(New Point(ch_Back2_0_0_Bou00_Px + 2240, ch_Back2_0_0_Bou00_Py), New Size(320, 164)), New Rectangle(New Point(960, 0), New Size(320, 164)), GraphicsUnit.Pixel)
+        Using g As Graphics = Graphics.FromImage(CanvasWork)
+            g.DrawImage(Img, New Rectangle(New Point(ch_Back2_0_0_Bou00_Px, ch_Back2_0_0_Bou00_Py), New Size(320, 164)), New Rectangle(New Point(0, 0), New Size(320, 164)), GraphicsUnit.Pixel)
+            g.DrawImage(Img, New Rectangle(New Point(ch_Back2_0_0_Bou00_Px + 320, ch_Back2_0_0_Bou00_Py), New Size(320, 164)), New Rectangle(New Point(320, 0), New Size(320, 164)), GraphicsUnit.Pixel)
+            g.DrawImage(Img, New Rectangle(New Point(ch_Back2_0_0_Bou00_Px + 640, ch_Back2_0_0_Bou00_Py), New Size(320, 164)), New Rectangle(New Point(640, 0), New Size(320, 164)), GraphicsUnit.Pixel)
+            g.DrawImage(Img, New Rectangle(New Point(ch_Back2_0_0_Bou00_Px + 960, ch_Back2_0_0_Bou00_Py), New Size(320, 164)), New Rectangle(New Point(960, 0), New Size(320, 164)), GraphicsUnit.Pixel)
+            g.DrawImage(Img, New Rectangle(New Point(ch_Back2_0_0_Bou00_Px + B1280, ch_Back2_0_0_Bou00_Py), New Size(320, 164)), New Rectangle(New Point(0, 0), New Size(320, 164)), GraphicsUnit.Pixel)
+            g.DrawImage(Img, New Rectangle(New Point(ch_Back2_0_0_Bou00_Px + 1600, ch_Back2_0_0_Bou00_Py), New Size(320, 164)), New Rectangle(New Point(320, 0), New Size(320, 164)), GraphicsUnit.Pixel)
+            g.DrawImage(Img, New Rectangle(New Point(ch_Back2_0_0_Bou00_Px + 1920, ch_Back2_0_0_Bou00_Py), New Size(320, 164)), New Rectangle(New Point(640, 0), New Size(320, 164)), GraphicsUnit.Pixel)
+            g.DrawImage(Img, New Rectangle(New Point(ch_Back2_0_0_Bou00_Px + 2240, ch_Back2_0_0_Bou00_Py), New Size(320, 164)), New Rectangle(New Point(960, 0), New Size(320, 164)), GraphicsUnit.Pixel)
+        End Using
     End Sub
     Sub DisplayBack2_0_0_Wd01_Ptn1_1_1(ByVal CanvasWork As Bitmap, ByVal Img As Image)
         ' This is the top-edge counterpart of the Wd00 layer, placed at Py with no 720 - 236
         ' offset.
-        Graphics.FromImage(CanvasWork).DrawImage(Img, New Rectangle(New Point(ch_Back3_0_0_Wdu00_Px, ch_Back3_0_0_Wdu00_Py), New Size(182, 236)), New Rectangle(New Point(0, 0), New Size(182, 236)), GraphicsUnit.Pixel)
-        Graphics.FromImage(CanvasWork).DrawImage(Img, New Rectangle(New Point(ch_Back3_0_0_Wdu00_Px + 640, ch_Back3_0_0_Wdu00_Py), New Size(182, 236)), New Rectangle(New Point(0, 0), New Size(182, 236)), GraphicsUnit.Pixel)
-        Graphics.FromImage(CanvasWork).DrawImage(Img, New Rectangle(New Point(ch_Back3_0_0_Wdu00_Px + B1280, ch_Back3_0_0_Wdu00_Py), New Size(182, 236)), New Rectangle(New Point(0, 0), New Size(182, 236)), GraphicsUnit.Pixel)
-        Graphics.FromImage(CanvasWork).DrawImage(Img, New Rectangle(New Point(ch_Back3_0_0_Wdu00_Px + 1920, ch_Back3_0_0_Wdu00_Py), New Size(182, 236)), New Rectangle(New Point(0, 0), New Size(182, 236)), GraphicsUnit.Pixel)
+        Using g As Graphics = Graphics.FromImage(CanvasWork)
+            g.DrawImage(Img, New Rectangle(New Point(ch_Back3_0_0_Wdu00_Px, ch_Back3_0_0_Wdu00_Py), New Size(182, 236)), New Rectangle(New Point(0, 0), New Size(182, 236)), GraphicsUnit.Pixel)
+            g.DrawImage(Img, New Rectangle(New Point(ch_Back3_0_0_Wdu00_Px + 640, ch_Back3_0_0_Wdu00_Py), New Size(182, 236)), New Rectangle(New Point(0, 0), New Size(182, 236)), GraphicsUnit.Pixel)
+            g.DrawImage(Img, New Rectangle(New Point(ch_Back3_0_0_Wdu00_Px + B1280, ch_Back3_0_0_Wdu00_Py), New Size(182, 236)), New Rectangle(New Point(0, 0), New Size(182, 236)), GraphicsUnit.Pixel)
+            g.DrawImage(Img, New Rectangle(New Point(ch_Back3_0_0_Wdu00_Px + 1920, ch_Back3_0_0_Wdu00_Py), New Size(182, 236)), New Rectangle(New Point(0, 0), New Size(182, 236)), GraphicsUnit.Pixel)
+        End Using
     End Sub
     Sub DisplayBack2_0_0_Wu01_Ptn1_1_1(ByVal CanvasWork As Bitmap, ByVal Img As Image)
-        Graphics.FromImage(CanvasWork).DrawImage(Img, New Rectangle(New Point(ch_Back3_0_0_Wdu00_Px + 70, ch_Back3_0_0_Wdu00_Py), New Size(182, 236)), New Rectangle(New Point(0, 0), New Size(182, 236)), GraphicsUnit.Pixel)
-        Graphics.FromImage(CanvasWork).DrawImage(Img, New Rectangle(New Point(ch_Back3_0_0_Wdu00_Px + 70 + 640, ch_Back3_0_0_Wdu00_Py), New Size(182, 236)), New Rectangle(New Point(0, 0), New Size(182, 236)), GraphicsUnit.Pixel)
-        Graphics.FromImage(CanvasWork).DrawImage(Img, New Rectangle(New Point(ch_Back3_0_0_Wdu00_Px + 70 + B1280, ch_Back3_0_0_Wdu00_Py), New Size(182, 236)), New Rectangle(New Point(0, 0), New Size(182, 236)), GraphicsUnit.Pixel)
-        Graphics.FromImage(CanvasWork).DrawImage(Img, New Rectangle(New Point(ch_Back3_0_0_Wdu00_Px + 70 + 1920, ch_Back3_0_0_Wdu00_Py), New Size(182, 236)), New Rectangle(New Point(0, 0), New Size(182, 236)), GraphicsUnit.Pixel)
+        Using g As Graphics = Graphics.FromImage(CanvasWork)
+            g.DrawImage(Img, New Rectangle(New Point(ch_Back3_0_0_Wdu00_Px + 70, ch_Back3_0_0_Wdu00_Py), New Size(182, 236)), New Rectangle(New Point(0, 0), New Size(182, 236)), GraphicsUnit.Pixel)
+            g.DrawImage(Img, New Rectangle(New Point(ch_Back3_0_0_Wdu00_Px + 70 + 640, ch_Back3_0_0_Wdu00_Py), New Size(182, 236)), New Rectangle(New Point(0, 0), New Size(182, 236)), GraphicsUnit.Pixel)
+            g.DrawImage(Img, New Rectangle(New Point(ch_Back3_0_0_Wdu00_Px + 70 + B1280, ch_Back3_0_0_Wdu00_Py), New Size(182, 236)), New Rectangle(New Point(0, 0), New Size(182, 236)), GraphicsUnit.Pixel)
+            g.DrawImage(Img, New Rectangle(New Point(ch_Back3_0_0_Wdu00_Px + 70 + 1920, ch_Back3_0_0_Wdu00_Py), New Size(182, 236)), New Rectangle(New Point(0, 0), New Size(182, 236)), GraphicsUnit.Pixel)
+        End Using
     End Sub
     Sub DisplayBack0_0_0(ByVal CanvasWork As Bitmap)
         ' Before game time -401 nothing is drawn here.
