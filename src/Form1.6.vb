@@ -357,36 +357,38 @@ Partial Public Class Form1
     ''' position.
     ''' </summary>
     Public Sub DisplayJiki1_1_1(ByVal CanvasWork As Bitmap)
+        Using g As Graphics = Graphics.FromImage(CanvasWork)
         ' Only m_Jiki_No 1 to 3 draw anything.
         If m_Jiki_No = 1 Then
             ' The flame is 8 × BkfCnt1_1 wide, 0 to 80 pixels, with its right edge fixed at Px +
             ' 13 so it grows leftward. At step 10 it spans Px - 67 to Px + 13. It is drawn before
             ' the ship so the ship covers it.
-            Graphics.FromImage(CanvasWork).DrawImage(PicJiki01_Bkf01.Image, ch_Jiki1_1_Px - 8 * ch_Jiki1_1_BkfCnt1_1 + 13, ch_Jiki1_1_Py + 16, 8 * ch_Jiki1_1_BkfCnt1_1, 38)
+            g.DrawImage(PicJiki01_Bkf01.Image, ch_Jiki1_1_Px - 8 * ch_Jiki1_1_BkfCnt1_1 + 13, ch_Jiki1_1_Py + 16, 8 * ch_Jiki1_1_BkfCnt1_1, 38)
             If Tenmetu = 1 Then
                 ' Source row 60 × Acn picks one 120×60 frame. Acn reaches 9, so the blink image
                 ' needs at least 600 pixels of height.
-                Graphics.FromImage(CanvasWork).DrawImage(PicJiki01t.Image, New Rectangle(New Point(ch_Jiki1_1_Px, ch_Jiki1_1_Py), New Size(120, 60)), New Rectangle(New Point(0, 60 * ch_Jiki1_1_Acn), New Size(120, 60)), GraphicsUnit.Pixel)
+                g.DrawImage(PicJiki01t.Image, New Rectangle(New Point(ch_Jiki1_1_Px, ch_Jiki1_1_Py), New Size(120, 60)), New Rectangle(New Point(0, 60 * ch_Jiki1_1_Acn), New Size(120, 60)), GraphicsUnit.Pixel)
             Else
-                Graphics.FromImage(CanvasWork).DrawImage(PicJiki01.Image, ch_Jiki1_1_Px, ch_Jiki1_1_Py, 120, 60)
+                g.DrawImage(PicJiki01.Image, ch_Jiki1_1_Px, ch_Jiki1_1_Py, 120, 60)
             End If
         End If
         If m_Jiki_No = 2 Then
-            Graphics.FromImage(CanvasWork).DrawImage(PicJiki02_Bkf01.Image, ch_Jiki1_1_Px - 8 * ch_Jiki1_1_BkfCnt1_1 + 13, ch_Jiki1_1_Py + 6, 8 * ch_Jiki1_1_BkfCnt1_1, 40)
+            g.DrawImage(PicJiki02_Bkf01.Image, ch_Jiki1_1_Px - 8 * ch_Jiki1_1_BkfCnt1_1 + 13, ch_Jiki1_1_Py + 6, 8 * ch_Jiki1_1_BkfCnt1_1, 40)
             If Tenmetu = 1 Then
-                Graphics.FromImage(CanvasWork).DrawImage(PicJiki02t.Image, New Rectangle(New Point(ch_Jiki1_1_Px, ch_Jiki1_1_Py), New Size(120, 60)), New Rectangle(New Point(0, 60 * ch_Jiki1_1_Acn), New Size(120, 60)), GraphicsUnit.Pixel)
+                g.DrawImage(PicJiki02t.Image, New Rectangle(New Point(ch_Jiki1_1_Px, ch_Jiki1_1_Py), New Size(120, 60)), New Rectangle(New Point(0, 60 * ch_Jiki1_1_Acn), New Size(120, 60)), GraphicsUnit.Pixel)
             Else
-                Graphics.FromImage(CanvasWork).DrawImage(PicJiki02.Image, ch_Jiki1_1_Px, ch_Jiki1_1_Py, 120, 60)
+                g.DrawImage(PicJiki02.Image, ch_Jiki1_1_Px, ch_Jiki1_1_Py, 120, 60)
             End If
         End If
         If m_Jiki_No = 3 Then
-            Graphics.FromImage(CanvasWork).DrawImage(PicJiki03_Bkf01.Image, ch_Jiki1_1_Px - 8 * ch_Jiki1_1_BkfCnt1_1 + 13, ch_Jiki1_1_Py + 6, 8 * ch_Jiki1_1_BkfCnt1_1, 50)
+            g.DrawImage(PicJiki03_Bkf01.Image, ch_Jiki1_1_Px - 8 * ch_Jiki1_1_BkfCnt1_1 + 13, ch_Jiki1_1_Py + 6, 8 * ch_Jiki1_1_BkfCnt1_1, 50)
             If Tenmetu = 1 Then
-                Graphics.FromImage(CanvasWork).DrawImage(PicJiki03t.Image, New Rectangle(New Point(ch_Jiki1_1_Px, ch_Jiki1_1_Py), New Size(120, 60)), New Rectangle(New Point(0, 60 * ch_Jiki1_1_Acn), New Size(120, 60)), GraphicsUnit.Pixel)
+                g.DrawImage(PicJiki03t.Image, New Rectangle(New Point(ch_Jiki1_1_Px, ch_Jiki1_1_Py), New Size(120, 60)), New Rectangle(New Point(0, 60 * ch_Jiki1_1_Acn), New Size(120, 60)), GraphicsUnit.Pixel)
             Else
-                Graphics.FromImage(CanvasWork).DrawImage(PicJiki03.Image, ch_Jiki1_1_Px, ch_Jiki1_1_Py, 120, 60)
+                g.DrawImage(PicJiki03.Image, ch_Jiki1_1_Px, ch_Jiki1_1_Py, 120, 60)
             End If
         End If
+        End Using
     End Sub
 
     ''' <summary>
