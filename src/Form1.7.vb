@@ -495,6 +495,8 @@ Partial Public Class Form1
 						End If
 
 						If cg = 55 And m_GameTime >= 4600 Then
+							' Create the state of bang with bitmap.
+							ch_Teki1_1_BonBon(cg) = 1
 						End If
 
 

@@ -133,6 +133,16 @@ Public Class GameplayTests
             Tick(f, 80)
             Assert.True(GetValue(f, "m_Itemusuu") > 0)
             Assert.True(GetValue(f, "ch_Item1_1_Jiki1_1_Speed") > 0)
+
+            StartStage(f, 4700, 100, 100)
+            CallSub(f, "PutTeki1_1p", 55, 450, 160, 0, 0)
+            Press(f, Keys.Space)
+            Dim exploded = False
+            For i = 1 To 60
+                Tick(f)
+                exploded = exploded Or DirectCast(GetValue(f, "ch_Teki1_1_BonBon"), Integer())(55) = 1
+            Next
+            Assert.True(exploded)
         End Using
     End Sub
 
