@@ -35,13 +35,15 @@ Partial Public Class Form1
                             ' 2 down, not from the shot. It uses its own untransformed Graphics,
                             ' so it is never rotated. Only m_Back_No 1..7 picks a sprite; any
                             ' other value draws nothing.
-                            If m_Back_No = 1 Then Graphics.FromImage(CanvasWork).DrawImage(PicJiki01_Shot1_1_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
-                            If m_Back_No = 2 Then Graphics.FromImage(CanvasWork).DrawImage(PicJiki01_Shot1_2_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
-                            If m_Back_No = 3 Then Graphics.FromImage(CanvasWork).DrawImage(PicJiki01_Shot1_3_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
-                            If m_Back_No = 4 Then Graphics.FromImage(CanvasWork).DrawImage(PicJiki01_Shot1_4_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
-                            If m_Back_No = 5 Then Graphics.FromImage(CanvasWork).DrawImage(PicJiki01_Shot1_5_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
-                            If m_Back_No = 6 Then Graphics.FromImage(CanvasWork).DrawImage(PicJiki01_Shot1_6_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
-                            If m_Back_No = 7 Then Graphics.FromImage(CanvasWork).DrawImage(PicJiki01_Shot1_7_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                            Using StfGraph As Graphics = Graphics.FromImage(CanvasWork)
+                            If m_Back_No = 1 Then StfGraph.DrawImage(PicJiki01_Shot1_1_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                            If m_Back_No = 2 Then StfGraph.DrawImage(PicJiki01_Shot1_2_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                            If m_Back_No = 3 Then StfGraph.DrawImage(PicJiki01_Shot1_3_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                            If m_Back_No = 4 Then StfGraph.DrawImage(PicJiki01_Shot1_4_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                            If m_Back_No = 5 Then StfGraph.DrawImage(PicJiki01_Shot1_5_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                            If m_Back_No = 6 Then StfGraph.DrawImage(PicJiki01_Shot1_6_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                            If m_Back_No = 7 Then StfGraph.DrawImage(PicJiki01_Shot1_7_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                            End Using
                             '本弾
                             ch_Jiki1_1_Shot1_1_Stf(BlitSpot) = 0
                         End If
@@ -139,6 +141,8 @@ Partial Public Class Form1
                             ' enemies explodes on each of them before it retires.
                             EnemyBlitSpot = EnemyBlitSpot + 1
                         Loop Until EnemyBlitSpot > ch_Teki1_1_MAX
+                        Graph.Dispose()
+                        mat.Dispose()
                     End If
                 End If
                 '自機(2)
@@ -149,13 +153,15 @@ Partial Public Class Form1
                         ' m_Jiki_No values other than 1..3 skip all drawing and hit testing, but
                         ' the slot loop still runs.
                         If ch_Jiki1_1_Shot1_1_No >= 0 And ch_Jiki1_1_Shot1_1_No <= 11 Then
-                            If m_Back_No = 1 Then Graphics.FromImage(CanvasWork).DrawImage(PicJiki02_Shot2_1_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
-                            If m_Back_No = 2 Then Graphics.FromImage(CanvasWork).DrawImage(PicJiki02_Shot2_2_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
-                            If m_Back_No = 3 Then Graphics.FromImage(CanvasWork).DrawImage(PicJiki02_Shot2_3_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
-                            If m_Back_No = 4 Then Graphics.FromImage(CanvasWork).DrawImage(PicJiki02_Shot2_4_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
-                            If m_Back_No = 5 Then Graphics.FromImage(CanvasWork).DrawImage(PicJiki02_Shot2_5_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
-                            If m_Back_No = 6 Then Graphics.FromImage(CanvasWork).DrawImage(PicJiki02_Shot2_6_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
-                            If m_Back_No = 7 Then Graphics.FromImage(CanvasWork).DrawImage(PicJiki02_Shot2_7_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                            Using StfGraph As Graphics = Graphics.FromImage(CanvasWork)
+                            If m_Back_No = 1 Then StfGraph.DrawImage(PicJiki02_Shot2_1_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                            If m_Back_No = 2 Then StfGraph.DrawImage(PicJiki02_Shot2_2_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                            If m_Back_No = 3 Then StfGraph.DrawImage(PicJiki02_Shot2_3_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                            If m_Back_No = 4 Then StfGraph.DrawImage(PicJiki02_Shot2_4_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                            If m_Back_No = 5 Then StfGraph.DrawImage(PicJiki02_Shot2_5_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                            If m_Back_No = 6 Then StfGraph.DrawImage(PicJiki02_Shot2_6_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                            If m_Back_No = 7 Then StfGraph.DrawImage(PicJiki02_Shot2_7_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                            End Using
                             '本弾
                             ch_Jiki1_1_Shot1_1_Stf(BlitSpot) = 0
                         End If
@@ -230,6 +236,8 @@ Partial Public Class Form1
                             ' several enemies in a single frame.
                             EnemyBlitSpot = EnemyBlitSpot + 1
                         Loop Until EnemyBlitSpot > ch_Teki1_1_MAX
+                        Graph.Dispose()
+                        mat.Dispose()
                     End If
                 End If
                 '自機(3)
@@ -239,13 +247,15 @@ Partial Public Class Form1
                         ' Ship 3 follows the same charge rule as the other ships. Stf clears only
                         ' while No is 0..11.
                         If ch_Jiki1_1_Shot1_1_No >= 0 And ch_Jiki1_1_Shot1_1_No <= 11 Then
-                            If m_Back_No = 1 Then Graphics.FromImage(CanvasWork).DrawImage(PicJiki03_Shot3_1_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
-                            If m_Back_No = 2 Then Graphics.FromImage(CanvasWork).DrawImage(PicJiki03_Shot3_2_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
-                            If m_Back_No = 3 Then Graphics.FromImage(CanvasWork).DrawImage(PicJiki03_Shot3_3_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
-                            If m_Back_No = 4 Then Graphics.FromImage(CanvasWork).DrawImage(PicJiki03_Shot3_4_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
-                            If m_Back_No = 5 Then Graphics.FromImage(CanvasWork).DrawImage(PicJiki03_Shot3_5_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
-                            If m_Back_No = 6 Then Graphics.FromImage(CanvasWork).DrawImage(PicJiki03_Shot3_6_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
-                            If m_Back_No = 7 Then Graphics.FromImage(CanvasWork).DrawImage(PicJiki03_Shot3_7_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                            Using StfGraph As Graphics = Graphics.FromImage(CanvasWork)
+                            If m_Back_No = 1 Then StfGraph.DrawImage(PicJiki03_Shot3_1_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                            If m_Back_No = 2 Then StfGraph.DrawImage(PicJiki03_Shot3_2_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                            If m_Back_No = 3 Then StfGraph.DrawImage(PicJiki03_Shot3_3_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                            If m_Back_No = 4 Then StfGraph.DrawImage(PicJiki03_Shot3_4_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                            If m_Back_No = 5 Then StfGraph.DrawImage(PicJiki03_Shot3_5_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                            If m_Back_No = 6 Then StfGraph.DrawImage(PicJiki03_Shot3_6_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                            If m_Back_No = 7 Then StfGraph.DrawImage(PicJiki03_Shot3_7_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                            End Using
                             '本弾
                             ch_Jiki1_1_Shot1_1_Stf(BlitSpot) = 0
                         End If
@@ -317,6 +327,8 @@ Partial Public Class Form1
                             End If
                             EnemyBlitSpot = EnemyBlitSpot + 1
                         Loop Until EnemyBlitSpot > ch_Teki1_1_MAX
+                        Graph.Dispose()
+                        mat.Dispose()
                     End If
                 End If
 
