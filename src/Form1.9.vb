@@ -68,6 +68,7 @@ Partial Public Class Form1
 #Region "自機のショットの表示（ch_Jiki1_Stb1_Shot1_1_1_Px/Py使用）"
 
     Public Sub DisplayJiki1_1_Shot1_1_1_Stb1_1_1(CanvasWork As Bitmap)
+        Using g As Graphics = Graphics.FromImage(CanvasWork)
 
         ' Shots are always moved, but they are drawn only while m_Teki_Bakuen_On is 1.
         If m_Teki_Bakuen_On = 1 Then
@@ -81,7 +82,7 @@ Partial Public Class Form1
                             ' - 2k, shifted by k - 8, so every fragment stays centred on (Px, Py).
                             ' For example, k = 3 is 10 x 10 with its corner at Px - 5. The strip
                             ' needs 8 cells, 64 px wide.
-                            Graphics.FromImage(CanvasWork).DrawImage(
+                            g.DrawImage(
                             PicHahenen_0_7.Image, New Rectangle(
                             New Point(ch_Jiki1_1_Stb1_1_Shot1_1_Px(i, j, k) + (k * 1) - 8,
                                       ch_Jiki1_1_Stb1_1_Shot1_1_Py(i, j, k) + (k * 1) - 8),
@@ -93,6 +94,7 @@ Partial Public Class Form1
             Next i
         End If
 
+        End Using
     End Sub
 
 #End Region
@@ -196,6 +198,7 @@ Partial Public Class Form1
     End Sub
 
     Public Sub DisplayJiki1_1_Bakuhatuen1_1_0(CanvasWork As Bitmap)
+        Using g As Graphics = Graphics.FromImage(CanvasWork)
 
         'ch_Jiki1_Bakuhatuen1_1_0
         For i As Integer = 0 To ch_Jiki1_1_Bakuhatuen1_1_0_MAX
@@ -209,7 +212,7 @@ Partial Public Class Form1
                             ' Each band takes one 80 x 80 cell at x = 80 * n and centres it on (x,
                             ' y) by subtracting half the size: 20, 40, 60 and 80 px for cells 1,
                             ' 2, 3 and 5. The source strip needs to be at least 480 px wide.
-                            Graphics.FromImage(CanvasWork).DrawImage(PicZbak5bb.Image,
+                            g.DrawImage(PicZbak5bb.Image,
                                                          New Rectangle(
                                  New Point(ch_Jiki1_1_Bakuhatuen1_1_0_x(i) - 10 + 0 + 0,
                                            ch_Jiki1_1_Bakuhatuen1_1_0_y(i) - 10 + 0 + 0),
@@ -219,7 +222,7 @@ Partial Public Class Form1
                                  New Size(80, 80)), GraphicsUnit.Pixel)
                         End If
                         If i >= 16 And i <= 31 Then
-                            Graphics.FromImage(CanvasWork).DrawImage(PicZbak5bb.Image,
+                            g.DrawImage(PicZbak5bb.Image,
                                                          New Rectangle(
                                  New Point(ch_Jiki1_1_Bakuhatuen1_1_0_x(i) - 20 + 0 + 0,
                                            ch_Jiki1_1_Bakuhatuen1_1_0_y(i) - 20 + 0 + 0),
@@ -229,7 +232,7 @@ Partial Public Class Form1
                                  New Size(80, 80)), GraphicsUnit.Pixel)
                         End If
                         If i >= 32 And i <= 47 Then
-                            Graphics.FromImage(CanvasWork).DrawImage(PicZbak5bb.Image,
+                            g.DrawImage(PicZbak5bb.Image,
                                                          New Rectangle(
                                  New Point(ch_Jiki1_1_Bakuhatuen1_1_0_x(i) - 30 + 0 + 0,
                                            ch_Jiki1_1_Bakuhatuen1_1_0_y(i) - 30 + 0 + 0),
@@ -239,7 +242,7 @@ Partial Public Class Form1
                                  New Size(80, 80)), GraphicsUnit.Pixel)
                         End If
                         If i >= 48 And i <= ch_Teki1_1_Bakuhatuen1_1_0_MAX Then
-                            Graphics.FromImage(CanvasWork).DrawImage(PicZbak5bb.Image,
+                            g.DrawImage(PicZbak5bb.Image,
                                                          New Rectangle(
                                  New Point(ch_Jiki1_1_Bakuhatuen1_1_0_x(i) - 40 + 0 + 0,
                                            ch_Jiki1_1_Bakuhatuen1_1_0_y(i) - 40 + 0 + 0),
@@ -250,7 +253,7 @@ Partial Public Class Form1
                         End If
                         ' From index 65 on, the bands repeat the size steps of the first group.
                         If i >= 65 And i <= 79 Then
-                            Graphics.FromImage(CanvasWork).DrawImage(PicZbak5bb.Image,
+                            g.DrawImage(PicZbak5bb.Image,
                                                          New Rectangle(
                                  New Point(ch_Jiki1_1_Bakuhatuen1_1_0_x(i) - 10 + 0 + 0,
                                            ch_Jiki1_1_Bakuhatuen1_1_0_y(i) - 10 + 0 + 0),
@@ -260,7 +263,7 @@ Partial Public Class Form1
                                  New Size(80, 80)), GraphicsUnit.Pixel)
                         End If
                         If i >= 80 And i <= 96 Then
-                            Graphics.FromImage(CanvasWork).DrawImage(PicZbak5bb.Image,
+                            g.DrawImage(PicZbak5bb.Image,
                                                          New Rectangle(
                                  New Point(ch_Jiki1_1_Bakuhatuen1_1_0_x(i) - 20 + 0 + 0,
                                            ch_Jiki1_1_Bakuhatuen1_1_0_y(i) - 20 + 0 + 0),
@@ -270,7 +273,7 @@ Partial Public Class Form1
                                  New Size(80, 80)), GraphicsUnit.Pixel)
                         End If
                         If i >= 98 And i <= 109 Then
-                            Graphics.FromImage(CanvasWork).DrawImage(PicZbak5bb.Image,
+                            g.DrawImage(PicZbak5bb.Image,
                                                          New Rectangle(
                                  New Point(ch_Jiki1_1_Bakuhatuen1_1_0_x(i) - 30 + 0 + 0,
                                            ch_Jiki1_1_Bakuhatuen1_1_0_y(i) - 30 + 0 + 0),
@@ -280,7 +283,7 @@ Partial Public Class Form1
                                  New Size(80, 80)), GraphicsUnit.Pixel)
                         End If
                         If i >= 110 And i <= ch_Jiki1_1_Bakuhatuen1_1_0_MAX Then
-                            Graphics.FromImage(CanvasWork).DrawImage(PicZbak5bb.Image,
+                            g.DrawImage(PicZbak5bb.Image,
                                                          New Rectangle(
                                  New Point(ch_Jiki1_1_Bakuhatuen1_1_0_x(i) - 40 + 0 + 0,
                                            ch_Jiki1_1_Bakuhatuen1_1_0_y(i) - 40 + 0 + 0),
@@ -294,6 +297,7 @@ Partial Public Class Form1
             End If
         Next i
 
+        End Using
     End Sub
 
 #End Region
@@ -301,13 +305,14 @@ Partial Public Class Form1
 #Region "自機１の横回転刃連射眼⑫（連射無し）:Jiki1_3_Blade1_1_12_1（BNO連射）"
 
     Public Sub Draw_Ptn_Jiki1_1_BladeCircle1_1_1(CanvasWork As Bitmap, Img As Image, Kakudo As Integer)
+        Using g As Graphics = Graphics.FromImage(CanvasWork)
 
         ' In the grow phase the blade widens rightward from the fixed left edge Px + 120, while
         ' its top moves up 5 per count to keep the vertical centre at Py + 30. Count 1 has size 0
         ' and draws nothing; count 10 gives 378 x 90.
         If ch_Jiki1_1_BonBon_Cnt >= 1 And ch_Jiki1_1_BonBon_Cnt <= 10 Then
             'ボンボンの場合
-            Graphics.FromImage(CanvasWork).DrawImage(Img,
+            g.DrawImage(Img,
                                                      New Rectangle(
                                                      New Point(ch_Jiki1_1_Px + 120,
                                                                ch_Jiki1_1_Py + 30 - (5 * (ch_Jiki1_1_BonBon_Cnt - 1))),
@@ -338,6 +343,8 @@ Partial Public Class Form1
                                      New Size(420, 100)),
                                      New Rectangle(New Point(0, 0), New Size(420, 100)),
                                                      GraphicsUnit.Pixel)
+            gContext1_1.Dispose()
+            GrMat1_1.Dispose()
             '回転し終わり
         End If
         ' The shrink phase mirrors the grow phase: count 31 is full size 420 x 100 and count 41
@@ -345,7 +352,7 @@ Partial Public Class Form1
         ' blade is drawn twice in the same place on that frame.
         If ch_Jiki1_1_BonBon_Cnt >= 31 And ch_Jiki1_1_BonBon_Cnt <= 41 Then
             'ボンボンの場合
-            Graphics.FromImage(CanvasWork).DrawImage(Img,
+            g.DrawImage(Img,
                                                      New Rectangle(
                                                      New Point(ch_Jiki1_1_Px + 120,
                                                                ch_Jiki1_1_Py + 30 - 50 + (5 * (ch_Jiki1_1_BonBon_Cnt - 31))),
@@ -355,6 +362,7 @@ Partial Public Class Form1
                                                      GraphicsUnit.Pixel)
         End If
 
+        End Using
     End Sub
 
     Public Sub DisplayJiki1_1_BladeCircle1_1_1(CanvasWork As Bitmap)
@@ -662,6 +670,8 @@ Partial Public Class Form1
                                                  New Point(ch_Item1_1_x(i, j), ch_Item1_1_y(i, j)),
                                                  New Size(32, 16)), New Rectangle(
                                               New Point(0, 0), New Size(32, 16)), GraphicsUnit.Pixel)
+                                    gContext1_1_1.Dispose()
+                                    GrMat1_1_1.Dispose()
                                 End If
                             End If
                         Next j
