@@ -41,6 +41,8 @@ Partial Public Class Form1
                             g.DrawImage(PicZak1y_Bkf00.Image, ch_Teki1_1_Px(a) - 5 + 20 * 7 \ 4, ch_Teki1_1_Py(a) - 5 + 5, 5 * ch_Teki1_1_BkfCnt1_1(a), 26)
 
                             g.DrawImage(PicZak1y.Image, ch_Teki1_1_Px(a) - 5, ch_Teki1_1_Py(a) - 5, 40, 40)
+                            g.Dispose()
+                            mat.Dispose()
                         End If
 
                     End If
@@ -52,11 +54,13 @@ Partial Public Class Form1
                             ' always drawn upright.
                             g = Graphics.FromImage(CanvasWork)
                             g.DrawImage(PicZak1y_Bkf00.Image, ch_Teki1_1_Px(a) - 5 + 20 * 7 \ 4, ch_Teki1_1_Py(a) - 5 + 5, 5 * ch_Teki1_1_BkfCnt1_1(a), 26)
+                            g.Dispose()
 
                             ' Another fresh Graphics, again with no transform; the body goes on
                             ' after the flame so it lies on top.
                             g = Graphics.FromImage(CanvasWork)
                             g.DrawImage(PicZak1y.Image, ch_Teki1_1_Px(a) - 5, ch_Teki1_1_Py(a) - 5, 40, 40)
+                            g.Dispose()
                         End If
 
                     End If
@@ -75,6 +79,8 @@ Partial Public Class Form1
                             ' must stay first.
                             g.DrawImage(PicZak2y_Bkf00.Image, ch_Teki1_1_Px(a) - 10 + 9 * 5, ch_Teki1_1_Py(a) - 10 + 5, 6 * ch_Teki1_1_BkfCnt1_1(a), 40)
                             g.DrawImage(PicZak2y.Image, ch_Teki1_1_Px(a) - 10, ch_Teki1_1_Py(a) - 10, 50, 50)
+                            g.Dispose()
+                            mat.Dispose()
                         End If
                     End If
 
@@ -84,8 +90,10 @@ Partial Public Class Form1
                         ' background.
                         g = Graphics.FromImage(CanvasWork)
                         g.DrawImage(PicZak2y_Bkf00.Image, ch_Teki1_1_Px(a) - 10 + 9 * 5, ch_Teki1_1_Py(a) - 10 + 5, 6 * ch_Teki1_1_BkfCnt1_1(a), 40)
+                        g.Dispose()
                         g = Graphics.FromImage(CanvasWork)
                         g.DrawImage(PicZak2y.Image, ch_Teki1_1_Px(a) - 10, ch_Teki1_1_Py(a) - 10, 50, 50)
+                        g.Dispose()
                     End If
 
                     'ステージ2・ロボの敵本体外部用の点杖
@@ -93,30 +101,40 @@ Partial Public Class Form1
                         Teki1_1_Kaihei2_8(a)
                         g = Graphics.FromImage(CanvasWork)
                         g.DrawImage(PicSt2_Sfs0_4.Image, ch_Teki1_1_Px(a) - 75 - 49 - 4, ch_Teki1_1_Py(a) - 30 - 42 + 60, 50, 50)
+                        g.Dispose()
                         g = Graphics.FromImage(CanvasWork)
                         ' One unrotated copy is drawn first, then two more at twice and four times
                         ' the same summed angle. All three turn about the strip's left end, middle
                         ' height (Px - 75, top + 10), so they fan out from one point.
                         g.DrawImage(PicSt2_Sfs0_8.Image, ch_Teki1_1_Px(a) - 75 - 49 + 49, ch_Teki1_1_Py(a) - 30 - 42 + 9, 250, 20)
+                        g.Dispose()
                         mat = New Drawing2D.Matrix
                         mat.RotateAt(-2 * ch_Teki1_1_Rt1_2(a) + 2 * ch_Teki1_1_Rt1_3(a) - 2 * ch_Teki1_1_Rt1_4(a) + 2 * ch_Teki1_1_Rt1_5(a) - 2 * ch_Teki1_1_Rt1_6(a), New Point(ch_Teki1_1_Px(a) - 75 - 49 + 49, ch_Teki1_1_Py(a) - 30 - 42 + 9 + 10))
                         g = Graphics.FromImage(CanvasWork)
                         g.Transform = mat
                         g.DrawImage(PicSt2_Sfs0_8.Image, ch_Teki1_1_Px(a) - 75 - 49 + 49, ch_Teki1_1_Py(a) - 30 - 42 + 9, 250, 20)
+                        g.Dispose()
+                        mat.Dispose()
                         mat = New Drawing2D.Matrix
                         mat.RotateAt(-4 * ch_Teki1_1_Rt1_2(a) + 4 * ch_Teki1_1_Rt1_3(a) - 4 * ch_Teki1_1_Rt1_4(a) + 4 * ch_Teki1_1_Rt1_5(a) - 4 * ch_Teki1_1_Rt1_6(a), New Point(ch_Teki1_1_Px(a) - 75 - 49 + 49, ch_Teki1_1_Py(a) - 30 - 42 + 9 + 10))
                         g = Graphics.FromImage(CanvasWork)
                         g.Transform = mat
                         g.DrawImage(PicSt2_Sfs0_8.Image, ch_Teki1_1_Px(a) - 75 - 49 + 49, ch_Teki1_1_Py(a) - 30 - 42 + 9, 250, 20)
+                        g.Dispose()
+                        mat.Dispose()
                         g = Graphics.FromImage(CanvasWork)
                         g.DrawImage(PicSt2_Sfs0_3.Image, ch_Teki1_1_Px(a) - 75 - 49, ch_Teki1_1_Py(a) - 30 - 42, 80, 100)
+                        g.Dispose()
                         g = Graphics.FromImage(CanvasWork)
                         g.DrawImage(PicSt2_Sfs0_5.Image, ch_Teki1_1_Px(a) - 75 - 49 - 70, ch_Teki1_1_Py(a) - 30 - 42 + 34, 100, 50)
+                        g.Dispose()
                         g = Graphics.FromImage(CanvasWork)
                         ' This part slides left 3 pixels per unit of Rt1_2 and is not rotated.
                         g.DrawImage(PicSt2_Sfs0_7.Image, ch_Teki1_1_Px(a) - 75 - 49 - 70 - 48 - 224 + 30 - 3 * ch_Teki1_1_Rt1_2(a), ch_Teki1_1_Py(a) - 30 - 42 + 34 + 32 + 49, 280, 40)
+                        g.Dispose()
                         g = Graphics.FromImage(CanvasWork)
                         g.DrawImage(PicSt2_Sfs0_6.Image, ch_Teki1_1_Px(a) - 75 - 49 - 70 - 48, ch_Teki1_1_Py(a) - 30 - 42 + 34 + 32, 100, 60)
+                        g.Dispose()
                         mat = New Drawing2D.Matrix
                         ' At zero angle inputs the part sits at 135 degrees. Each unit of Rt1_3,
                         ' Rt1_4 or Rt1_5 takes off 4.5 degrees; 10 units in total bring it to 90.
@@ -130,6 +148,8 @@ Partial Public Class Form1
                         g.DrawImage(PicSt2_Sfs0_1_Bkf00.Image, ch_Teki1_1_Px(a) - 75 + 105 + 103, ch_Teki1_1_Py(a) - 30 + 18 + ch_Teki1_1_Bkf1_1_Hn1_1_MAX, 10 * ch_Teki1_1_BkfCnt1_1(a), 72)
                         g.DrawImage(PicSt2_Sfs0_1.Image, ch_Teki1_1_Px(a) - 75 + 105, ch_Teki1_1_Py(a) - 30 + 18, 120, 120)
                         g.DrawImage(PicSt2_Sfs0_2.Image, ch_Teki1_1_Px(a) - 75, ch_Teki1_1_Py(a) - 30 + 21, 100, 120)
+                        g.Dispose()
+                        mat.Dispose()
 
                     End If
 
@@ -137,8 +157,10 @@ Partial Public Class Form1
                     If a = 19 Or a = 20 Then
                         g = Graphics.FromImage(CanvasWork)
                         g.DrawImage(PicSt2_Sfs0_0_Op0_0_Bkf00.Image, ch_Teki1_1_Px(a) - 55 + 125, ch_Teki1_1_Py(a) - 13 + 11, 8 * ch_Teki1_1_BkfCnt1_1(a), 36)
+                        g.Dispose()
                         g = Graphics.FromImage(CanvasWork)
                         g.DrawImage(PicSt2_Sfs0_0_Op0_0.Image, ch_Teki1_1_Px(a) - 55, ch_Teki1_1_Py(a) - 13, 140, ch_Teki1_1_MAX)
+                        g.Dispose()
                     End If
 
                     'ステージ2・ロボの敵足０・１
@@ -155,6 +177,8 @@ Partial Public Class Form1
                         g = Graphics.FromImage(CanvasWork)
                         g.Transform = mat
                         g.DrawImage(PicSt2_Robo0_2.Image, ch_Teki1_1_Px(a) - 167 - 109, ch_Teki1_1_Py(a) - 114 + 88, 296, 60)
+                        g.Dispose()
+                        mat.Dispose()
 
                         mat = New Drawing2D.Matrix
                         mat.RotateAt(0 - ch_Teki1_1_Rtk1_2(a), New Point(ch_Teki1_1_Px(a) - 167 + 258, ch_Teki1_1_Py(a) - 114 + 105 + 49))
@@ -165,12 +189,15 @@ Partial Public Class Form1
                         ' grow.
                         g.DrawImage(PicSt2_Robo0_1_Bkf00.Image, ch_Teki1_1_Px(a) - 167 + 258 + 302, ch_Teki1_1_Py(a) - 114 + 105 + 29, 160 - ((160 \ 10) * ch_Teki1_1_BkfCnt1_1(a)), 30)
                         g.DrawImage(PicSt2_Robo0_1.Image, ch_Teki1_1_Px(a) - 167 + 258, ch_Teki1_1_Py(a) - 114 + 105, 336, 132)
+                        g.Dispose()
+                        mat.Dispose()
 
                         g = Graphics.FromImage(CanvasWork)
                         ' The body goes between the two leg pairs: the pair drawn before it is
                         ' hidden behind it, and the pair drawn after it covers it. Moving this
                         ' draw changes which leg is in front.
                         g.DrawImage(PicSt2_Robo0_0.Image, ch_Teki1_1_Px(a) - 167, ch_Teki1_1_Py(a) - 114, 364, 258)
+                        g.Dispose()
 
                         mat = New Drawing2D.Matrix
                         mat.RotateAt(ch_Teki1_1_Rtk1_2(a), New Point(ch_Teki1_1_Px(a) - 167 + 258, ch_Teki1_1_Py(a) - 114 + 105 + 49))
@@ -178,12 +205,16 @@ Partial Public Class Form1
                         g.Transform = mat
                         g.DrawImage(PicSt2_Robo0_1_Bkf00.Image, ch_Teki1_1_Px(a) - 167 + 258 + 302, ch_Teki1_1_Py(a) - 114 + 105 + 29, 160 - ((160 \ 10) * ch_Teki1_1_BkfCnt1_1(a)), 30)
                         g.DrawImage(PicSt2_Robo0_1.Image, ch_Teki1_1_Px(a) - 167 + 258, ch_Teki1_1_Py(a) - 114 + 105, 336, 132)
+                        g.Dispose()
+                        mat.Dispose()
 
                         mat = New Drawing2D.Matrix
                         mat.RotateAt(-0.5 * ch_Teki1_1_Rtk1_2(a), New Point(ch_Teki1_1_Px(a) - 167 - 109 + 274, ch_Teki1_1_Py(a) - 114 + 88 + 60))
                         g = Graphics.FromImage(CanvasWork)
                         g.Transform = mat
                         g.DrawImage(PicSt2_Robo0_2.Image, ch_Teki1_1_Px(a) - 167 - 109, ch_Teki1_1_Py(a) - 114 + 88, 296, 60)
+                        g.Dispose()
+                        mat.Dispose()
                     End If
 
                     'ステージ2・虎の敵足０・１
@@ -201,26 +232,38 @@ Partial Public Class Form1
                         g.DrawImage(PicSt2_Sfs1_0.Image, ch_Teki1_1_Px(a) - 75, ch_Teki1_1_Py(a) - 30, 180, 90)
                         g.DrawImage(PicSt2_Sfs1_1_Bkf00.Image, ch_Teki1_1_Px(a) - 75 + ch_Jiki1_1_Bakuhatuen1_1_0_MAX + 75 + 19, ch_Teki1_1_Py(a) - 30 - 55 + 33, 11 * ch_Teki1_1_BkfCnt1_1(a), 102)
                         g.DrawImage(PicSt2_Sfs1_1.Image, ch_Teki1_1_Px(a) - 75 + ch_Jiki1_1_Bakuhatuen1_1_0_MAX, ch_Teki1_1_Py(a) - 30 - 55, 110, 180)
+                        g.Dispose()
+                        mat.Dispose()
                         g = Graphics.FromImage(CanvasWork)
                         g.DrawImage(PicSt2_Sfs1_4.Image, ch_Teki1_1_Px(a) - 75 - 65 + 45 + 61, ch_Teki1_1_Py(a) - 30 + 51 + 52 + 44, 50, 50)
+                        g.Dispose()
                         g = Graphics.FromImage(CanvasWork)
                         g.DrawImage(PicSt2_Sfs1_3.Image, ch_Teki1_1_Px(a) - 75 - 65 + 45, ch_Teki1_1_Py(a) - 30 + 51 + 52, 150, 60)
+                        g.Dispose()
                         g = Graphics.FromImage(CanvasWork)
                         g.DrawImage(PicSt2_Sfs1_2.Image, ch_Teki1_1_Px(a) - 75 - 65, ch_Teki1_1_Py(a) - 30 + 51, 150, 60)
+                        g.Dispose()
                         g = Graphics.FromImage(CanvasWork)
                         g.DrawImage(PicSt2_Sfs1_5.Image, ch_Teki1_1_Px(a) - 75 - 65 + 45 + 61 - 113, ch_Teki1_1_Py(a) - 30 + 51 + 52 + 44 + 21, 260, 40)
+                        g.Dispose()
                         g = Graphics.FromImage(CanvasWork)
                         g.DrawImage(PicSt2_Sfs1_7.Image, ch_Teki1_1_Px(a) - 75 - 65 - 48 + 24, ch_Teki1_1_Py(a) - 30 + 51 - ch_Teki1_1_Bkf1_1_Hn1_1_MAX + 21, 50, 50)
+                        g.Dispose()
                         g = Graphics.FromImage(CanvasWork)
                         g.DrawImage(PicSt2_Sfs1_6.Image, ch_Teki1_1_Px(a) - 75 - 65 - 48, ch_Teki1_1_Py(a) - 30 + 51 - ch_Teki1_1_Bkf1_1_Hn1_1_MAX, 100, 46)
+                        g.Dispose()
                         g = Graphics.FromImage(CanvasWork)
                         g.DrawImage(PicSt2_Sfs1_9.Image, ch_Teki1_1_Px(a) - 75 - 65 - 48 + 24 - 41 - 65, ch_Teki1_1_Py(a) - 30 + 51 - ch_Teki1_1_Bkf1_1_Hn1_1_MAX + 21 + 31 - 6, 100, 50)
+                        g.Dispose()
                         g = Graphics.FromImage(CanvasWork)
                         g.DrawImage(PicSt2_Sfs1_8.Image, ch_Teki1_1_Px(a) - 75 - 65 - 48 + 24 - 41, ch_Teki1_1_Py(a) - 30 + 51 - ch_Teki1_1_Bkf1_1_Hn1_1_MAX + 21 + 31, 80, 40)
+                        g.Dispose()
                         g = Graphics.FromImage(CanvasWork)
                         g.DrawImage(PicSt2_Sfs1_10.Image, ch_Teki1_1_Px(a) - 75 - 65 - 48 + 24 - 41 - 264, ch_Teki1_1_Py(a) - 30 + 51 - ch_Teki1_1_Bkf1_1_Hn1_1_MAX + 21 + 31 + 33, 340, 38)
+                        g.Dispose()
                         g = Graphics.FromImage(CanvasWork)
                         g.DrawImage(PicSt2_Sfs1_11.Image, ch_Teki1_1_Px(a) - 75 + 20, ch_Teki1_1_Py(a) - 30 - 124, 176, 204)
+                        g.Dispose()
 
                         mat = New Drawing2D.Matrix
                         mat.RotateAt(-1 * ch_Teki1_1_Rtk1_2(a), New Point(ch_Teki1_1_Px(a) - 75, ch_Teki1_1_Py(a) - 30 + 45))
@@ -229,6 +272,8 @@ Partial Public Class Form1
                         g.DrawImage(PicSt2_Sfs1_0.Image, ch_Teki1_1_Px(a) - 75, ch_Teki1_1_Py(a) - 30, 180, 90)
                         g.DrawImage(PicSt2_Sfs1_1_Bkf00.Image, ch_Teki1_1_Px(a) - 75 + ch_Jiki1_1_Bakuhatuen1_1_0_MAX + 75 + 19, ch_Teki1_1_Py(a) - 30 - 55 + 33, 11 * ch_Teki1_1_BkfCnt1_1(a), 102)
                         g.DrawImage(PicSt2_Sfs1_1.Image, ch_Teki1_1_Px(a) - 75 + ch_Jiki1_1_Bakuhatuen1_1_0_MAX, ch_Teki1_1_Py(a) - 30 - 55, 110, 180)
+                        g.Dispose()
+                        mat.Dispose()
 
                     End If
 
@@ -240,10 +285,13 @@ Partial Public Class Form1
                         ' These parts shift by twice the Rt1_* values each frame, without
                         ' rotation, so they slide relative to the body drawn after them.
                         g.DrawImage(PicSt2_Sfs1_0_Op0_1.Image, ch_Teki1_1_Px(a) - 15 - 70 + 20 - 2 * ch_Teki1_1_Rt1_2(a), ch_Teki1_1_Py(a) - 25 + 30 - 2 * ch_Teki1_1_Rt1_3(a) + 2 * ch_Teki1_1_Rt1_4(a) + 2 * ch_Teki1_1_Rt1_5(a), 100, 40)
+                        g.Dispose()
                         g = Graphics.FromImage(CanvasWork)
                         g.DrawImage(PicSt2_Sfs1_0_Op0_0_Bkf00.Image, ch_Teki1_1_Px(a) - 15 + 53, ch_Teki1_1_Py(a) - 25 + 17, 8 * ch_Teki1_1_BkfCnt1_1(a), 52)
+                        g.Dispose()
                         g = Graphics.FromImage(CanvasWork)
                         g.DrawImage(PicSt2_Sfs1_0_Op0_0.Image, ch_Teki1_1_Px(a) - 15, ch_Teki1_1_Py(a) - 25, 60, 80)
+                        g.Dispose()
                     End If
 
                     'ステージ2・巨人型の敵本体外部用
@@ -260,18 +308,24 @@ Partial Public Class Form1
                         ' Flame width 80 - 8 * BkfCnt1_1: 80 at count 0, 0 at 10.
                         g.DrawImage(PicSt2_Sfs4_7_Bkf00.Image, ch_Teki1_1_Px(a) - 167 - 109 + 166 - 33 - 10 + 3 - 104 + 412, ch_Teki1_1_Py(a) - 114 + 88 - 24 - 1 - 67 - ch_Teki1_1_Bkf1_1_Hn1_1_MAX - 63 + 20, 80 - (80 \ 10) * ch_Teki1_1_BkfCnt1_1(a), 48)
                         g.DrawImage(PicSt2_Sfs4_7.Image, ch_Teki1_1_Px(a) - 167 - 109 + 166 - 33 - 10 + 3 - 104, ch_Teki1_1_Py(a) - 114 + 88 - 24 - 1 - 67 - ch_Teki1_1_Bkf1_1_Hn1_1_MAX - 63, 420, 100)
+                        g.Dispose()
+                        mat.Dispose()
 
                         mat = New Drawing2D.Matrix
                         mat.RotateAt(-0.5 * ch_Teki1_1_Rtk1_2(a), New Point(ch_Teki1_1_Px(a) - 167 - 109 + 166 - 33 - 10 - 82 - 32 - 441 + 520, ch_Teki1_1_Py(a) - 114 + 88 - 24 - 1 - 67 + 30 - 14 - 16 + 50))
                         g = Graphics.FromImage(CanvasWork)
                         g.Transform = mat
                         g.DrawImage(PicSt2_Sfs4_5.Image, ch_Teki1_1_Px(a) - 167 - 109 + 166 - 33 - 10 - 82 - 32 - 441, ch_Teki1_1_Py(a) - 114 + 88 - 24 - 1 - 67 + 30 - 14 - 16, 520, 100)
+                        g.Dispose()
+                        mat.Dispose()
 
                         mat = New Drawing2D.Matrix
                         mat.RotateAt(0.5 * ch_Teki1_1_Rtk1_2(a), New Point(ch_Teki1_1_Px(a) - 167 - 109 + 274, ch_Teki1_1_Py(a) - 114 + 88 + 60))
                         g = Graphics.FromImage(CanvasWork)
                         g.Transform = mat
                         g.DrawImage(PicSt2_Robo0_2.Image, ch_Teki1_1_Px(a) - 167 - 109, ch_Teki1_1_Py(a) - 114 + 88, 296, 60)
+                        g.Dispose()
+                        mat.Dispose()
 
                         mat = New Drawing2D.Matrix
                         mat.RotateAt(0 - ch_Teki1_1_Rtk1_2(a), New Point(ch_Teki1_1_Px(a) - 167 + 258, ch_Teki1_1_Py(a) - 114 + 105 + 49))
@@ -279,9 +333,12 @@ Partial Public Class Form1
                         g.Transform = mat
                         g.DrawImage(PicSt2_Robo0_1_Bkf00.Image, ch_Teki1_1_Px(a) - 167 + 258 + 302, ch_Teki1_1_Py(a) - 114 + 105 + 29, 160 - ((160 \ 10) * ch_Teki1_1_BkfCnt1_1(a)), 30)
                         g.DrawImage(PicSt2_Robo0_1.Image, ch_Teki1_1_Px(a) - 167 + 258, ch_Teki1_1_Py(a) - 114 + 105, 336, 132)
+                        g.Dispose()
+                        mat.Dispose()
 
                         g = Graphics.FromImage(CanvasWork)
                         g.DrawImage(PicSt2_Robo0_0.Image, ch_Teki1_1_Px(a) - 167, ch_Teki1_1_Py(a) - 114, 364, 258)
+                        g.Dispose()
 
                         mat = New Drawing2D.Matrix
                         mat.RotateAt(ch_Teki1_1_Rtk1_2(a), New Point(ch_Teki1_1_Px(a) - 167 + 258, ch_Teki1_1_Py(a) - 114 + 105 + 49))
@@ -289,38 +346,51 @@ Partial Public Class Form1
                         g.Transform = mat
                         g.DrawImage(PicSt2_Robo0_1_Bkf00.Image, ch_Teki1_1_Px(a) - 167 + 258 + 302, ch_Teki1_1_Py(a) - 114 + 105 + 29, 160 - ((160 \ 10) * ch_Teki1_1_BkfCnt1_1(a)), 30)
                         g.DrawImage(PicSt2_Robo0_1.Image, ch_Teki1_1_Px(a) - 167 + 258, ch_Teki1_1_Py(a) - 114 + 105, 336, 132)
+                        g.Dispose()
+                        mat.Dispose()
 
                         mat = New Drawing2D.Matrix
                         mat.RotateAt(-0.5 * ch_Teki1_1_Rtk1_2(a), New Point(ch_Teki1_1_Px(a) - 167 - 109 + 274, ch_Teki1_1_Py(a) - 114 + 88 + 60))
                         g = Graphics.FromImage(CanvasWork)
                         g.Transform = mat
                         g.DrawImage(PicSt2_Robo0_2.Image, ch_Teki1_1_Px(a) - 167 - 109, ch_Teki1_1_Py(a) - 114 + 88, 296, 60)
+                        g.Dispose()
+                        mat.Dispose()
 
                         g = Graphics.FromImage(CanvasWork)
                         g.DrawImage(PicSt2_Sfs4_0.Image, ch_Teki1_1_Px(a) - 167 - 109 + 166, ch_Teki1_1_Py(a) - 114 + 88 - 24, 50, 50)
+                        g.Dispose()
 
                         g = Graphics.FromImage(CanvasWork)
                         g.DrawImage(PicSt2_Sfs4_2.Image, ch_Teki1_1_Px(a) - 167 - 109 + 166 - 33 - 10, ch_Teki1_1_Py(a) - 114 + 88 - 24 - 1 - 67, 140, 90)
+                        g.Dispose()
 
                         g = Graphics.FromImage(CanvasWork)
                         g.DrawImage(PicSt2_Sfs4_1.Image, ch_Teki1_1_Px(a) - 167 - 109 + 166 - 33, ch_Teki1_1_Py(a) - 114 + 88 - 24 - 1, 100, 50)
+                        g.Dispose()
 
                         g = Graphics.FromImage(CanvasWork)
                         g.DrawImage(PicSt2_Sfs4_3.Image, ch_Teki1_1_Px(a) - 167 - 109 + 166 - 33 - 10 - 82, ch_Teki1_1_Py(a) - 114 + 88 - 24 - 1 - 67 + 30, 150, 60)
+                        g.Dispose()
 
                         g = Graphics.FromImage(CanvasWork)
                         g.DrawImage(PicSt2_Sfs4_4.Image, ch_Teki1_1_Px(a) - 167 - 109 + 166 - 33 - 10 - 82 - 32, ch_Teki1_1_Py(a) - 114 + 88 - 24 - 1 - 67 + 30 - 14, 120, 60)
+                        g.Dispose()
 
                         mat = New Drawing2D.Matrix
                         mat.RotateAt(0.5 * ch_Teki1_1_Rtk1_2(a), New Point(ch_Teki1_1_Px(a) - 167 - 109 + 166 - 33 - 10 - 82 - 32 - 441 + 520, ch_Teki1_1_Py(a) - 114 + 88 - 24 - 1 - 67 + 30 - 14 - 16 + 50))
                         g = Graphics.FromImage(CanvasWork)
                         g.Transform = mat
                         g.DrawImage(PicSt2_Sfs4_5.Image, ch_Teki1_1_Px(a) - 167 - 109 + 166 - 33 - 10 - 82 - 32 - 441, ch_Teki1_1_Py(a) - 114 + 88 - 24 - 1 - 67 + 30 - 14 - 16, 520, 100)
+                        g.Dispose()
+                        mat.Dispose()
 
                         g = Graphics.FromImage(CanvasWork)
                         g.DrawImage(PicSt2_Sfs4_6_Bkf00.Image, ch_Teki1_1_Px(a) - 167 - 109 + 166 - 33 - 10 + 3 + 178, ch_Teki1_1_Py(a) - 114 + 88 - 24 - 1 - 67 - ch_Teki1_1_Bkf1_1_Hn1_1_MAX + 22, 80 - (80 \ 10) * ch_Teki1_1_BkfCnt1_1(a), 52)
+                        g.Dispose()
                         g = Graphics.FromImage(CanvasWork)
                         g.DrawImage(PicSt2_Sfs4_6.Image, ch_Teki1_1_Px(a) - 167 - 109 + 166 - 33 - 10 + 3, ch_Teki1_1_Py(a) - 114 + 88 - 24 - 1 - 67 - ch_Teki1_1_Bkf1_1_Hn1_1_MAX, 200, 100)
+                        g.Dispose()
 
                         mat = New Drawing2D.Matrix
                         mat.RotateAt(-0.5 * ch_Teki1_1_Rtk1_2(a), New Point(ch_Teki1_1_Px(a) - 167 - 109 + 166 - 33 - 10 + 3 - 104 + 210, ch_Teki1_1_Py(a) - 114 + 88 - 24 - 1 - 67 - ch_Teki1_1_Bkf1_1_Hn1_1_MAX - 63 + 50))
@@ -328,6 +398,8 @@ Partial Public Class Form1
                         g.Transform = mat
                         g.DrawImage(PicSt2_Sfs4_7_Bkf00.Image, ch_Teki1_1_Px(a) - 167 - 109 + 166 - 33 - 10 + 3 - 104 + 412, ch_Teki1_1_Py(a) - 114 + 88 - 24 - 1 - 67 - ch_Teki1_1_Bkf1_1_Hn1_1_MAX - 63 + 20, 80 - (80 \ 10) * ch_Teki1_1_BkfCnt1_1(a), 48)
                         g.DrawImage(PicSt2_Sfs4_7.Image, ch_Teki1_1_Px(a) - 167 - 109 + 166 - 33 - 10 + 3 - 104, ch_Teki1_1_Py(a) - 114 + 88 - 24 - 1 - 67 - ch_Teki1_1_Bkf1_1_Hn1_1_MAX - 63, 420, 100)
+                        g.Dispose()
+                        mat.Dispose()
 
                     End If
 
@@ -345,32 +417,45 @@ Partial Public Class Form1
                         g.DrawImage(PicSt2_Sfs2_0.Image, ch_Teki1_1_Px(a) - 80, ch_Teki1_1_Py(a) - 45, 190, 120)
                         g.DrawImage(PicSt2_Sfs2_1_Bkf00.Image, ch_Teki1_1_Px(a) - 80 + 138 + 126, ch_Teki1_1_Py(a) - 45 - 67 + 53, 160 - ((160 \ 10) * ch_Teki1_1_BkfCnt1_1(a)), 130)
                         g.DrawImage(PicSt2_Sfs2_1.Image, ch_Teki1_1_Px(a) - 80 + 138, ch_Teki1_1_Py(a) - 45 - 67, 150, 240)
+                        g.Dispose()
+                        mat.Dispose()
                         g = Graphics.FromImage(CanvasWork)
                         g.DrawImage(PicSt2_Sfs2_4.Image, ch_Teki1_1_Px(a) - 80 - 125 + 36 - 112, ch_Teki1_1_Py(a) - 45 + 70 - 4 + 133, 150, 46)
+                        g.Dispose()
                         g = Graphics.FromImage(CanvasWork)
                         g.DrawImage(PicSt2_Sfs2_3.Image, ch_Teki1_1_Px(a) - 80 - 125 + 36, ch_Teki1_1_Py(a) - 45 + 70 - 4, 150, 240)
+                        g.Dispose()
 
                         mat = New Drawing2D.Matrix
                         mat.RotateAt(-0.5 * ch_Teki1_1_Rtk1_2(a), New Point(ch_Teki1_1_Px(a) - 80 - 125 - 66 - 125 - 271 + 350, ch_Teki1_1_Py(a) - 45 + 70 - 25 + 74 - 24 + 35))
                         g = Graphics.FromImage(CanvasWork)
                         g.Transform = mat
                         g.DrawImage(PicSt2_Sfs2_8.Image, ch_Teki1_1_Px(a) - 80 - 125 - 66 - 125 - 271, ch_Teki1_1_Py(a) - 45 + 70 - 25 + 74 - 24, 350, 70)
+                        g.Dispose()
+                        mat.Dispose()
                         g = Graphics.FromImage(CanvasWork)
                         g.DrawImage(PicSt2_Sfs2_6.Image, ch_Teki1_1_Px(a) - 80 - 125 - 66 - 31, ch_Teki1_1_Py(a) - 45 + 70 - 25 + 28, 130, 114)
+                        g.Dispose()
                         g = Graphics.FromImage(CanvasWork)
                         g.DrawImage(PicSt2_Sfs2_9.Image, ch_Teki1_1_Px(a) - 80 - 125 - 66 - 125 + 50, ch_Teki1_1_Py(a) - 45 + 70 - 25 + 74 - 28, 50, 50)
+                        g.Dispose()
 
                         mat = New Drawing2D.Matrix
                         mat.RotateAt(0.5 * ch_Teki1_1_Rtk1_2(a), New Point(ch_Teki1_1_Px(a) - 80 - 125 - 66 - 125 - 271 + 350, ch_Teki1_1_Py(a) - 45 + 70 - 25 + 74 - 24 + 35))
                         g = Graphics.FromImage(CanvasWork)
                         g.Transform = mat
                         g.DrawImage(PicSt2_Sfs2_8.Image, ch_Teki1_1_Px(a) - 80 - 125 - 66 - 125 - 271, ch_Teki1_1_Py(a) - 45 + 70 - 25 + 74 - 24, 350, 70)
+                        g.Dispose()
+                        mat.Dispose()
                         g = Graphics.FromImage(CanvasWork)
                         g.DrawImage(PicSt2_Sfs2_7.Image, ch_Teki1_1_Px(a) - 80 - 125 - 66 - 125, ch_Teki1_1_Py(a) - 45 + 70 - 25 + 74, 150, 70)
+                        g.Dispose()
                         g = Graphics.FromImage(CanvasWork)
                         g.DrawImage(PicSt2_Sfs2_5.Image, ch_Teki1_1_Px(a) - 80 - 125 - 66, ch_Teki1_1_Py(a) - 45 + 70 - 25, 150, 80)
+                        g.Dispose()
                         g = Graphics.FromImage(CanvasWork)
                         g.DrawImage(PicSt2_Sfs2_2.Image, ch_Teki1_1_Px(a) - 80 - 125, ch_Teki1_1_Py(a) - 45 + 70, 250, 130)
+                        g.Dispose()
 
                         mat = New Drawing2D.Matrix
                         mat.RotateAt(-0.8 * ch_Teki1_1_Rtk1_2(a), New Point(ch_Teki1_1_Px(a) - 80, ch_Teki1_1_Py(a) - 45 + 60))
@@ -379,6 +464,8 @@ Partial Public Class Form1
                         g.DrawImage(PicSt2_Sfs2_0.Image, ch_Teki1_1_Px(a) - 80, ch_Teki1_1_Py(a) - 45, 190, 120)
                         g.DrawImage(PicSt2_Sfs2_1_Bkf00.Image, ch_Teki1_1_Px(a) - 80 + 138 + 126, ch_Teki1_1_Py(a) - 45 - 67 + 53, 160 - ((160 \ 10) * ch_Teki1_1_BkfCnt1_1(a)), 130)
                         g.DrawImage(PicSt2_Sfs2_1.Image, ch_Teki1_1_Px(a) - 80 + 138, ch_Teki1_1_Py(a) - 45 - 67, 150, 240)
+                        g.Dispose()
+                        mat.Dispose()
                     End If
 
                     'ステージ2・子どもの敵本体用の点舌口
@@ -387,12 +474,16 @@ Partial Public Class Form1
 
                         g = Graphics.FromImage(CanvasWork)
                         g.DrawImage(PicSt2_Sfs2_2_Op0_0.Image, ch_Teki1_1_Px(a) - 20 - 39 - 116 + 40 - 4 * ch_Teki1_1_Rt1_3(a), ch_Teki1_1_Py(a) - 40 + 25 + 38 - 20 + 2 * ch_Teki1_1_Rt1_4(a), 150, 28)
+                        g.Dispose()
                         g = Graphics.FromImage(CanvasWork)
                         g.DrawImage(PicSt2_Sfs2_1_Op0_0.Image, ch_Teki1_1_Px(a) - 20 - 39 + 30 - 3 * ch_Teki1_1_Rt1_2(a), ch_Teki1_1_Py(a) - 40 + 25, 50, 50)
+                        g.Dispose()
                         g = Graphics.FromImage(CanvasWork)
                         g.DrawImage(PicSt2_Sfs2_0_Op0_0_Bkf00.Image, ch_Teki1_1_Px(a) - 20 + 61, ch_Teki1_1_Py(a) - 40 + 22, 9 * ch_Teki1_1_BkfCnt1_1(a), 62)
+                        g.Dispose()
                         g = Graphics.FromImage(CanvasWork)
                         g.DrawImage(PicSt2_Sfs2_0_Op0_0.Image, ch_Teki1_1_Px(a) - 20, ch_Teki1_1_Py(a) - 40, 70, 110)
+                        g.Dispose()
 
                     End If
 
@@ -403,10 +494,13 @@ Partial Public Class Form1
                         ' 1.5 + 0.1 gives a factor of 1.6 per unit of Rt1_3, Rt1_4 and Rt1_5 in
                         ' the vertical offset.
                         g.DrawImage(PicSt2_Sfs2_1_Op1_0.Image, ch_Teki1_1_Px(a) - 10 - 54 + 30 - 3 * ch_Teki1_1_Rt1_2(a), CSng(ch_Teki1_1_Py(a) - 10 + 28 - (1.5 + 0.1) * ch_Teki1_1_Rt1_3(a) + (1.5 + 0.1) * ch_Teki1_1_Rt1_4(a) + (1.5 + 0.1) * ch_Teki1_1_Rt1_5(a)), 80, 20)
+                        g.Dispose()
                         g = Graphics.FromImage(CanvasWork)
                         g.DrawImage(PicSt2_Sfs2_0_Op1_0_Bkf00.Image, ch_Teki1_1_Px(a) - 10 + 46, ch_Teki1_1_Py(a) - 10 + 7, 7 * ch_Teki1_1_BkfCnt1_1(a), 36)
+                        g.Dispose()
                         g = Graphics.FromImage(CanvasWork)
                         g.DrawImage(PicSt2_Sfs2_0_Op1_0.Image, ch_Teki1_1_Px(a) - 10, ch_Teki1_1_Py(a) - 10, 50, 50)
+                        g.Dispose()
                     End If
 
                     ' The last slot in the loop range is drawn by its own routine, after the same
