@@ -15,12 +15,12 @@ Partial Public Class Form1
 	''' Color_Y sets only the text colour.
 	''' </summary>
 	Public Sub DisplayScoreRanking1_1_1(ByVal CanvasWork As System.Drawing.Bitmap, ByVal Suu7001 As Integer, ByVal Suu7500 As Integer, ByVal Color_Y As System.Drawing.Color)
-		Using g As Graphics = Graphics.FromImage(CanvasWork)
 		
 		' Nothing is drawn outside m_Back_No 1 to 7 or outside the Suu7001 to Suu7500 window. Both
 		' ends of each range are included.
 		If (m_Back_No >= 1 And m_Back_No <= 7) Then
 			If (m_GameTime >= Suu7001 And m_GameTime <= Suu7500) Then
+				Using g As Graphics = Graphics.FromImage(CanvasWork)
 				
 				' Every element's x comes from 1389 - 6 * (m_GameTime - Suu7001). The panel enters
 				' at x 1389 and moves 6 pixels left per m_GameTime step. With Suu7001 = 8500,
@@ -157,10 +157,10 @@ Partial Public Class Form1
                     g.DrawImage(PicLayerCg14_3.Image, New Rectangle(New Point(Int(1389 - 6 * (m_GameTime - Suu7001) + 800 + 400), 60), New Size(270, 600)), New Rectangle(New Point(0, 0), New Size(270, 600)), GraphicsUnit.Pixel)
 				End If
 				
+				End Using
 			End If
 		End If
 		
-		End Using
     End Sub
 
     ''' <summary>

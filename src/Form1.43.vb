@@ -361,11 +361,11 @@ Partial Public Class Form1
         End Using
     End Sub
     Public Sub DisplayJikiSelect1_1_1(ByVal CanvasWork As Bitmap)
-        Using g As Graphics = Graphics.FromImage(CanvasWork)
         ' The select screens show only on background 0, during the 401 ticks from -1200 to -800 of
         ' m_GameTime. An m_Jiki_No outside 1 to 3 draws nothing.
         If m_Back_No = 0 Then
             If m_GameTime >= -1200 And m_GameTime <= -800 Then
+                Using g As Graphics = Graphics.FromImage(CanvasWork)
                 If m_Jiki_No = 1 Then
                     ' The picture is stretched to the whole 1280 by 720 canvas whatever its own
                     ' size, and the picture box must hold an image.
@@ -377,15 +377,14 @@ Partial Public Class Form1
                 If m_Jiki_No = 3 Then
                     g.DrawImage(PicJikiSelect1_2.Image, 0, 0, B1280, B720)
                 End If
+                End Using
             End If
         End If
-        End Using
     End Sub
     ''*********************************************************
 
 
     Public Sub Draw_2DTextCg1_1_0(ByVal CanvasWork As Bitmap, ByVal ImageCg As Image, ByVal Suu200 As Integer)
-        Using g As Graphics = Graphics.FromImage(CanvasWork)
 
         'Rem//***** m_GameTimeは　GameStart後のTimerとする  *****************************
         'Rem//***************************************************************************************************************************************
@@ -414,9 +413,11 @@ Partial Public Class Form1
         End If
 
         If m_GameTime >= 37 + Suu200 And m_GameTime <= 163 + Suu200 Then
+            Using g As Graphics = Graphics.FromImage(CanvasWork)
             ' The hold phase draws 400 by 200 at 440,260, centred on 640,360. The phases together
             ' cover ticks 1 to 200 after Suu200: 36 grow, 127 hold, 37 shrink.
             g.DrawImage(ImageCg, 440, 260, 400, 200)
+            End Using
         End If
 
         If m_GameTime >= 164 + Suu200 And m_GameTime <= 200 + Suu200 Then
@@ -435,11 +436,9 @@ Partial Public Class Form1
             'Rem///*****縮小イメージエンド***************************************
         End If
 
-        End Using
     End Sub
 
     Public Sub Draw_2DTextCg1_1_1(ByVal CanvasWork As Bitmap, ByVal ImageCg As Image, ByVal Suu200 As Integer)
-        Using g As Graphics = Graphics.FromImage(CanvasWork)
 
         'Rem//***** m_GameTimeは　GameStart後のTimerとする  *****************************
         'Rem//***************************************************************************************************************************************
@@ -462,7 +461,9 @@ Partial Public Class Form1
         End If
 
         If m_GameTime >= 37 + Suu200 And m_GameTime <= 163 + Suu200 Then
+            Using g As Graphics = Graphics.FromImage(CanvasWork)
             g.DrawImage(ImageCg, 440, 260, 400, 200)
+            End Using
         End If
 
         If m_GameTime >= 164 + Suu200 And m_GameTime <= 200 + Suu200 Then
@@ -479,7 +480,6 @@ Partial Public Class Form1
             'Rem///*****回転付き縮小イメージエンド***************************************
         End If
 
-        End Using
     End Sub
 
 End Class

@@ -68,10 +68,10 @@ Partial Public Class Form1
 #Region "自機のショットの表示（ch_Jiki1_Stb1_Shot1_1_1_Px/Py使用）"
 
     Public Sub DisplayJiki1_1_Shot1_1_1_Stb1_1_1(CanvasWork As Bitmap)
-        Using g As Graphics = Graphics.FromImage(CanvasWork)
 
         ' Shots are always moved, but they are drawn only while m_Teki_Bakuen_On is 1.
         If m_Teki_Bakuen_On = 1 Then
+            Using g As Graphics = Graphics.FromImage(CanvasWork)
             'ショットの表示（自機２～自機３は画面最後尾）
             '自機１（自機１　自機２　自機３）中倍率（1.0 1.5 2.0）小キズ 表示
             For i As Integer = 0 To ch_Teki1_1_MAX
@@ -92,9 +92,9 @@ Partial Public Class Form1
                     Next k
                 Next j
             Next i
+            End Using
         End If
 
-        End Using
     End Sub
 
 #End Region
