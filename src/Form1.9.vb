@@ -272,7 +272,7 @@ Partial Public Class Form1
                                  New Point(80 * 2, 0),
                                  New Size(80, 80)), GraphicsUnit.Pixel)
                         End If
-                        If i >= 98 And i <= 109 Then
+                        If i >= 97 And i <= 109 Then
                             g.DrawImage(PicZbak5bb.Image,
                                                          New Rectangle(
                                  New Point(ch_Jiki1_1_Bakuhatuen1_1_0_x(i) - 30 + 0 + 0,
@@ -519,10 +519,12 @@ Partial Public Class Form1
                         ch_Item1_1_drt1_1(i, j) = 0
                     End If
 
-                    ' dx and dy are speeds along the angle dr1_1, not screen offsets. With dx = dy
-                    ' = 0 after contact, the item stays put.
-                    ch_Item1_1_x(i, j) += ch_Item1_1_dx(i, j) * Math.Cos(ch_Item1_1_dr1_1(i, j))
-                    ch_Item1_1_y(i, j) += ch_Item1_1_dy(i, j) * Math.Sin(ch_Item1_1_dr1_1(i, j))
+                    ' dx and dy are speeds along the angle dr1_1, not screen offsets. The move is
+                    ' skipped during contact, so the item stays put.
+                    If ch_Item1_1_Active2(i, j) <> 1 Then
+                        ch_Item1_1_x(i, j) += ch_Item1_1_dx(i, j) * Math.Cos(ch_Item1_1_dr1_1(i, j))
+                        ch_Item1_1_y(i, j) += ch_Item1_1_dy(i, j) * Math.Sin(ch_Item1_1_dr1_1(i, j))
+                    End If
 
                 End If
                 '自機１にアイテム１がヒットした

@@ -130,7 +130,19 @@ Public Class GameplayTests
             Assert.True(GetValue(f, "m_Score_p1") > 0)
             Assert.Equal(0, GetValue(f, "m_Score_p2"))
             Assert.True(Active(f, "ch_Item1_1_Active"))
-            Tick(f, 80)
+            Dim contact = DirectCast(GetValue(f, "ch_Item1_1_Active2"), Integer(,))
+            Dim itemX = DirectCast(GetValue(f, "ch_Item1_1_x"), Integer(,))
+            Dim itemY = DirectCast(GetValue(f, "ch_Item1_1_y"), Integer(,))
+            Dim held As Integer() = Nothing
+            For i = 1 To 80
+                Tick(f)
+                If held Is Nothing AndAlso contact(5, 0) = 1 Then
+                    held = {itemX(5, 0), itemY(5, 0)}
+                    Tick(f)
+                    Assert.Equal(held, {itemX(5, 0), itemY(5, 0)})
+                End If
+            Next
+            Assert.NotNull(held)
             Assert.True(GetValue(f, "m_Itemusuu") > 0)
             Assert.True(GetValue(f, "ch_Item1_1_Jiki1_1_Speed") > 0)
 
