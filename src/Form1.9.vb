@@ -305,13 +305,13 @@ Partial Public Class Form1
 #Region "自機１の横回転刃連射眼⑫（連射無し）:Jiki1_3_Blade1_1_12_1（BNO連射）"
 
     Public Sub Draw_Ptn_Jiki1_1_BladeCircle1_1_1(CanvasWork As Bitmap, Img As Image, Kakudo As Integer)
-        Using g As Graphics = Graphics.FromImage(CanvasWork)
 
         ' In the grow phase the blade widens rightward from the fixed left edge Px + 120, while
         ' its top moves up 5 per count to keep the vertical centre at Py + 30. Count 1 has size 0
         ' and draws nothing; count 10 gives 378 x 90.
         If ch_Jiki1_1_BonBon_Cnt >= 1 And ch_Jiki1_1_BonBon_Cnt <= 10 Then
             'ボンボンの場合
+            Using g As Graphics = Graphics.FromImage(CanvasWork)
             g.DrawImage(Img,
                                                      New Rectangle(
                                                      New Point(ch_Jiki1_1_Px + 120,
@@ -320,6 +320,7 @@ Partial Public Class Form1
                                                               10 * (ch_Jiki1_1_BonBon_Cnt - 1))),
                                                      New Rectangle(New Point(0, 0), New Size(420, 100)),
                                                      GraphicsUnit.Pixel)
+            End Using
         End If
         ' The full-size blade is 420 x 100 with its top 50 above the pivot, so it is centred
         ' vertically on the pivot and sweeps around its left end.
@@ -352,6 +353,7 @@ Partial Public Class Form1
         ' blade is drawn twice in the same place on that frame.
         If ch_Jiki1_1_BonBon_Cnt >= 31 And ch_Jiki1_1_BonBon_Cnt <= 41 Then
             'ボンボンの場合
+            Using g As Graphics = Graphics.FromImage(CanvasWork)
             g.DrawImage(Img,
                                                      New Rectangle(
                                                      New Point(ch_Jiki1_1_Px + 120,
@@ -360,9 +362,9 @@ Partial Public Class Form1
                                                     100 - (10 * (ch_Jiki1_1_BonBon_Cnt - 31)))),
                                                      New Rectangle(New Point(0, 0), New Size(420, 100)),
                                                      GraphicsUnit.Pixel)
+            End Using
         End If
 
-        End Using
     End Sub
 
     Public Sub DisplayJiki1_1_BladeCircle1_1_1(CanvasWork As Bitmap)
