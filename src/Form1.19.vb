@@ -265,11 +265,11 @@ Partial Public Class Form1
                                        CInt(ch_Teki1_1_V3_Val1_0_0_x(ie0, ie1)),
                                        CInt(ch_Teki1_1_V3_Val1_0_0_y(ie0, ie1))))
 
-                        Dim _textureG0 As Graphics = Graphics.FromImage(CanvasWork)
-                        _textureG0.Transform = Mtx20
+                        Dim g As Graphics = Graphics.FromImage(CanvasWork)
+                        g.Transform = Mtx20
 
                         If ie0 = 18 Then
-                            _textureG0.DrawImage(
+                            g.DrawImage(
                                    PicSt2_Sfs0_2_Val01.Image,
                                     New Rectangle(New Point(
                                     CInt(ch_Teki1_1_V3_Val1_0_0_x(ie0, ie1) - 26),
@@ -280,7 +280,7 @@ Partial Public Class Form1
 
                         End If
 
-                        _textureG0.Dispose()
+                        g.Dispose()
                         Mtx20.Dispose()
 
                     End If
@@ -300,11 +300,11 @@ Partial Public Class Form1
                                        CInt(ch_Teki1_1_V3_Val1_0_0_x(ie0b, ie1b)),
                                        CInt(ch_Teki1_1_V3_Val1_0_0_y(ie0b, ie1b))))
 
-                        Dim _textureG0 As Graphics = Graphics.FromImage(CanvasWork)
-                        _textureG0.Transform = Mtx20
+                        Dim g As Graphics = Graphics.FromImage(CanvasWork)
+                        g.Transform = Mtx20
                         If ie0b >= 21 And ie0b <= ch_Teki1_1_Bkf1_1_Hn1_1_MAX Then
 
-                            _textureG0.DrawImage(
+                            g.DrawImage(
                                    PicSt2_Robo0_0_Val01.Image,
                                     New Rectangle(New Point(
                                     CInt(ch_Teki1_1_V3_Val1_0_0_x(ie0b, ie1b) - 25),
@@ -318,7 +318,7 @@ Partial Public Class Form1
                         ' This check is separate from the range check above, so if 24 lies in that
                         ' range, both sprites are drawn for the same shot.
                         If ie0b = 24 Then
-                            _textureG0.DrawImage(
+                            g.DrawImage(
                                    PicSt2_Sfs1_5_Val00.Image,
                                     New Rectangle(New Point(
                                     CInt(ch_Teki1_1_V3_Val1_0_0_x(ie0b, ie1b) - 29),
@@ -328,7 +328,7 @@ Partial Public Class Form1
                                     New Size(58, 24)), GraphicsUnit.Pixel)
 
                         End If
-                        _textureG0.Dispose()
+                        g.Dispose()
                         Mtx20.Dispose()
                     End If
                 Next
@@ -346,10 +346,10 @@ Partial Public Class Form1
                                        CInt(ch_Teki1_1_V3_Val1_0_0_x(ie0c, ie1c)),
                                        CInt(ch_Teki1_1_V3_Val1_0_0_y(ie0c, ie1c))))
 
-                        Dim _textureG0 As Graphics = Graphics.FromImage(CanvasWork)
-                        _textureG0.Transform = Mtx20
+                        Dim g As Graphics = Graphics.FromImage(CanvasWork)
+                        g.Transform = Mtx20
                         If ie0c = 33 Then
-                            _textureG0.DrawImage(
+                            g.DrawImage(
                                   PicSt2_Sfs2_4_Val00.Image,
                                    New Rectangle(New Point(
                                    CInt(ch_Teki1_1_V3_Val1_0_0_x(ie0c, ie1c) - 28),
@@ -360,7 +360,7 @@ Partial Public Class Form1
 
                         End If
                         If ie0c = 34 Or ie0c = 35 Then
-                            _textureG0.DrawImage(
+                            g.DrawImage(
                                   PicSt2_Sfs2_2_Op0_0_Val01.Image,
                                    New Rectangle(New Point(
                                    CInt(ch_Teki1_1_V3_Val1_0_0_x(ie0c, ie1c) - 25),
@@ -371,7 +371,7 @@ Partial Public Class Form1
 
                         End If
 
-                        _textureG0.Dispose()
+                        g.Dispose()
                         Mtx20.Dispose()
                     End If
                 Next

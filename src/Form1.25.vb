@@ -209,25 +209,25 @@ Partial Public Class Form1
 	
 	Public Sub DrawTeki1_1_V9_Val0_0_0(ByVal CanvasWork As Bitmap) 'Åö ï`âÊÇ∑ÇÈ
 		Dim wg As System.Drawing.Graphics
-		Dim wTranspose As System.Drawing.Drawing2D.Matrix
+		Dim wMatrix As System.Drawing.Drawing2D.Matrix
 		
 		If m_Back_No >= 1 And m_Back_No <= 7 Then 'Å§Å®∑
 			'SFS5
 			For ie0 As Integer = 24 To 24
 				For ie1 As Integer = 0 To 179
 					If ch_Teki1_1_V9_Val0_0_0_active(ie0, ie1) = 1 Then
-						wTranspose = New System.Drawing.Drawing2D.Matrix
+						wMatrix = New System.Drawing.Drawing2D.Matrix
 						' Rotation is 180 plus the heading in degrees, about the shot centre. A
 						' shot moving left (dr = PI) gives 360, so its sprite is drawn unrotated.
-						wTranspose.RotateAt(CInt(180 + (ch_Teki1_1_V9_Val0_0_0_dr(ie0, ie1) * 180 / Math.PI)), New Point(ch_Teki1_1_V9_Val0_0_0_x(ie0, ie1), ch_Teki1_1_V9_Val0_0_0_y(ie0, ie1)))
+						wMatrix.RotateAt(CInt(180 + (ch_Teki1_1_V9_Val0_0_0_dr(ie0, ie1) * 180 / Math.PI)), New Point(ch_Teki1_1_V9_Val0_0_0_x(ie0, ie1), ch_Teki1_1_V9_Val0_0_0_y(ie0, ie1)))
 						wg = Graphics.FromImage(CanvasWork)
-						wg.Transform = wTranspose
+						wg.Transform = wMatrix
 						
 						' The destination rectangle is centred on (x, y) by subtracting half its
 						' size (60x22 -> 30, 11). This matches the rotation centre.
 						wg.DrawImage(PicSt2_Sfs1_10_Val00.Image, New Rectangle(New Point(ch_Teki1_1_V9_Val0_0_0_x(ie0, ie1) - 30, ch_Teki1_1_V9_Val0_0_0_y(ie0, ie1) - 11), New Size(60, 22)), New Rectangle(New Point(0, 0), New Size(60, 22)), GraphicsUnit.Pixel)
 						wg.Dispose()
-						wTranspose.Dispose()
+						wMatrix.Dispose()
 					End If
 				Next
 			Next
@@ -237,16 +237,16 @@ Partial Public Class Form1
 			For ie0 As Integer = 29 To 32 'SFS4
 				For ie1 As Integer = 0 To 179
 					If ch_Teki1_1_V9_Val0_0_0_active(ie0, ie1) = 1 Then
-						wTranspose = New System.Drawing.Drawing2D.Matrix
-						wTranspose.RotateAt(CInt(180 + (ch_Teki1_1_V9_Val0_0_0_dr(ie0, ie1) * 180 / Math.PI)), New Point(ch_Teki1_1_V9_Val0_0_0_x(ie0, ie1), ch_Teki1_1_V9_Val0_0_0_y(ie0, ie1)))
+						wMatrix = New System.Drawing.Drawing2D.Matrix
+						wMatrix.RotateAt(CInt(180 + (ch_Teki1_1_V9_Val0_0_0_dr(ie0, ie1) * 180 / Math.PI)), New Point(ch_Teki1_1_V9_Val0_0_0_x(ie0, ie1), ch_Teki1_1_V9_Val0_0_0_y(ie0, ie1)))
 						wg = Graphics.FromImage(CanvasWork)
-						wg.Transform = wTranspose
+						wg.Transform = wMatrix
 						
 						If ie0 >= 29 And ie0 <= 32 Then 'SFS4
 							wg.DrawImage(PicSt2_Sfs4_5_Val00.Image, New Rectangle(New Point(ch_Teki1_1_V9_Val0_0_0_x(ie0, ie1) - 26, ch_Teki1_1_V9_Val0_0_0_y(ie0, ie1) - 11), New Size(52, 22)), New Rectangle(New Point(0, 0), New Size(52, 22)), GraphicsUnit.Pixel)
 						End If
 						wg.Dispose()
-						wTranspose.Dispose()
+						wMatrix.Dispose()
 					End If
 				Next
 			Next
@@ -255,16 +255,16 @@ Partial Public Class Form1
 			For ie0 As Integer = 33 To 33 'SFS2
 				For ie1 As Integer = 0 To 179
 					If ch_Teki1_1_V9_Val0_0_0_active(ie0, ie1) = 1 Then
-						wTranspose = New System.Drawing.Drawing2D.Matrix
-						wTranspose.RotateAt(CInt(180 + (ch_Teki1_1_V9_Val0_0_0_dr(ie0, ie1) * 180 / Math.PI)), New Point(ch_Teki1_1_V9_Val0_0_0_x(ie0, ie1), ch_Teki1_1_V9_Val0_0_0_y(ie0, ie1)))
+						wMatrix = New System.Drawing.Drawing2D.Matrix
+						wMatrix.RotateAt(CInt(180 + (ch_Teki1_1_V9_Val0_0_0_dr(ie0, ie1) * 180 / Math.PI)), New Point(ch_Teki1_1_V9_Val0_0_0_x(ie0, ie1), ch_Teki1_1_V9_Val0_0_0_y(ie0, ie1)))
 						wg = Graphics.FromImage(CanvasWork)
-						wg.Transform = wTranspose
+						wg.Transform = wMatrix
 						
 						If ie0 = 33 Then 'SFS2
 							wg.DrawImage(PicSt2_Sfs2_8_Val00.Image, New Rectangle(New Point(ch_Teki1_1_V9_Val0_0_0_x(ie0, ie1) - 31, ch_Teki1_1_V9_Val0_0_0_y(ie0, ie1) - 13), New Size(62, 26)), New Rectangle(New Point(0, 0), New Size(62, 26)), GraphicsUnit.Pixel)
 						End If
 						wg.Dispose()
-						wTranspose.Dispose()
+						wMatrix.Dispose()
 					End If
 				Next
 			Next
@@ -273,14 +273,14 @@ Partial Public Class Form1
 			For ie0 As Integer = ch_Teki1_1_MAX To ch_Teki1_1_MAX 'FBS2
 				For ie1 As Integer = 0 To 179
 					If ch_Teki1_1_V9_Val0_0_0_active(ie0, ie1) = 1 Then
-						wTranspose = New System.Drawing.Drawing2D.Matrix
-						wTranspose.RotateAt(CInt(180 + (ch_Teki1_1_V9_Val0_0_0_dr(ie0, ie1) * 180 / Math.PI)), New Point(ch_Teki1_1_V9_Val0_0_0_x(ie0, ie1), ch_Teki1_1_V9_Val0_0_0_y(ie0, ie1)))
+						wMatrix = New System.Drawing.Drawing2D.Matrix
+						wMatrix.RotateAt(CInt(180 + (ch_Teki1_1_V9_Val0_0_0_dr(ie0, ie1) * 180 / Math.PI)), New Point(ch_Teki1_1_V9_Val0_0_0_x(ie0, ie1), ch_Teki1_1_V9_Val0_0_0_y(ie0, ie1)))
 						wg = Graphics.FromImage(CanvasWork)
-						wg.Transform = wTranspose
+						wg.Transform = wMatrix
 						
 						wg.DrawImage(PicSt2_Fbs2_0_Val00.Image, New Rectangle(New Point(ch_Teki1_1_V9_Val0_0_0_x(ie0, ie1) - 24, ch_Teki1_1_V9_Val0_0_0_y(ie0, ie1) - 22), New Size(48, 44)), New Rectangle(New Point(0, 0), New Size(48, 44)), GraphicsUnit.Pixel)
 						wg.Dispose()
-						wTranspose.Dispose()
+						wMatrix.Dispose()
 						
 					End If
 				Next

@@ -5,7 +5,7 @@ Partial Public Class Form1
     Sub DrawTeki1_1_Bw_D_V1_Val0_0_0(CanvasWork As Bitmap)
         Dim ie0 As Integer
         Dim ie1 As Integer
-        Dim my_gl As Graphics
+        Dim g As Graphics
         Dim myMatrix As Drawing2D.Matrix
 
         ' Sprites are drawn only for stages 1-7; other backgrounds draw nothing from these arrays.
@@ -18,12 +18,12 @@ Partial Public Class Form1
                         ' centre, rounded to whole degrees. Heading 0 draws it at 180 degrees;
                         ' heading pi/2 draws it at 270.
                         myMatrix.RotateAt(CInt(180.0# + ch_Teki1_1_Bw_D_V1_Val0_0_0_dr(ie0, ie1) * 180.0# / Math.PI), New Point(CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_x(ie0, ie1)), CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_y(ie0, ie1))))
-                        my_gl = Graphics.FromImage(CanvasWork)
-                        my_gl.Transform = myMatrix
+                        g = Graphics.FromImage(CanvasWork)
+                        g.Transform = myMatrix
                         ' The destination rectangle is the sprite size centred on (x, y), so the
                         ' offsets are half of 36 by 20.
-                        my_gl.DrawImage(PicZak1y_Val05.Image, New Rectangle(New Point(CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_x(ie0, ie1) - 18.0#), CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_y(ie0, ie1) - 10.0#)), New Size(36, 20)), New Rectangle(New Point(0, 0), New Size(36, 20)), GraphicsUnit.Pixel)
-                        my_gl.Dispose()
+                        g.DrawImage(PicZak1y_Val05.Image, New Rectangle(New Point(CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_x(ie0, ie1) - 18.0#), CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_y(ie0, ie1) - 10.0#)), New Size(36, 20)), New Rectangle(New Point(0, 0), New Size(36, 20)), GraphicsUnit.Pixel)
+                        g.Dispose()
                         myMatrix.Dispose()
                     End If
                 Next ie1
@@ -34,19 +34,19 @@ Partial Public Class Form1
                     If ch_Teki1_1_Bw_D_V1_Val0_0_0_active(ie0, ie1) = 1 Then
                         myMatrix = New Drawing2D.Matrix
                         myMatrix.RotateAt(CInt(180.0# + ch_Teki1_1_Bw_D_V1_Val0_0_0_dr(ie0, ie1) * 180.0# / Math.PI), New Point(CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_x(ie0, ie1)), CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_y(ie0, ie1))))
-                        my_gl = Graphics.FromImage(CanvasWork)
-                        my_gl.Transform = myMatrix
+                        g = Graphics.FromImage(CanvasWork)
+                        g.Transform = myMatrix
 
                         ' Groups 12-17 share one sprite and group 18 uses another. Each group has
                         ' 20 slots.
                         If (ie0 >= 12) And (ie0 <= 17) Then
-                            my_gl.DrawImage(PicZak2y_Val05.Image, New Rectangle(New Point(CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_x(ie0, ie1) - 24.0#), CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_y(ie0, ie1) - 12.0#)), New Size(48, 24)), New Rectangle(New Point(0, 0), New Size(48, 24)), GraphicsUnit.Pixel)
+                            g.DrawImage(PicZak2y_Val05.Image, New Rectangle(New Point(CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_x(ie0, ie1) - 24.0#), CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_y(ie0, ie1) - 12.0#)), New Size(48, 24)), New Rectangle(New Point(0, 0), New Size(48, 24)), GraphicsUnit.Pixel)
                         End If
 
                         If ie0 = 18 Then
-                            my_gl.DrawImage(PicSt2_Sfs0_1_Val00.Image, New Rectangle(New Point(CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_x(ie0, ie1) - 23.0#), CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_y(ie0, ie1) - 10.0#)), New Size(46, 20)), New Rectangle(New Point(0, 0), New Size(46, 20)), GraphicsUnit.Pixel)
+                            g.DrawImage(PicSt2_Sfs0_1_Val00.Image, New Rectangle(New Point(CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_x(ie0, ie1) - 23.0#), CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_y(ie0, ie1) - 10.0#)), New Size(46, 20)), New Rectangle(New Point(0, 0), New Size(46, 20)), GraphicsUnit.Pixel)
                         End If
-                        my_gl.Dispose()
+                        g.Dispose()
                         myMatrix.Dispose()
                     End If
                 Next ie1
@@ -58,10 +58,10 @@ Partial Public Class Form1
                     If ch_Teki1_1_Bw_D_V1_Val0_0_0_active(ie0, ie1) = 1 Then
                         myMatrix = New Drawing2D.Matrix
                         myMatrix.RotateAt(CInt(180.0# + ch_Teki1_1_Bw_D_V1_Val0_0_0_dr(ie0, ie1) * 180.0# / Math.PI), New Point(CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_x(ie0, ie1)), CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_y(ie0, ie1))))
-                        my_gl = Graphics.FromImage(CanvasWork)
-                        my_gl.Transform = myMatrix
-                        my_gl.DrawImage(PicSt2_Sfs0_0_Op0_0_Val02.Image, New Rectangle(New Point(CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_x(ie0, ie1) - 27.0#), CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_y(ie0, ie1) - 10.0#)), New Size(54, 20)), New Rectangle(New Point(0, 0), New Size(54, 20)), GraphicsUnit.Pixel)
-                        my_gl.Dispose()
+                        g = Graphics.FromImage(CanvasWork)
+                        g.Transform = myMatrix
+                        g.DrawImage(PicSt2_Sfs0_0_Op0_0_Val02.Image, New Rectangle(New Point(CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_x(ie0, ie1) - 27.0#), CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_y(ie0, ie1) - 10.0#)), New Size(54, 20)), New Rectangle(New Point(0, 0), New Size(54, 20)), GraphicsUnit.Pixel)
+                        g.Dispose()
                         myMatrix.Dispose()
                     End If
                 Next ie1
@@ -73,10 +73,10 @@ Partial Public Class Form1
                     If ch_Teki1_1_Bw_D_V1_Val0_0_0_active(ie0, ie1) = 1 Then
                         myMatrix = New Drawing2D.Matrix
                         myMatrix.RotateAt(CInt(180.0# + ch_Teki1_1_Bw_D_V1_Val0_0_0_dr(ie0, ie1) * 180.0# / Math.PI), New Point(CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_x(ie0, ie1)), CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_y(ie0, ie1))))
-                        my_gl = Graphics.FromImage(CanvasWork)
-                        my_gl.Transform = myMatrix
-                        my_gl.DrawImage(PicSt2_Sfs1_5_Val01.Image, New Rectangle(New Point(CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_x(ie0, ie1) - 30.0#), CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_y(ie0, ie1) - 12.0#)), New Size(60, 24)), New Rectangle(New Point(0, 0), New Size(60, 24)), GraphicsUnit.Pixel)
-                        my_gl.Dispose()
+                        g = Graphics.FromImage(CanvasWork)
+                        g.Transform = myMatrix
+                        g.DrawImage(PicSt2_Sfs1_5_Val01.Image, New Rectangle(New Point(CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_x(ie0, ie1) - 30.0#), CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_y(ie0, ie1) - 12.0#)), New Size(60, 24)), New Rectangle(New Point(0, 0), New Size(60, 24)), GraphicsUnit.Pixel)
+                        g.Dispose()
                         myMatrix.Dispose()
                     End If
                 Next ie1
@@ -87,10 +87,10 @@ Partial Public Class Form1
                     If ch_Teki1_1_Bw_D_V1_Val0_0_0_active(ie0, ie1) = 1 Then
                         myMatrix = New Drawing2D.Matrix
                         myMatrix.RotateAt(CInt(180.0# + ch_Teki1_1_Bw_D_V1_Val0_0_0_dr(ie0, ie1) * 180.0# / Math.PI), New Point(CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_x(ie0, ie1)), CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_y(ie0, ie1))))
-                        my_gl = Graphics.FromImage(CanvasWork)
-                        my_gl.Transform = myMatrix
-                        my_gl.DrawImage(PicSt2_Sfs1_0_Op0_0_Val01.Image, New Rectangle(New Point(CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_x(ie0, ie1) - 28.0#), CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_y(ie0, ie1) - 12.0#)), New Size(ch_Teki1_1_MAX, 24)), New Rectangle(New Point(0, 0), New Size(ch_Teki1_1_MAX, 24)), GraphicsUnit.Pixel)
-                        my_gl.Dispose()
+                        g = Graphics.FromImage(CanvasWork)
+                        g.Transform = myMatrix
+                        g.DrawImage(PicSt2_Sfs1_0_Op0_0_Val01.Image, New Rectangle(New Point(CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_x(ie0, ie1) - 28.0#), CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_y(ie0, ie1) - 12.0#)), New Size(ch_Teki1_1_MAX, 24)), New Rectangle(New Point(0, 0), New Size(ch_Teki1_1_MAX, 24)), GraphicsUnit.Pixel)
+                        g.Dispose()
                         myMatrix.Dispose()
                     End If
                 Next ie1
@@ -101,10 +101,10 @@ Partial Public Class Form1
                     If ch_Teki1_1_Bw_D_V1_Val0_0_0_active(ie0, ie1) = 1 Then
                         myMatrix = New Drawing2D.Matrix
                         myMatrix.RotateAt(CInt(180.0# + ch_Teki1_1_Bw_D_V1_Val0_0_0_dr(ie0, ie1) * 180.0# / Math.PI), New Point(CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_x(ie0, ie1)), CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_y(ie0, ie1))))
-                        my_gl = Graphics.FromImage(CanvasWork)
-                        my_gl.Transform = myMatrix
-                        my_gl.DrawImage(PicSt2_Sfs1_0_Op0_0_Val01.Image, New Rectangle(New Point(CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_x(ie0, ie1) - 28.0#), CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_y(ie0, ie1) - 12.0#)), New Size(ch_Teki1_1_MAX, 24)), New Rectangle(New Point(0, 0), New Size(ch_Teki1_1_MAX, 24)), GraphicsUnit.Pixel)
-                        my_gl.Dispose()
+                        g = Graphics.FromImage(CanvasWork)
+                        g.Transform = myMatrix
+                        g.DrawImage(PicSt2_Sfs1_0_Op0_0_Val01.Image, New Rectangle(New Point(CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_x(ie0, ie1) - 28.0#), CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_y(ie0, ie1) - 12.0#)), New Size(ch_Teki1_1_MAX, 24)), New Rectangle(New Point(0, 0), New Size(ch_Teki1_1_MAX, 24)), GraphicsUnit.Pixel)
+                        g.Dispose()
                         myMatrix.Dispose()
                     End If
                 Next ie1
@@ -333,7 +333,7 @@ Partial Public Class Form1
     Sub DrawTeki1_1_BW_U_V3_Val0_0_0(CanvasWork As Bitmap)
         Dim ie0 As Integer
         Dim ie1 As Integer
-        Dim my_gl As Graphics
+        Dim g As Graphics
         Dim myMatrix As Drawing2D.Matrix
 
 
@@ -346,14 +346,14 @@ Partial Public Class Form1
                     If ch_Teki1_1_BW_U_V3_Val0_0_0_active(ie0, ie1) = 1 Then
                         myMatrix = New Drawing2D.Matrix
                         myMatrix.RotateAt(CInt(180.0# + ch_Teki1_1_BW_U_V3_Val0_0_0_dr(ie0, ie1) * 180.0# / Math.PI), New Point(CInt(ch_Teki1_1_BW_U_V3_Val0_0_0_x(ie0, ie1)), CInt(ch_Teki1_1_BW_U_V3_Val0_0_0_y(ie0, ie1))))
-                        my_gl = Graphics.FromImage(CanvasWork)
-                        my_gl.Transform = myMatrix
+                        g = Graphics.FromImage(CanvasWork)
+                        g.Transform = myMatrix
 
 
                         If ie0 = 33 Then
-                            my_gl.DrawImage(PicSt2_Sfs2_1_Val01.Image, New Rectangle(New Point(CInt(ch_Teki1_1_BW_U_V3_Val0_0_0_x(ie0, ie1) - 33.0#), CInt(ch_Teki1_1_BW_U_V3_Val0_0_0_y(ie0, ie1) - 14.0#)), New Size(66, 28)), New Rectangle(New Point(0, 0), New Size(66, 28)), GraphicsUnit.Pixel)
+                            g.DrawImage(PicSt2_Sfs2_1_Val01.Image, New Rectangle(New Point(CInt(ch_Teki1_1_BW_U_V3_Val0_0_0_x(ie0, ie1) - 33.0#), CInt(ch_Teki1_1_BW_U_V3_Val0_0_0_y(ie0, ie1) - 14.0#)), New Size(66, 28)), New Rectangle(New Point(0, 0), New Size(66, 28)), GraphicsUnit.Pixel)
                         End If
-                        my_gl.Dispose()
+                        g.Dispose()
                         myMatrix.Dispose()
 
                     End If

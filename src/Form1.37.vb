@@ -75,23 +75,23 @@ Partial Public Class Form1
 
                 For j = 0 To 59
                     If ch_Teki1_1_BW_D_V3_Val2_0_0_active(i, j) = 1 Then
-                        Dim Graphics2D As Graphics
+                        Dim g As Graphics
                         Dim Mtx As New System.Drawing.Drawing2D.Matrix
                         ' The angle is 180 plus dr in degrees, rounded by CInt. For example, dr =
                         ' π/2 gives 270. The turn is made around the bullet's own position.
                         Mtx.RotateAt(CInt(180 + ch_Teki1_1_BW_D_V3_Val2_0_0_dr(i, j) * 180 / Math.PI), New Point(CInt(ch_Teki1_1_BW_D_V3_Val2_0_0_x(i, j)), CInt(ch_Teki1_1_BW_D_V3_Val2_0_0_y(i, j))))
-                        Graphics2D = Graphics.FromImage(CanvasWork)
-                        Graphics2D.Transform = Mtx
+                        g = Graphics.FromImage(CanvasWork)
+                        g.Transform = Mtx
                         If i = 33 Then
                             ' The 62×22 sprite is centred on the bullet by the −31 and −11
                             ' offsets.
-                            Graphics2D.DrawImage(PicSt2_Sfs2_3_Val01.Image,
+                            g.DrawImage(PicSt2_Sfs2_3_Val01.Image,
                                  New Rectangle(New Point(CInt(ch_Teki1_1_BW_D_V3_Val2_0_0_x(i, j) - 31), CInt(ch_Teki1_1_BW_D_V3_Val2_0_0_y(i, j) - 11)), New Size(62, 22)),
                                                      New Rectangle(New Point(0, 0), New Size(62, 22)),
                                                                       GraphicsUnit.Pixel)
 
                         End If
-                        Graphics2D.Dispose()
+                        g.Dispose()
                         Mtx.Dispose()
 
                     End If
