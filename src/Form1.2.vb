@@ -57,12 +57,12 @@ Partial Public Class Form1
 
     ''' <summary>
     ''' This field has no As clause, so at class level it is typed Object, not Integer, and
-    ''' arithmetic on it is late-bound. The same holds for HG768, BW640, BH360 and m_Filter_On.
+    ''' arithmetic on it is late-bound. The same holds for HG768, BW1280, BH720 and m_Filter_On.
     ''' </summary>
     Dim WG1366 = 1366 '★★★
     Dim HG768 = 768 '★★★
-    Dim BW640 = B1280  '★★hoge
-    Dim BH360 = B720  '★★hoge
+    Dim BW1280 = B1280  '★★hoge
+    Dim BH720 = B720  '★★hoge
 
     Dim Suu1000 As Integer = 1450
     Dim igs1_1 As Integer = 2
