@@ -112,7 +112,7 @@ Partial Public Class Form1
                 End If
                 ' Shifting back by 1280 lands exactly where the second copy stood, so the jump
                 ' cannot be seen. The reset only happens on a tick where Px is at or below -1280.
-                If (ch_Back0_0_0_Px <= -1280) Then ch_Back0_0_0_Px += 1280
+                If (ch_Back0_0_0_Px <= -B1280) Then ch_Back0_0_0_Px += B1280
             End If
             ' At tick 10600 the backdrop returns to the origin and stops, so the second speed ramp
             ' starts from rest.
@@ -138,7 +138,7 @@ Partial Public Class Form1
                     ch_Back0_0_0_Px += ch_Back0_0_0_Dx
                     ch_Back0_0_0_Py = ch_Back0_0_0_Dy
                 End If
-                If (ch_Back0_0_0_Px <= -1280) Then ch_Back0_0_0_Px += 1280
+                If (ch_Back0_0_0_Px <= -B1280) Then ch_Back0_0_0_Px += B1280
             End If
         End If
         ' And binds tighter than Or, so in effect this runs for stages 1 to 7.
@@ -157,7 +157,7 @@ Partial Public Class Form1
                 ch_Back2_0_0_Bou00_Py = ch_Back2_0_0_Bou00_Dy
             End If
             ' The wrap is checked on every call, even outside the movement window.
-            If (ch_Back2_0_0_Bou00_Px <= -1280) Then ch_Back2_0_0_Bou00_Px += 1280
+            If (ch_Back2_0_0_Bou00_Px <= -B1280) Then ch_Back2_0_0_Bou00_Px += B1280
         End If
         ' And binds tighter than Or, so in effect this runs for stages 1 to 7.
         If (m_Back_No >= 1 And m_Back_No <= 7 Or m_Back_No = 3 Or m_Back_No = 5 Or m_Back_No = 6 Or m_Back_No = 7) Then
@@ -177,7 +177,7 @@ Partial Public Class Form1
                 ch_Back3_0_0_Wdu00_Px += ch_Back3_0_0_Wdu00_Dx
                 ch_Back3_0_0_Wdu00_Py = ch_Back3_0_0_Wdu00_Dy
             End If
-            If (ch_Back3_0_0_Wdu00_Px <= -1280) Then ch_Back3_0_0_Wdu00_Px += 1280
+            If (ch_Back3_0_0_Wdu00_Px <= -B1280) Then ch_Back3_0_0_Wdu00_Px += B1280
         End If
         ' This layer exists only in stages 4 to 7, and stages 6 and 7 use the faster base of 6.
         If (m_Back_No = 4 Or m_Back_No = 5 Or m_Back_No = 6 Or m_Back_No = 7) Then
@@ -197,7 +197,7 @@ Partial Public Class Form1
                 ch_Back4_0_0_Bou00_Px += ch_Back4_0_0_Bou00_Dx
                 ch_Back4_0_0_Bou00_Py = ch_Back4_0_0_Bou00_Dy
             End If
-            If (ch_Back4_0_0_Bou00_Px <= -1280) Then ch_Back4_0_0_Bou00_Px += 1280
+            If (ch_Back4_0_0_Bou00_Px <= -B1280) Then ch_Back4_0_0_Bou00_Px += B1280
         End If
         ' This layer exists only in stages 6 and 7. It has the same speed formula as layer 4 at
         ' base 4.
@@ -215,7 +215,7 @@ Partial Public Class Form1
                 ch_Back6_0_0_Bou00_Px += ch_Back6_0_0_Bou00_Dx
                 ch_Back6_0_0_Bou00_Py = ch_Back6_0_0_Bou00_Dy
             End If
-            If (ch_Back6_0_0_Bou00_Px <= -1280) Then ch_Back6_0_0_Bou00_Px += 1280
+            If (ch_Back6_0_0_Bou00_Px <= -B1280) Then ch_Back6_0_0_Bou00_Px += B1280
             ' Mct counts calls from 1 to 121, then drops back to 0. Mc rises while Mct is between
             ' 10 and 60 and falls while it is between 71 and 120. In between, Mc holds its value.
             If (m_Back_No = 6 Or m_Back_No = 7) Then

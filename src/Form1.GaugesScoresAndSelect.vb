@@ -396,7 +396,7 @@ Partial Public Class Form1
             Dim myMatrix2 As New System.Drawing.Drawing2D.Matrix
             ' An angle of 0 leaves the matrix as identity. This method is the unrotated twin of
             ' Draw_2DTextCg1_1_1, with the same timing and sizes.
-            myMatrix2.RotateAt(0, New Point(1280 / 2, 720 / 2))
+            myMatrix2.RotateAt(0, New Point(B1280 / 2, B720 / 2))
             ' With evaluates Graphics.FromImage(CanvasWork) once. Transform and DrawImage
             ' therefore act on the same Graphics. Splitting them into separate FromImage calls
             ' would draw without the matrix.
@@ -423,7 +423,7 @@ Partial Public Class Form1
         If m_GameTime >= 164 + Suu200 And m_GameTime <= 200 + Suu200 Then
             'Rem //*******縮小イメージ表示************************
             Dim myMatrix2 As New System.Drawing.Drawing2D.Matrix
-            myMatrix2.RotateAt(0, New Point(1280 / 2, 720 / 2))
+            myMatrix2.RotateAt(0, New Point(B1280 / 2, B720 / 2))
             With Graphics.FromImage(CanvasWork)
                 .Transform = myMatrix2
                 ' This reverses the grow step from the 400 by 200 hold frame, keeping the centre
@@ -450,7 +450,7 @@ Partial Public Class Form1
             Dim myMatrix2 As New System.Drawing.Drawing2D.Matrix
             ' The image spins 10° per tick about the screen centre, reaching 350° at k = 35. The
             ' hold phase then draws it upright with no transform.
-            myMatrix2.RotateAt(10 * (m_GameTime - (1 + Suu200)), New Point(1280 / 2, 720 / 2))
+            myMatrix2.RotateAt(10 * (m_GameTime - (1 + Suu200)), New Point(B1280 / 2, B720 / 2))
             With Graphics.FromImage(CanvasWork)
                 .Transform = myMatrix2
                 .DrawImage(ImageCg, 640 - 5.55F * (m_GameTime - (1 + Suu200)), 360 - 2.75F * (m_GameTime - (1 + Suu200)), 11.1F * (m_GameTime - (1 + Suu200)), 5.5F * (m_GameTime - (1 + Suu200)))
@@ -470,7 +470,7 @@ Partial Public Class Form1
             'Rem //*******回転付き縮小イメージ表示************************
             Dim myMatrix2 As New System.Drawing.Drawing2D.Matrix
             ' The shrink spins the opposite way at -10° per tick, reaching -360° at k = 36.
-            myMatrix2.RotateAt(-10 * (m_GameTime - (164 + Suu200)), New Point(1280 / 2, 720 / 2))
+            myMatrix2.RotateAt(-10 * (m_GameTime - (164 + Suu200)), New Point(B1280 / 2, B720 / 2))
             With Graphics.FromImage(CanvasWork)
                 .Transform = myMatrix2
                 .DrawImage(ImageCg, 440 + 5.55F * (m_GameTime - (164 + Suu200)), 260 + 2.75F * (m_GameTime - (164 + Suu200)), 400 - 11.1F * (m_GameTime - (164 + Suu200)), 200 - 5.5F * (m_GameTime - (164 + Suu200)))

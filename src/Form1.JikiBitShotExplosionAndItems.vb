@@ -12,7 +12,7 @@ Partial Public Class Form1
         ' ch_Jiki1_1_Shot1_1_Stb is indexed (shot, enemy). Keep that order when changing loops.
         For i As Integer = 0 To ch_Teki1_1_MAX
             For j As Integer = 0 To ch_Jiki1_1_Shot1_1_MAX
-                For k As Integer = 0 To 7
+                For k As Integer = 0 To ch_Jiki1_1_Stb1_1_Shot1_1_MAX
                     'ロックとバカ撃ちの両方がONのときの通常弾が飛んできてる場合
                     If ch_Jiki1_1_Stb1_1_Shot1_1_Active(i, j, k) = 0 And
                    ch_Jiki1_1_Shot1_1_Stb(j, i) = 1 Then
@@ -76,7 +76,7 @@ Partial Public Class Form1
             '自機１（自機１　自機２　自機３）中倍率（1.0 1.5 2.0）小キズ 表示
             For i As Integer = 0 To ch_Teki1_1_MAX
                 For j As Integer = 0 To ch_Jiki1_1_Shot1_1_MAX
-                    For k = 0 To 7
+                    For k = 0 To ch_Jiki1_1_Stb1_1_Shot1_1_MAX
                         If ch_Jiki1_1_Stb1_1_Shot1_1_Active(i, j, k) = 1 Then
                             ' Fragment k is drawn from the k-th 8 x 8 cell of the strip at size 16
                             ' - 2k, shifted by k - 8, so every fragment stays centred on (Px, Py).
@@ -401,7 +401,7 @@ Partial Public Class Form1
     Public Sub InitItem1_1()
 
         For i = 0 To ch_Teki1_1_MAX
-            For j As Integer = 0 To 8
+            For j As Integer = 0 To ch_Item1_1_MAX
                 ' Slots are parked far outside the -100..1380 by -100..820 area, so the hit test
                 ' in MoveItem1_1 never fires for them.
                 ch_Item1_1_x(i, j) = -5550
@@ -427,7 +427,7 @@ Partial Public Class Form1
 
         '中倍率アプデのアニメ
         For i = 0 To ch_Teki1_1_MAX
-            For j As Integer = 0 To 8
+            For j As Integer = 0 To ch_Item1_1_MAX
                 If m_Item_Level = 5 Then
                     ' BonBon_Cnt must equal 18 exactly, so an enemy spawns its nine items on one
                     ' frame only. Slots that are still active are not reused.
@@ -656,7 +656,7 @@ Partial Public Class Form1
             If m_Itemu_On = 1 Then
                 If m_GameTime >= 201 Then
                     For i As Integer = 0 To ch_Teki1_1_MAX
-                        For j As Integer = 0 To 8
+                        For j As Integer = 0 To ch_Item1_1_MAX
                             ' Items are drawn both while flying (Active) and during the pickup
                             ' animation (Active2 = 1).
                             If ch_Item1_1_Active(i, j) = 1 Or

@@ -369,7 +369,7 @@ Partial Public Class Form1
                     ch_Jiki1_1_Stb1_1_Shot1_1_Active(tekiNo, tamaNo, bitNo) = 0
                     ch_Jiki1_1_Stb1_1_Shot1_1_Sxyct(tekiNo, tamaNo, bitNo) = 0
                     bitNo = bitNo + 1
-                Loop Until bitNo > 7
+                Loop Until bitNo > ch_Jiki1_1_Stb1_1_Shot1_1_MAX
               tamaNo = tamaNo + 1
             Loop Until tamaNo > ch_Jiki1_1_Shot1_1_MAX
           tekiNo = tekiNo + 1

@@ -58,7 +58,7 @@ Partial Public Class Form1
     ''' </summary>
     Sub MoveTeki1_1_MJ_BW_U_V3_Val0_0_0()
         For i As Integer = 0 To ch_Teki1_1_MAX
-            For i2 As Integer = 0 To 59
+            For i2 As Integer = 0 To ch_Teki1_1_MJ_BW_U_V3_Val0_0_0_MAX
                 If (ch_Teki1_1_MJ_BW_U_V3_Val0_0_0_active(i, i2) = 1) Then
 
                     If (m_Back_No >= 1 And m_Back_No <= 7) Then
@@ -144,7 +144,7 @@ Partial Public Class Form1
     Sub DrawTeki1_1_MJ_BW_U_V3_Val0_0_0(ByVal CanvasWork As Bitmap)
         If (m_Back_No >= 1 And m_Back_No <= 7) Then
             For i As Integer = 33 To 33
-                For i2 As Integer = 0 To 59
+                For i2 As Integer = 0 To ch_Teki1_1_MJ_BW_U_V3_Val0_0_0_MAX
                     If (ch_Teki1_1_MJ_BW_U_V3_Val0_0_0_active(i, i2) = 1) Then
                         Dim g As Graphics
                         Dim aff As New System.Drawing.Drawing2D.Matrix
@@ -178,7 +178,7 @@ Partial Public Class Form1
     ''' </summary>
     Public Sub InitTeki1_1_BW_D_V3_Val0_0_0()
         For i As Integer = 0 To ch_Teki1_1_MAX
-            For i2 As Integer = 0 To 59
+            For i2 As Integer = 0 To ch_Teki1_1_BW_D_V3_Val0_0_0_MAX
                 ch_Teki1_1_BW_D_V3_Val0_0_0_x(i, i2) = 3830
                 ch_Teki1_1_BW_D_V3_Val0_0_0_y(i, i2) = 355
                 ch_Teki1_1_BW_D_V3_Val0_0_0_dx(i, i2) = 0
@@ -314,7 +314,7 @@ Partial Public Class Form1
     ''' </summary>
     Sub MoveTeki1_1_BW_D_V3_Val0_0_0()
         For i As Integer = 0 To ch_Teki1_1_MAX
-            For i2 As Integer = 0 To 59
+            For i2 As Integer = 0 To ch_Teki1_1_BW_D_V3_Val0_0_0_MAX
                 If (ch_Teki1_1_BW_D_V3_Val0_0_0_active(i, i2) = 1) Then
 
                     If (m_Back_No >= 1 And m_Back_No <= 7) Then
@@ -382,7 +382,7 @@ Partial Public Class Form1
 
         If (m_Back_No >= 1 And m_Back_No <= 7) Then
             For i As Integer = 33 To 33
-                For i2 As Integer = 0 To 59
+                For i2 As Integer = 0 To ch_Teki1_1_BW_D_V3_Val0_0_0_MAX
                     If (ch_Teki1_1_BW_D_V3_Val0_0_0_active(i, i2) = 1) Then
                         Dim g As Graphics
                         Dim aff As New System.Drawing.Drawing2D.Matrix
@@ -415,7 +415,7 @@ Partial Public Class Form1
     ''' </summary>
     Public Sub InitTeki1_1_MJ_BW_D_V3_Val0_0_0()
         For i As Integer = 0 To ch_Teki1_1_MAX
-            For i2 As Integer = 0 To 59
+            For i2 As Integer = 0 To ch_Teki1_1_MJ_BW_D_V3_Val0_0_0_MAX
                 ch_Teki1_1_MJ_BW_D_V3_Val0_0_0_x(i, i2) = 3830
                 ch_Teki1_1_MJ_BW_D_V3_Val0_0_0_y(i, i2) = 355
                 ch_Teki1_1_MJ_BW_D_V3_Val0_0_0_dx(i, i2) = 0

@@ -48,7 +48,7 @@ Partial Public Class Form1
     Public Sub MoveTeki1_1_MJ_BW_D_V3_Val0_0_0()
         Dim ie0, ie1 As Integer
         For ie0 = 0 To ch_Teki1_1_MAX
-            For ie1 = 0 To 59
+            For ie1 = 0 To ch_Teki1_1_MJ_BW_D_V3_Val0_0_0_MAX
                 If ch_Teki1_1_MJ_BW_D_V3_Val0_0_0_active(ie0, ie1) = 1 Then
 
                     '[2020-08-20]
@@ -112,7 +112,7 @@ Partial Public Class Form1
         Dim ie0, ie1 As Integer
         If m_Back_No >= 1 And m_Back_No <= 7 Then
             ie0 = 33
-            For ie1 = 0 To 59
+            For ie1 = 0 To ch_Teki1_1_MJ_BW_D_V3_Val0_0_0_MAX
                 If ch_Teki1_1_MJ_BW_D_V3_Val0_0_0_active(ie0, ie1) = 1 Then
                     Dim taf As New System.Drawing.Drawing2D.Matrix
                     ' The sprite is turned by 180 plus the heading in degrees, rounded to whole
@@ -141,7 +141,7 @@ Partial Public Class Form1
     Public Sub InitTeki1_1_BW_D_V3_Val1_0_0()
         Dim ie0, ie1 As Integer
         For ie0 = 0 To ch_Teki1_1_MAX
-            For ie1 = 0 To 59
+            For ie1 = 0 To ch_Teki1_1_BW_D_V3_Val1_0_0_MAX
                 ch_Teki1_1_BW_D_V3_Val1_0_0_x(ie0, ie1) = 3830
                 ch_Teki1_1_BW_D_V3_Val1_0_0_y(ie0, ie1) = 355
                 ch_Teki1_1_BW_D_V3_Val1_0_0_dx(ie0, ie1) = 0
@@ -271,7 +271,7 @@ Partial Public Class Form1
     Public Sub MoveTeki1_1_BW_D_V3_Val1_0_0()
         Dim ie0, ie1 As Integer
         For ie0 = 0 To ch_Teki1_1_MAX
-            For ie1 = 0 To 59
+            For ie1 = 0 To ch_Teki1_1_BW_D_V3_Val1_0_0_MAX
                 If ch_Teki1_1_BW_D_V3_Val1_0_0_active(ie0, ie1) = 1 Then
 
                     '[2020-08-20]
@@ -325,7 +325,7 @@ Partial Public Class Form1
         Dim ie0, ie1 As Integer
         If m_Back_No >= 1 And m_Back_No <= 7 Then
             ie0 = 33
-            For ie1 = 0 To 59
+            For ie1 = 0 To ch_Teki1_1_BW_D_V3_Val1_0_0_MAX
                 If ch_Teki1_1_BW_D_V3_Val1_0_0_active(ie0, ie1) = 1 Then
                     Dim taf As New System.Drawing.Drawing2D.Matrix
                     taf.RotateAt(CInt(180 + (ch_Teki1_1_BW_D_V3_Val1_0_0_dr(ie0, ie1) * 180 / System.Math.PI)), New Point(ch_Teki1_1_BW_D_V3_Val1_0_0_x(ie0, ie1), ch_Teki1_1_BW_D_V3_Val1_0_0_y(ie0, ie1)))
@@ -346,7 +346,7 @@ Partial Public Class Form1
     Public Sub InitTeki1_1_BW_D_V3_Val2_0_0()
         Dim ie0, ie1 As Integer
         For ie0 = 0 To ch_Teki1_1_MAX
-            For ie1 = 0 To 59
+            For ie1 = 0 To ch_Teki1_1_BW_D_V3_Val2_0_0_MAX
                 ch_Teki1_1_BW_D_V3_Val2_0_0_x(ie0, ie1) = 3830
                 ch_Teki1_1_BW_D_V3_Val2_0_0_y(ie0, ie1) = 355
                 ch_Teki1_1_BW_D_V3_Val2_0_0_dx(ie0, ie1) = 0

@@ -6,7 +6,7 @@ Partial Public Class Form1
 
         ' The arrays must be sized to at least (56, 59).
         For i = 0 To ch_Teki1_1_MAX
-            For j = 0 To 59
+            For j = 0 To ch_Teki1_1_BW_D_V3_Val2_0_0_MAX
                 If ch_Teki1_1_BW_D_V3_Val2_0_0_active(i, j) = 1 Then
                     If m_Back_No >= 1 And m_Back_No <= 7 Then
                         ' Only row 33 follows the pattern. Other active rows keep moving with
@@ -73,7 +73,7 @@ Partial Public Class Form1
         If (m_Back_No >= 1 And m_Back_No <= 7) Then
             For i = 33 To 33
 
-                For j = 0 To 59
+                For j = 0 To ch_Teki1_1_BW_D_V3_Val2_0_0_MAX
                     If ch_Teki1_1_BW_D_V3_Val2_0_0_active(i, j) = 1 Then
                         Dim g As Graphics
                         Dim Mtx As New System.Drawing.Drawing2D.Matrix

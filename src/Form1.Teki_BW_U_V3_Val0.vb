@@ -11,7 +11,7 @@ Partial Public Class Form1
         ' Sprites are drawn only for stages 1-7; other backgrounds draw nothing from these arrays.
         If (m_Back_No >= 1) And (m_Back_No <= 7) Then
             For ie0 = 3 To 6
-                For ie1 = 0 To 19
+                For ie1 = 0 To ch_Teki1_1_Bw_D_V1_Val0_0_0_MAX
                     If ch_Teki1_1_Bw_D_V1_Val0_0_0_active(ie0, ie1) = 1 Then
                         myMatrix = New Drawing2D.Matrix
                         ' The sprite turns by the heading plus a half turn, around the bullet
@@ -30,7 +30,7 @@ Partial Public Class Form1
             Next ie0
 
             For ie0 = 12 To 18
-                For ie1 = 0 To 19
+                For ie1 = 0 To ch_Teki1_1_Bw_D_V1_Val0_0_0_MAX
                     If ch_Teki1_1_Bw_D_V1_Val0_0_0_active(ie0, ie1) = 1 Then
                         myMatrix = New Drawing2D.Matrix
                         myMatrix.RotateAt(CInt(180.0# + ch_Teki1_1_Bw_D_V1_Val0_0_0_dr(ie0, ie1) * 180.0# / Math.PI), New Point(CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_x(ie0, ie1)), CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_y(ie0, ie1))))
@@ -54,7 +54,7 @@ Partial Public Class Form1
 
 
             For ie0 = 20 To 20
-                For ie1 = 0 To 19
+                For ie1 = 0 To ch_Teki1_1_Bw_D_V1_Val0_0_0_MAX
                     If ch_Teki1_1_Bw_D_V1_Val0_0_0_active(ie0, ie1) = 1 Then
                         myMatrix = New Drawing2D.Matrix
                         myMatrix.RotateAt(CInt(180.0# + ch_Teki1_1_Bw_D_V1_Val0_0_0_dr(ie0, ie1) * 180.0# / Math.PI), New Point(CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_x(ie0, ie1)), CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_y(ie0, ie1))))
@@ -69,7 +69,7 @@ Partial Public Class Form1
 
 
             For ie0 = 24 To 24
-                For ie1 = 0 To 19
+                For ie1 = 0 To ch_Teki1_1_Bw_D_V1_Val0_0_0_MAX
                     If ch_Teki1_1_Bw_D_V1_Val0_0_0_active(ie0, ie1) = 1 Then
                         myMatrix = New Drawing2D.Matrix
                         myMatrix.RotateAt(CInt(180.0# + ch_Teki1_1_Bw_D_V1_Val0_0_0_dr(ie0, ie1) * 180.0# / Math.PI), New Point(CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_x(ie0, ie1)), CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_y(ie0, ie1))))
@@ -83,7 +83,7 @@ Partial Public Class Form1
             Next ie0
 
             For ie0 = 26 To 26
-                For ie1 = 0 To 19
+                For ie1 = 0 To ch_Teki1_1_Bw_D_V1_Val0_0_0_MAX
                     If ch_Teki1_1_Bw_D_V1_Val0_0_0_active(ie0, ie1) = 1 Then
                         myMatrix = New Drawing2D.Matrix
                         myMatrix.RotateAt(CInt(180.0# + ch_Teki1_1_Bw_D_V1_Val0_0_0_dr(ie0, ie1) * 180.0# / Math.PI), New Point(CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_x(ie0, ie1)), CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_y(ie0, ie1))))
@@ -97,7 +97,7 @@ Partial Public Class Form1
             Next ie0
 
             For ie0 = 28 To 28
-                For ie1 = 0 To 19
+                For ie1 = 0 To ch_Teki1_1_Bw_D_V1_Val0_0_0_MAX
                     If ch_Teki1_1_Bw_D_V1_Val0_0_0_active(ie0, ie1) = 1 Then
                         myMatrix = New Drawing2D.Matrix
                         myMatrix.RotateAt(CInt(180.0# + ch_Teki1_1_Bw_D_V1_Val0_0_0_dr(ie0, ie1) * 180.0# / Math.PI), New Point(CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_x(ie0, ie1)), CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_y(ie0, ie1))))
@@ -120,7 +120,7 @@ Partial Public Class Form1
         Dim ie1 As Integer
 
         For ie0 = 0 To ch_Teki1_1_MAX
-            For ie1 = 0 To 59
+            For ie1 = 0 To ch_Teki1_1_BW_U_V3_Val0_0_0_MAX
                 ' Idle bullets park at (3830, 355), off the right edge and past the 1340 retire
                 ' limit.
                 ch_Teki1_1_BW_U_V3_Val0_0_0_x(ie0, ie1) = 3830.0#
@@ -263,7 +263,7 @@ Partial Public Class Form1
         Dim ie1 As Integer
 
         For ie0 = 0 To ch_Teki1_1_MAX
-            For ie1 = 0 To 59
+            For ie1 = 0 To ch_Teki1_1_BW_U_V3_Val0_0_0_MAX
 
                 If ch_Teki1_1_BW_U_V3_Val0_0_0_active(ie0, ie1) = 1 Then
 
@@ -342,7 +342,7 @@ Partial Public Class Form1
             ' Only group 33 fires this volley, and all 60 slots of its three streams use the 66 by
             ' 28 sprite, centred with offsets of 33 and 14.
             For ie0 = 33 To 33
-                For ie1 = 0 To 59
+                For ie1 = 0 To ch_Teki1_1_BW_U_V3_Val0_0_0_MAX
                     If ch_Teki1_1_BW_U_V3_Val0_0_0_active(ie0, ie1) = 1 Then
                         myMatrix = New Drawing2D.Matrix
                         myMatrix.RotateAt(CInt(180.0# + ch_Teki1_1_BW_U_V3_Val0_0_0_dr(ie0, ie1) * 180.0# / Math.PI), New Point(CInt(ch_Teki1_1_BW_U_V3_Val0_0_0_x(ie0, ie1)), CInt(ch_Teki1_1_BW_U_V3_Val0_0_0_y(ie0, ie1))))
@@ -373,7 +373,7 @@ Partial Public Class Form1
         Dim ie1 As Integer
 
         For ie0 = 0 To ch_Teki1_1_MAX
-            For ie1 = 0 To 59
+            For ie1 = 0 To ch_Teki1_1_MJ_BW_U_V3_Val0_0_0_MAX
                 ch_Teki1_1_MJ_BW_U_V3_Val0_0_0_x(ie0, ie1) = 3830.0#
                 ch_Teki1_1_MJ_BW_U_V3_Val0_0_0_y(ie0, ie1) = 355.0#
                 ch_Teki1_1_MJ_BW_U_V3_Val0_0_0_dx(ie0, ie1) = 0

@@ -49,7 +49,7 @@ Partial Public Class Form1
                     End If
                     ' The 100 px margin around the 1280 x 720 field lets large fragments drift
                     ' fully out of view before the slot is freed for reuse.
-                    If ch_Teki1_1_Bakuhatuen1_1_0_x(i, k) <= -100 Or ch_Teki1_1_Bakuhatuen1_1_0_x(i, k) >= 1280 + 100 Or ch_Teki1_1_Bakuhatuen1_1_0_y(i, k) <= -100 Or ch_Teki1_1_Bakuhatuen1_1_0_y(i, k) >= 720 + 100 Then
+                    If ch_Teki1_1_Bakuhatuen1_1_0_x(i, k) <= -100 Or ch_Teki1_1_Bakuhatuen1_1_0_x(i, k) >= B1280 + 100 Or ch_Teki1_1_Bakuhatuen1_1_0_y(i, k) <= -100 Or ch_Teki1_1_Bakuhatuen1_1_0_y(i, k) >= B720 + 100 Then
                         ch_Teki1_1_Bakuhatuen1_1_0_x(i, k) = -2550
                         ch_Teki1_1_Bakuhatuen1_1_0_y(i, k) = -3550
                         ch_Teki1_1_Bakuhatuen1_1_0_active(i, k) = 0
@@ -117,7 +117,7 @@ Partial Public Class Form1
     Public Sub InitTeki1_1_C_V1_Val0_0_0()
         Dim i, k As Integer
         For i = 0 To ch_Teki1_1_MAX
-            For k = 0 To 19
+            For k = 0 To ch_Teki1_1_C_V1_Val0_0_0_MAX
                 ' This is the parking spot for an idle shot. Move frees shots back to the same
                 ' coordinates.
                 ch_Teki1_1_C_V1_Val0_0_0_x(i, k) = 3830
@@ -271,7 +271,7 @@ Partial Public Class Form1
     Public Sub MoveTeki1_1_C_V1_Val0_0_0()
         Dim i, k As Integer
         For i = 0 To ch_Teki1_1_MAX
-            For k = 0 To 19
+            For k = 0 To ch_Teki1_1_C_V1_Val0_0_0_MAX
                 If ch_Teki1_1_C_V1_Val0_0_0_active(i, k) = 1 Then
                     If m_Back_No >= 1 And m_Back_No <= 7 Then
                         If i = 18 Then
@@ -352,7 +352,7 @@ Partial Public Class Form1
                     ' The field is 1280 x 720, with a 130 px margin left and right but only 60 px
                     ' above and below. A freed shot is parked at the Init position with zero
                     ' speed.
-                    If ch_Teki1_1_C_V1_Val0_0_0_x(i, k) <= 0 - 130 Or ch_Teki1_1_C_V1_Val0_0_0_x(i, k) >= 1280 + 130 Or ch_Teki1_1_C_V1_Val0_0_0_y(i, k) <= 0 - 60 Or ch_Teki1_1_C_V1_Val0_0_0_y(i, k) >= 720 + 60 Then
+                    If ch_Teki1_1_C_V1_Val0_0_0_x(i, k) <= 0 - 130 Or ch_Teki1_1_C_V1_Val0_0_0_x(i, k) >= B1280 + 130 Or ch_Teki1_1_C_V1_Val0_0_0_y(i, k) <= 0 - 60 Or ch_Teki1_1_C_V1_Val0_0_0_y(i, k) >= B720 + 60 Then
                         ch_Teki1_1_C_V1_Val0_0_0_x(i, k) = 3830
                         ch_Teki1_1_C_V1_Val0_0_0_y(i, k) = 355
                         ch_Teki1_1_C_V1_Val0_0_0_dx(i, k) = 0

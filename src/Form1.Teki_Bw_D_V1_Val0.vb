@@ -27,7 +27,7 @@ Partial Public Class Form1
 #End Region
     Public Sub MoveTeki1_1_Bw_U_V1_Val2_0_0()
         For Kazu0 As Integer = 0 To ch_Teki1_1_MAX
-            For Kazu1 As Integer = 0 To 19
+            For Kazu1 As Integer = 0 To ch_Teki1_1_Bw_U_V1_Val2_0_0_MAX
                 If ch_Teki1_1_Bw_U_V1_Val2_0_0_active(Kazu0, Kazu1) = 1 Then
                     If m_Back_No >= 1 And m_Back_No <= 7 Then
                         ' Only enemy 18's bullets curve. The straight move below runs for every
@@ -90,7 +90,7 @@ Partial Public Class Form1
         If m_Back_No >= 1 And m_Back_No <= 7 Then
             ' Only enemy 18's bullets are drawn here.
             For Kazu0 As Integer = 18 To 18
-                For Kazu1 As Integer = 0 To 19
+                For Kazu1 As Integer = 0 To ch_Teki1_1_Bw_U_V1_Val2_0_0_MAX
                     If ch_Teki1_1_Bw_U_V1_Val2_0_0_active(Kazu0, Kazu1) = 1 Then
                         'マトリックスの作成
                         Dim mtx As New System.Drawing.Drawing2D.Matrix
@@ -118,7 +118,7 @@ Partial Public Class Form1
     ''' </summary>
     Public Sub InitTeki1_1_Bw_D_V1_Val0_0_0()
         For Kazu0 As Integer = 0 To ch_Teki1_1_MAX
-            For Kazu1 As Integer = 0 To 19
+            For Kazu1 As Integer = 0 To ch_Teki1_1_Bw_D_V1_Val0_0_0_MAX
                 ch_Teki1_1_Bw_D_V1_Val0_0_0_x(Kazu0, Kazu1) = 2560 + 1270
                 ch_Teki1_1_Bw_D_V1_Val0_0_0_y(Kazu0, Kazu1) = -600 + 955
                 ch_Teki1_1_Bw_D_V1_Val0_0_0_dx(Kazu0, Kazu1) = 0
@@ -234,7 +234,7 @@ Partial Public Class Form1
     ''' </summary>
     Public Sub MoveTeki1_1_Bw_D_V1_Val0_0_0()
         For Kazu0 As Integer = 0 To ch_Teki1_1_MAX
-            For Kazu1 As Integer = 0 To 19
+            For Kazu1 As Integer = 0 To ch_Teki1_1_Bw_D_V1_Val0_0_0_MAX
                 If ch_Teki1_1_Bw_D_V1_Val0_0_0_active(Kazu0, Kazu1) = 1 Then
                     If m_Back_No >= 1 And m_Back_No <= 7 Then
                         If (Kazu0 >= 3 And Kazu0 <= 6) Or (Kazu0 >= 12 And Kazu0 <= 17) Then

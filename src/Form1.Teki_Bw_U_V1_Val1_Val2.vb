@@ -11,7 +11,7 @@ Partial Public Class Form1
             ' Only the rows listed in these loops are drawn; an active slot in any other row stays
             ' invisible. Each row group has its own sprite and size.
             For Kazu0 As Integer = 3 To 6 Step 1
-                For Kazu1 As Integer = 0 To 19 Step 1
+                For Kazu1 As Integer = 0 To ch_Teki1_1_Bw_U_V1_Val0_0_0_MAX Step 1
                     If ch_Teki1_1_Bw_U_V1_Val0_0_0_active(Kazu0, Kazu1) = 1 Then
                         'Graphics オブジェクトを作成する  
                         Dim g As Graphics
@@ -39,7 +39,7 @@ Partial Public Class Form1
             Next
 
             For Kazu0 As Integer = 12 To 17 Step 1
-                For Kazu1 As Integer = 0 To 19 Step 1
+                For Kazu1 As Integer = 0 To ch_Teki1_1_Bw_U_V1_Val0_0_0_MAX Step 1
                     If ch_Teki1_1_Bw_U_V1_Val0_0_0_active(Kazu0, Kazu1) = 1 Then
                         'Graphics オブジェクトを作成する  
                         Dim g As Graphics
@@ -62,7 +62,7 @@ Partial Public Class Form1
             Next
 
             For Kazu0 As Integer = 18 To 18 Step 1
-                For Kazu1 As Integer = 0 To 19 Step 1
+                For Kazu1 As Integer = 0 To ch_Teki1_1_Bw_U_V1_Val0_0_0_MAX Step 1
                     If ch_Teki1_1_Bw_U_V1_Val0_0_0_active(Kazu0, Kazu1) = 1 Then
                         'Graphics オブジェクトを作成する  
                         Dim g As Graphics
@@ -85,7 +85,7 @@ Partial Public Class Form1
             Next
 
             For Kazu0 As Integer = 19 To 19 Step 1
-                For Kazu1 As Integer = 0 To 19 Step 1
+                For Kazu1 As Integer = 0 To ch_Teki1_1_Bw_U_V1_Val0_0_0_MAX Step 1
                     If ch_Teki1_1_Bw_U_V1_Val0_0_0_active(Kazu0, Kazu1) = 1 Then
                         'Graphics オブジェクトを作成する  
                         Dim g As Graphics
@@ -108,7 +108,7 @@ Partial Public Class Form1
             Next
 
             For Kazu0 As Integer = 24 To 25 Step 1
-                For Kazu1 As Integer = 0 To 19 Step 1
+                For Kazu1 As Integer = 0 To ch_Teki1_1_Bw_U_V1_Val0_0_0_MAX Step 1
                     If ch_Teki1_1_Bw_U_V1_Val0_0_0_active(Kazu0, Kazu1) = 1 Then
                         'Graphics オブジェクトを作成する  
                         Dim g As Graphics
@@ -138,7 +138,7 @@ Partial Public Class Form1
             Next
 
             For Kazu0 As Integer = 27 To 27 Step 1
-                For Kazu1 As Integer = 0 To 19 Step 1
+                For Kazu1 As Integer = 0 To ch_Teki1_1_Bw_U_V1_Val0_0_0_MAX Step 1
                     If ch_Teki1_1_Bw_U_V1_Val0_0_0_active(Kazu0, Kazu1) = 1 Then
                         'Graphics オブジェクトを作成する  
                         Dim g As Graphics
@@ -169,7 +169,7 @@ Partial Public Class Form1
         ' Rows run 0 through ch_Teki1_1_MAX inclusive and columns 0 through 19, so every array
         ' must be allocated to at least 57 by 20.
         For Kazu0 As Integer = 0 To ch_Teki1_1_MAX Step 1
-            For Kazu1 As Integer = 0 To 19 Step 1
+            For Kazu1 As Integer = 0 To ch_Teki1_1_Bw_U_V1_Val1_0_0_MAX Step 1
                 ' Parking at (3830, 355) puts free slots past the right bound of 1340, where Move
                 ' removes them.
                 ch_Teki1_1_Bw_U_V1_Val1_0_0_x(Kazu0, Kazu1) = 3830
@@ -251,7 +251,7 @@ Partial Public Class Form1
     ''' </summary>
     Public Sub MoveTeki1_1_Bw_U_V1_Val1_0_0()
         For Kazu0 As Integer = 0 To ch_Teki1_1_MAX Step 1
-            For Kazu1 As Integer = 0 To 19 Step 1
+            For Kazu1 As Integer = 0 To ch_Teki1_1_Bw_U_V1_Val1_0_0_MAX Step 1
                 If ch_Teki1_1_Bw_U_V1_Val1_0_0_active(Kazu0, Kazu1) = 1 Then
 
                     If 1 <= m_Back_No And m_Back_No <= 7 Then
@@ -333,7 +333,7 @@ Partial Public Class Form1
     Public Sub DrawTeki1_1_Bw_U_V1_Val1_0_0(ByVal CanvasWork As Bitmap)
         If 1 <= m_Back_No And m_Back_No <= 7 Then
             For Kazu0 As Integer = 18 To 18 Step 1
-                For Kazu1 As Integer = 0 To 19 Step 1
+                For Kazu1 As Integer = 0 To ch_Teki1_1_Bw_U_V1_Val1_0_0_MAX Step 1
                     If ch_Teki1_1_Bw_U_V1_Val1_0_0_active(Kazu0, Kazu1) = 1 Then
                         'Graphics オブジェクトを作成する  
                         Dim g As Graphics
@@ -359,7 +359,7 @@ Partial Public Class Form1
 
     Public Sub InitTeki1_1_Bw_U_V1_Val2_0_0()
         For Kazu0 As Integer = 0 To ch_Teki1_1_MAX Step 1
-            For Kazu1 As Integer = 0 To 19 Step 1
+            For Kazu1 As Integer = 0 To ch_Teki1_1_Bw_U_V1_Val2_0_0_MAX Step 1
                 ch_Teki1_1_Bw_U_V1_Val2_0_0_x(Kazu0, Kazu1) = 3830
                 ch_Teki1_1_Bw_U_V1_Val2_0_0_y(Kazu0, Kazu1) = 355
                 ch_Teki1_1_Bw_U_V1_Val2_0_0_dx(Kazu0, Kazu1) = 0

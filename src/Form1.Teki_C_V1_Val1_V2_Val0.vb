@@ -7,7 +7,7 @@ Partial Public Class Form1
 
         If m_Back_No >= 1 And m_Back_No <= 7 Then
             For ie0 As Integer = 0 To 18
-                For ie1 As Integer = 0 To 19
+                For ie1 As Integer = 0 To ch_Teki1_1_C_V1_Val0_0_0_MAX
                     If ch_Teki1_1_C_V1_Val0_0_0_active(ie0, ie1) = 1 Then
                         Mat1 = New System.Drawing.Drawing2D.Matrix
                         ' dr is in radians. The sprite turns by 180 plus dr in degrees about the
@@ -37,7 +37,7 @@ Partial Public Class Form1
             ' Row 24 and row ch_Teki1_1_MAX are drawn in passes of their own with their own
             ' sprites.
             For ie0 As Integer = 24 To 24
-                For ie1 As Integer = 0 To 19
+                For ie1 As Integer = 0 To ch_Teki1_1_C_V1_Val0_0_0_MAX
                     If ch_Teki1_1_C_V1_Val0_0_0_active(ie0, ie1) = 1 Then
                         Mat1 = New System.Drawing.Drawing2D.Matrix
                         Mat1.RotateAt(CInt(180 + (ch_Teki1_1_C_V1_Val0_0_0_dr(ie0, ie1) * 180 / Math.PI)), New Point(ch_Teki1_1_C_V1_Val0_0_0_x(ie0, ie1), ch_Teki1_1_C_V1_Val0_0_0_y(ie0, ie1)))
@@ -51,7 +51,7 @@ Partial Public Class Form1
             Next
 
             For ie0 As Integer = ch_Teki1_1_MAX To ch_Teki1_1_MAX
-                For ie1 As Integer = 0 To 19
+                For ie1 As Integer = 0 To ch_Teki1_1_C_V1_Val0_0_0_MAX
                     If ch_Teki1_1_C_V1_Val0_0_0_active(ie0, ie1) = 1 Then
                         Mat1 = New System.Drawing.Drawing2D.Matrix
                         Mat1.RotateAt(CInt(180 + (ch_Teki1_1_C_V1_Val0_0_0_dr(ie0, ie1) * 180 / Math.PI)), New Point(ch_Teki1_1_C_V1_Val0_0_0_x(ie0, ie1), ch_Teki1_1_C_V1_Val0_0_0_y(ie0, ie1)))
@@ -70,7 +70,7 @@ Partial Public Class Form1
     Public Sub InitTeki1_1_C_V1_Val1_0_0()
 
         For ie0 As Integer = 0 To ch_Teki1_1_MAX
-            For ie1 As Integer = 0 To 19
+            For ie1 As Integer = 0 To ch_Teki1_1_C_V1_Val1_0_0_MAX
 
                 ' Parked slots sit past the right removal bound with zero speed. Only active slots
                 ' are moved, drawn or hit-tested.
@@ -171,7 +171,7 @@ Partial Public Class Form1
         Dim ie1 As Integer
 
         For ie0 = 0 To ch_Teki1_1_MAX
-            For ie1 = 0 To 19
+            For ie1 = 0 To ch_Teki1_1_C_V1_Val1_0_0_MAX
 
                 If ch_Teki1_1_C_V1_Val1_0_0_active(ie0, ie1) = 1 Then
 
@@ -220,7 +220,7 @@ Partial Public Class Form1
                     ' The removal bounds are the 1280 x 720 area plus 130 px each side in x and 60
                     ' px in y, so a slot is freed only once its shot is well outside that area.
                     If ch_Teki1_1_C_V1_Val1_0_0_x(ie0, ie1) <= -130 Or ch_Teki1_1_C_V1_Val1_0_0_x(ie0, ie1) >= _
-                        1280 + 130 Or ch_Teki1_1_C_V1_Val1_0_0_y(ie0, ie1) <= -60 Or ch_Teki1_1_C_V1_Val1_0_0_y(ie0, ie1) >= 720 + 60 Then
+                        B1280 + 130 Or ch_Teki1_1_C_V1_Val1_0_0_y(ie0, ie1) <= -60 Or ch_Teki1_1_C_V1_Val1_0_0_y(ie0, ie1) >= B720 + 60 Then
 
                         ch_Teki1_1_C_V1_Val1_0_0_x(ie0, ie1) = 3830
                         ch_Teki1_1_C_V1_Val1_0_0_y(ie0, ie1) = 355
@@ -258,7 +258,7 @@ Partial Public Class Form1
 
             ' Only row 18 is drawn, which is the only row Put positions.
             For ie0 As Integer = 18 To 18
-                For ie1 As Integer = 0 To 19
+                For ie1 As Integer = 0 To ch_Teki1_1_C_V1_Val1_0_0_MAX
 
                     If ch_Teki1_1_C_V1_Val1_0_0_active(ie0, ie1) = 1 Then
                         Mat1 = New System.Drawing.Drawing2D.Matrix
@@ -284,7 +284,7 @@ Partial Public Class Form1
         For ie0 As Integer = 0 To ch_Teki1_1_MAX
             ' Each V2 row holds 40 slots: 0 to 19 and their partners 20 to 39, which Set_Put3
             ' fires together.
-            For ie1 As Integer = 0 To 39
+            For ie1 As Integer = 0 To ch_Teki1_1_V2_Val0_0_0_MAX
 
                 ch_Teki1_1_V2_Val0_0_0_x(ie0, ie1) = 3830
                 ch_Teki1_1_V2_Val0_0_0_y(ie0, ie1) = 355
@@ -417,7 +417,7 @@ Partial Public Class Form1
         Dim ie1 As Integer
 
         For ie0 = 0 To ch_Teki1_1_MAX
-            For ie1 = 0 To 39
+            For ie1 = 0 To ch_Teki1_1_V2_Val0_0_0_MAX
                 If ch_Teki1_1_V2_Val0_0_0_active(ie0, ie1) = 1 Then
 
                     If m_Back_No >= 1 And m_Back_No <= 7 Then
@@ -447,7 +447,7 @@ Partial Public Class Form1
                     ' The margins here are 60 px in x and 600 px in y, so shots curving far above
                     ' or below the area stay alive.
                     If ch_Teki1_1_V2_Val0_0_0_x(ie0, ie1) <= -60 Or ch_Teki1_1_V2_Val0_0_0_x(ie0, ie1) >= _
-                        1280 + 60 Or ch_Teki1_1_V2_Val0_0_0_y(ie0, ie1) <= -600 Or ch_Teki1_1_V2_Val0_0_0_y(ie0, ie1) >= 720 + 600 Then
+                        B1280 + 60 Or ch_Teki1_1_V2_Val0_0_0_y(ie0, ie1) <= -600 Or ch_Teki1_1_V2_Val0_0_0_y(ie0, ie1) >= B720 + 600 Then
 
                         ch_Teki1_1_V2_Val0_0_0_x(ie0, ie1) = 3830
                         ch_Teki1_1_V2_Val0_0_0_y(ie0, ie1) = 355
@@ -484,7 +484,7 @@ Partial Public Class Form1
 
             ' Only row 33 is drawn, which is the only row Put positions.
             For ie0 As Integer = 33 To 33
-                For ie1 As Integer = 0 To 39
+                For ie1 As Integer = 0 To ch_Teki1_1_V2_Val0_0_0_MAX
 
                     If ch_Teki1_1_V2_Val0_0_0_active(ie0, ie1) = 1 Then
                         Mat1 = New System.Drawing.Drawing2D.Matrix
@@ -508,7 +508,7 @@ Partial Public Class Form1
     Public Sub InitTeki1_1_V2_Val1_0_0()
 
         For ie0 As Integer = 0 To ch_Teki1_1_MAX
-            For ie1 As Integer = 0 To 39
+            For ie1 As Integer = 0 To ch_Teki1_1_V2_Val1_0_0_MAX
 
                 ch_Teki1_1_V2_Val1_0_0_x(ie0, ie1) = 3830
                 ch_Teki1_1_V2_Val1_0_0_y(ie0, ie1) = 355

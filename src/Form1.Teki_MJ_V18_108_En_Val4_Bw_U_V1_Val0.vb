@@ -122,7 +122,7 @@ Partial Public Class Form1
         Dim Kazu0 As Integer
         Dim Kazu1 As Integer
         For Kazu0 = 0 To ch_Teki1_1_MAX
-            For Kazu1 = 0 To 107
+            For Kazu1 = 0 To ch_Teki1_1_MJ_V18_108_En_Val4_0_0_MAX
                 If ch_Teki1_1_MJ_V18_108_En_Val4_0_0_active(Kazu0, Kazu1) = 1 Then
                     ' Screen y grows downward, so an angle between 180° and 360° moves the bullet
                     ' up.
@@ -164,7 +164,7 @@ Partial Public Class Form1
         Dim Kazu1 As Integer
         If m_Back_No >= 1 And m_Back_No <= 7 Then
             For Kazu0 = ch_Teki1_1_MAX To ch_Teki1_1_MAX
-                For Kazu1 = 0 To 107
+                For Kazu1 = 0 To ch_Teki1_1_MJ_V18_108_En_Val4_0_0_MAX
                     If ch_Teki1_1_MJ_V18_108_En_Val4_0_0_active(Kazu0, Kazu1) = 1 Then
                         Dim g As Graphics
                         Dim myMatrix As System.Drawing.Drawing2D.Matrix = New System.Drawing.Drawing2D.Matrix()
@@ -195,7 +195,7 @@ Partial Public Class Form1
         Dim Kazu0 As Integer
         Dim Kazu1 As Integer
         For Kazu0 = 0 To ch_Teki1_1_MAX
-            For Kazu1 = 0 To 19
+            For Kazu1 = 0 To ch_Teki1_1_Bw_U_V1_Val0_0_0_MAX
                 ch_Teki1_1_Bw_U_V1_Val0_0_0_x(Kazu0, Kazu1) = 3830.0#
                 ch_Teki1_1_Bw_U_V1_Val0_0_0_y(Kazu0, Kazu1) = 355.0#
                 ch_Teki1_1_Bw_U_V1_Val0_0_0_dx(Kazu0, Kazu1) = 0
@@ -313,7 +313,7 @@ Partial Public Class Form1
         Dim Kazu0 As Integer
         Dim Kazu1 As Integer
         For Kazu0 = 0 To ch_Teki1_1_MAX
-            For Kazu1 = 0 To 19
+            For Kazu1 = 0 To ch_Teki1_1_Bw_U_V1_Val0_0_0_MAX
                 If ch_Teki1_1_Bw_U_V1_Val0_0_0_active(Kazu0, Kazu1) = 1 Then
                     ' Outside stages 1..7 the heading is not updated, so bullets fly straight on
                     ' their current dr.

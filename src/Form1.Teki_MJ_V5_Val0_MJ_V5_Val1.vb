@@ -16,7 +16,7 @@ Partial Public Class Form1
     Public Sub MoveTeki1_1_V5_Val1_0_0()
         Dim i0, i1 As Integer
         For i0 = 0 To ch_Teki1_1_MAX Step 1
-            For i1 = 0 To 99 Step 1
+            For i1 = 0 To ch_Teki1_1_V5_Val1_0_0_MAX Step 1
                 If ch_Teki1_1_V5_Val1_0_0_active(i0, i1) = 1 Then
                     ' Outside stages 1–7 an active object keeps flying on its last heading, but
                     ' drt stops advancing and the Draw routine shows nothing.
@@ -72,8 +72,8 @@ Partial Public Class Form1
                     ' The removal window is the 1280×720 field plus 60 px to the left and right
                     ' and 600 px above and below. A shot may arc far off the top or bottom and
                     ' still come back.
-                    If (ch_Teki1_1_V5_Val1_0_0_x(i0, i1) <= (0 - 60)) Or (ch_Teki1_1_V5_Val1_0_0_x(i0, i1) >= (0 + 1280 + 60)) Or
-                        (ch_Teki1_1_V5_Val1_0_0_y(i0, i1) <= (0 - 600)) Or (ch_Teki1_1_V5_Val1_0_0_y(i0, i1) >= (0 + 720 + 600)) Then
+                    If (ch_Teki1_1_V5_Val1_0_0_x(i0, i1) <= (0 - 60)) Or (ch_Teki1_1_V5_Val1_0_0_x(i0, i1) >= (0 + B1280 + 60)) Or
+                        (ch_Teki1_1_V5_Val1_0_0_y(i0, i1) <= (0 - 600)) Or (ch_Teki1_1_V5_Val1_0_0_y(i0, i1) >= (0 + B720 + 600)) Then
                         ' The parked point (3830, 355) lies beyond the right edge of the removal
                         ' window. Init uses the same values.
                         ch_Teki1_1_V5_Val1_0_0_x(i0, i1) = (0 - 60) + 3890
@@ -104,7 +104,7 @@ Partial Public Class Form1
             ' Only rows 29–32 and row ch_Teki1_1_MAX are drawn. Active slots in other rows are
             ' moved and tested but never shown.
             For i0 = 29 To 32 Step 1
-                For i1 = 0 To 99 Step 1
+                For i1 = 0 To ch_Teki1_1_V5_Val1_0_0_MAX Step 1
                     If ch_Teki1_1_V5_Val1_0_0_active(i0, i1) = 1 Then
                         Dim matrix = New System.Drawing.Drawing2D.Matrix
                         ' The rotation is 180° plus the heading, rounded to whole degrees, about
@@ -124,7 +124,7 @@ Partial Public Class Form1
                 Next i1
             Next i0
             For i0 = ch_Teki1_1_MAX To ch_Teki1_1_MAX Step 1
-                For i1 = 0 To 99 Step 1
+                For i1 = 0 To ch_Teki1_1_V5_Val1_0_0_MAX Step 1
                     If ch_Teki1_1_V5_Val1_0_0_active(i0, i1) = 1 Then
                         Dim matrix = New System.Drawing.Drawing2D.Matrix
                         matrix.RotateAt(CInt(180 + ch_Teki1_1_V5_Val1_0_0_dr(i0, i1) * 180 / PI),
@@ -149,7 +149,7 @@ Partial Public Class Form1
     Public Sub InitTeki1_1_MJ_V5_Val0_0_0()
         Dim i0, i1 As Integer
         For i0 = 0 To ch_Teki1_1_MAX Step 1
-            For i1 = 0 To 99 Step 1
+            For i1 = 0 To ch_Teki1_1_MJ_V5_Val0_0_0_MAX Step 1
                 ch_Teki1_1_MJ_V5_Val0_0_0_x(i0, i1) = 0 - 60 + 3890
                 ch_Teki1_1_MJ_V5_Val0_0_0_y(i0, i1) = 0 - 600 + 955
                 ch_Teki1_1_MJ_V5_Val0_0_0_dx(i0, i1) = 0
@@ -279,7 +279,7 @@ Partial Public Class Form1
     Public Sub MoveTeki1_1_MJ_V5_Val0_0_0()
         Dim i0, i1 As Integer
         For i0 = 0 To ch_Teki1_1_MAX Step 1
-            For i1 = 0 To 99 Step 1
+            For i1 = 0 To ch_Teki1_1_MJ_V5_Val0_0_0_MAX Step 1
                 If ch_Teki1_1_MJ_V5_Val0_0_0_active(i0, i1) = 1 Then
                     If (m_Back_No >= 1) And (m_Back_No <= 7) Then
                         If ((i0 >= 29) And (i0 <= 32)) Or (i0 = ch_Teki1_1_MAX) Then
@@ -307,8 +307,8 @@ Partial Public Class Form1
                     ' 9.6 each frame, so the shot climbs to the right on screen.
                     ch_Teki1_1_MJ_V5_Val0_0_0_x(i0, i1) += ch_Teki1_1_MJ_V5_Val0_0_0_dx(i0, i1) * Cos(ch_Teki1_1_MJ_V5_Val0_0_0_dr(i0, i1))
                     ch_Teki1_1_MJ_V5_Val0_0_0_y(i0, i1) += ch_Teki1_1_MJ_V5_Val0_0_0_dy(i0, i1) * Sin(ch_Teki1_1_MJ_V5_Val0_0_0_dr(i0, i1))
-                    If (ch_Teki1_1_MJ_V5_Val0_0_0_x(i0, i1) <= (0 - 60)) Or (ch_Teki1_1_MJ_V5_Val0_0_0_x(i0, i1) >= (0 + 1280 + 60)) Or
-                        (ch_Teki1_1_MJ_V5_Val0_0_0_y(i0, i1) <= (0 - 600)) Or (ch_Teki1_1_MJ_V5_Val0_0_0_y(i0, i1) >= (0 + 720 + 600)) Then
+                    If (ch_Teki1_1_MJ_V5_Val0_0_0_x(i0, i1) <= (0 - 60)) Or (ch_Teki1_1_MJ_V5_Val0_0_0_x(i0, i1) >= (0 + B1280 + 60)) Or
+                        (ch_Teki1_1_MJ_V5_Val0_0_0_y(i0, i1) <= (0 - 600)) Or (ch_Teki1_1_MJ_V5_Val0_0_0_y(i0, i1) >= (0 + B720 + 600)) Then
                         ch_Teki1_1_MJ_V5_Val0_0_0_x(i0, i1) = (0 - 60) + 3890
                         ch_Teki1_1_MJ_V5_Val0_0_0_y(i0, i1) = (0 - 600) + 955
                         ch_Teki1_1_MJ_V5_Val0_0_0_dx(i0, i1) = 0
@@ -332,7 +332,7 @@ Partial Public Class Form1
         Dim i0, i1 As Integer
         If (m_Back_No >= 1) And (m_Back_No <= 7) Then
             For i0 = 29 To 32 Step 1
-                For i1 = 0 To 99 Step 1
+                For i1 = 0 To ch_Teki1_1_MJ_V5_Val0_0_0_MAX Step 1
                     If ch_Teki1_1_MJ_V5_Val0_0_0_active(i0, i1) = 1 Then
                         Dim matrix = New System.Drawing.Drawing2D.Matrix
                         matrix.RotateAt(CInt(180 + ch_Teki1_1_MJ_V5_Val0_0_0_dr(i0, i1) * 180 / PI),
@@ -349,7 +349,7 @@ Partial Public Class Form1
                 Next i1
             Next i0
             For i0 = ch_Teki1_1_MAX To ch_Teki1_1_MAX Step 1
-                For i1 = 0 To 99 Step 1
+                For i1 = 0 To ch_Teki1_1_MJ_V5_Val0_0_0_MAX Step 1
                     If ch_Teki1_1_MJ_V5_Val0_0_0_active(i0, i1) = 1 Then
                         Dim matrix = New System.Drawing.Drawing2D.Matrix
                         matrix.RotateAt(CInt(180 + ch_Teki1_1_MJ_V5_Val0_0_0_dr(i0, i1) * 180 / PI),
@@ -369,7 +369,7 @@ Partial Public Class Form1
     Public Sub InitTeki1_1_MJ_V5_Val1_0_0()
         Dim i0, i1 As Integer
         For i0 = 0 To ch_Teki1_1_MAX Step 1
-            For i1 = 0 To 99 Step 1
+            For i1 = 0 To ch_Teki1_1_MJ_V5_Val1_0_0_MAX Step 1
                 ch_Teki1_1_MJ_V5_Val1_0_0_x(i0, i1) = 0 - 60 + 3890
                 ch_Teki1_1_MJ_V5_Val1_0_0_y(i0, i1) = 0 - 600 + 955
                 ch_Teki1_1_MJ_V5_Val1_0_0_dx(i0, i1) = 0

@@ -41,7 +41,7 @@ Partial Public Class Form1
         Dim tekiNo As Integer
         Dim tamaNo As Integer
         For tekiNo = 0 To ch_Teki1_1_MAX
-            For tamaNo = 0 To 99
+            For tamaNo = 0 To ch_Teki1_1_MJ_V5_Val1_0_0_MAX
                 If ch_Teki1_1_MJ_V5_Val1_0_0_active(tekiNo, tamaNo) = 1 Then
                     If m_Back_No >= 1 And m_Back_No <= 7 Then
                         If tekiNo >= 29 And tekiNo <= 32 Then
@@ -127,7 +127,7 @@ Partial Public Class Form1
     Public Sub DrawTeki1_1_MJ_V5_Val1_0_0(ByVal CanvasWork As System.Drawing.Bitmap)
         If m_Back_No >= 1 And m_Back_No <= 7 Then
             For tekiNo As Integer = 29 To 32
-                For tamaNo As Integer = 0 To 99
+                For tamaNo As Integer = 0 To ch_Teki1_1_MJ_V5_Val1_0_0_MAX
                     If ch_Teki1_1_MJ_V5_Val1_0_0_active(tekiNo, tamaNo) = 1 Then
                         Dim rotMatrix As System.Drawing.Drawing2D.Matrix = New System.Drawing.Drawing2D.Matrix()
                         ' The sprite turns about the bullet's point by 180 degrees plus its
@@ -144,7 +144,7 @@ Partial Public Class Form1
             Next tekiNo
 
             For tekiNo As Integer = ch_Teki1_1_MAX To ch_Teki1_1_MAX
-                For tamaNo As Integer = 0 To 99
+                For tamaNo As Integer = 0 To ch_Teki1_1_MJ_V5_Val1_0_0_MAX
                     If ch_Teki1_1_MJ_V5_Val1_0_0_active(tekiNo, tamaNo) = 1 Then
                         Dim rotMatrix As System.Drawing.Drawing2D.Matrix = New System.Drawing.Drawing2D.Matrix()
                         rotMatrix.RotateAt(CType(180 + ch_Teki1_1_MJ_V5_Val1_0_0_dr(tekiNo, tamaNo) * 180 / Math.PI, Integer), New System.Drawing.Point(ch_Teki1_1_MJ_V5_Val1_0_0_x(tekiNo, tamaNo), ch_Teki1_1_MJ_V5_Val1_0_0_y(tekiNo, tamaNo)))
@@ -168,7 +168,7 @@ Partial Public Class Form1
         Dim tekiNo As Integer
         Dim tamaNo As Integer
         For tekiNo = 0 To ch_Teki1_1_MAX
-            For tamaNo = 0 To 139
+            For tamaNo = 0 To ch_Teki1_1_V7_Val0_0_0_MAX
                 ch_Teki1_1_V7_Val0_0_0_x(tekiNo, tamaNo) = 3830
                 ch_Teki1_1_V7_Val0_0_0_y(tekiNo, tamaNo) = 355
                 ch_Teki1_1_V7_Val0_0_0_dx(tekiNo, tamaNo) = 0
@@ -296,7 +296,7 @@ Partial Public Class Form1
         Dim tekiNo As Integer
         Dim tamaNo As Integer
         For tekiNo = 0 To ch_Teki1_1_MAX
-            For tamaNo = 0 To 139
+            For tamaNo = 0 To ch_Teki1_1_V7_Val0_0_0_MAX
                 If ch_Teki1_1_V7_Val0_0_0_active(tekiNo, tamaNo) = 1 Then
                     If m_Back_No >= 1 And m_Back_No <= 7 Then
                         If tekiNo = 18 Then
@@ -410,7 +410,7 @@ Partial Public Class Form1
     Public Sub DrawTeki1_1_V7_Val0_0_0(ByVal CanvasWork As System.Drawing.Bitmap)
         If m_Back_No >= 1 And m_Back_No <= 7 Then
             For tekiNo As Integer = 18 To 18
-                For tamaNo As Integer = 0 To 139
+                For tamaNo As Integer = 0 To ch_Teki1_1_V7_Val0_0_0_MAX
                     If ch_Teki1_1_V7_Val0_0_0_active(tekiNo, tamaNo) = 1 Then
                         Dim rotMatrix As System.Drawing.Drawing2D.Matrix = New System.Drawing.Drawing2D.Matrix()
                         rotMatrix.RotateAt(CType(180 + ch_Teki1_1_V7_Val0_0_0_dr(tekiNo, tamaNo) * 180 / Math.PI, Integer), New System.Drawing.Point(ch_Teki1_1_V7_Val0_0_0_x(tekiNo, tamaNo), ch_Teki1_1_V7_Val0_0_0_y(tekiNo, tamaNo)))
@@ -424,7 +424,7 @@ Partial Public Class Form1
             Next tekiNo
 
             For tekiNo As Integer = 21 To ch_Teki1_1_Bkf1_1_Hn1_1_MAX
-                For tamaNo As Integer = 0 To 139
+                For tamaNo As Integer = 0 To ch_Teki1_1_V7_Val0_0_0_MAX
                     If ch_Teki1_1_V7_Val0_0_0_active(tekiNo, tamaNo) = 1 Then
                         Dim rotMatrix As System.Drawing.Drawing2D.Matrix = New System.Drawing.Drawing2D.Matrix()
                         rotMatrix.RotateAt(CType(180 + ch_Teki1_1_V7_Val0_0_0_dr(tekiNo, tamaNo) * 180 / Math.PI, Integer), New System.Drawing.Point(ch_Teki1_1_V7_Val0_0_0_x(tekiNo, tamaNo), ch_Teki1_1_V7_Val0_0_0_y(tekiNo, tamaNo)))
@@ -438,7 +438,7 @@ Partial Public Class Form1
             Next tekiNo
 
             For tekiNo As Integer = ch_Teki1_1_MAX To ch_Teki1_1_MAX
-                For tamaNo As Integer = 0 To 139
+                For tamaNo As Integer = 0 To ch_Teki1_1_V7_Val0_0_0_MAX
                     If ch_Teki1_1_V7_Val0_0_0_active(tekiNo, tamaNo) = 1 Then
                         Dim rotMatrix As System.Drawing.Drawing2D.Matrix = New System.Drawing.Drawing2D.Matrix()
                         rotMatrix.RotateAt(CType(180 + ch_Teki1_1_V7_Val0_0_0_dr(tekiNo, tamaNo) * 180 / Math.PI, Integer), New System.Drawing.Point(ch_Teki1_1_V7_Val0_0_0_x(tekiNo, tamaNo), ch_Teki1_1_V7_Val0_0_0_y(tekiNo, tamaNo)))

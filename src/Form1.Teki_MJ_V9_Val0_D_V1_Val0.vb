@@ -8,7 +8,7 @@ Partial Public Class Form1
 	Public Sub MoveTeki1_1_V9_Val1_0_0()
 		Dim i, j As Integer
 		For i = 0 To ch_Teki1_1_MAX
-			For j = 0 To 179
+			For j = 0 To ch_Teki1_1_V9_Val1_0_0_MAX
 				If ch_Teki1_1_V9_Val1_0_0_active(i, j) = 1 Then
 					If m_Back_No >= 1 And m_Back_No <= 7 Then
 						' Only rows 29 to 33 are steered. Other active rows keep their current
@@ -66,7 +66,7 @@ Partial Public Class Form1
 		If m_Back_No >= 1 And m_Back_No <= 7 Then
 			' Only rows 29 to 33 are drawn. Active bullets in other rows still move and can hit.
 			For i = 29 To 33
-				For j = 0 To 179
+				For j = 0 To ch_Teki1_1_V9_Val1_0_0_MAX
 					If ch_Teki1_1_V9_Val1_0_0_active(i, j) = 1 Then
 						'変換行列オブジェクトの作成
 						MTX = New System.Drawing.Drawing2D.Matrix
@@ -96,7 +96,7 @@ Partial Public Class Form1
 	Public Sub InitTeki1_1_MJ_V9_Val0_0_0()
 		Dim i, j As Integer
 		For i = 0 To ch_Teki1_1_MAX
-			For j = 0 To 179
+			For j = 0 To ch_Teki1_1_MJ_V9_Val0_0_0_MAX
 				' Every slot starts parked at 3830, 355 and inactive, the same state the move step
 				' leaves out-of-bounds bullets in.
 				ch_Teki1_1_MJ_V9_Val0_0_0_x(i, j) = 3830
@@ -203,7 +203,7 @@ Partial Public Class Form1
 	Public Sub MoveTeki1_1_MJ_V9_Val0_0_0()
 		Dim i, j As Integer
 		For i = 0 To ch_Teki1_1_MAX
-			For j = 0 To 179
+			For j = 0 To ch_Teki1_1_MJ_V9_Val0_0_0_MAX
 				If ch_Teki1_1_MJ_V9_Val0_0_0_active(i, j) = 1 Then
 					If m_Back_No >= 1 And m_Back_No <= 7 Then
 						If i = ch_Teki1_1_MAX Then
@@ -253,7 +253,7 @@ Partial Public Class Form1
 		If m_Back_No >= 1 And m_Back_No <= 7 Then
 			' Only the last row is drawn, the only row Put gives a position and speed.
 			For i = ch_Teki1_1_MAX To ch_Teki1_1_MAX
-				For j = 0 To 179
+				For j = 0 To ch_Teki1_1_MJ_V9_Val0_0_0_MAX
 					If ch_Teki1_1_MJ_V9_Val0_0_0_active(i, j) = 1 Then
 						'変換行列オブジェクトの作成
 						MTX = New System.Drawing.Drawing2D.Matrix
@@ -275,7 +275,7 @@ Partial Public Class Form1
 		Dim i, j As Integer
 		For i = 0 To ch_Teki1_1_MAX
 			' This pattern has 20 slots per row, indices 0 to 19.
-			For j = 0 To 19
+			For j = 0 To ch_Teki1_1_D_V1_Val0_0_0_MAX
 				ch_Teki1_1_D_V1_Val0_0_0_x(i, j) = 3830
 				ch_Teki1_1_D_V1_Val0_0_0_y(i, j) = 355
 				ch_Teki1_1_D_V1_Val0_0_0_dx(i, j) = 0

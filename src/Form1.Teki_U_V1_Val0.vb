@@ -169,7 +169,7 @@ Partial Public Class Form1
             Dim Kazu0 As Integer
 
             For Kazu0 = 3 To 6
-                For Kazu1 = 0 To 19
+                For Kazu1 = 0 To ch_Teki1_1_D_V1_Val0_0_0_MAX
                     If (ch_Teki1_1_D_V1_Val0_0_0_active(Kazu0, Kazu1) = 1) Then
                         Dim mg As New Drawing2D.Matrix
                         ' The angle is 180 plus dr in degrees, rounded to whole degrees by CInt.
@@ -188,7 +188,7 @@ Partial Public Class Form1
             Next
 
             For Kazu0 = 12 To 17
-                For Kazu1 = 0 To 19
+                For Kazu1 = 0 To ch_Teki1_1_D_V1_Val0_0_0_MAX
                     If (ch_Teki1_1_D_V1_Val0_0_0_active(Kazu0, Kazu1) = 1) Then
                         Dim mg As New Drawing2D.Matrix
                         mg.RotateAt(CInt(180 + ch_Teki1_1_D_V1_Val0_0_0_dr(Kazu0, Kazu1) * 180 / Math.PI), New Point(ch_Teki1_1_D_V1_Val0_0_0_x(Kazu0, Kazu1), ch_Teki1_1_D_V1_Val0_0_0_y(Kazu0, Kazu1)))
@@ -202,7 +202,7 @@ Partial Public Class Form1
             Next
 
             For Kazu0 = 18 To 20
-                For Kazu1 = 0 To 19
+                For Kazu1 = 0 To ch_Teki1_1_D_V1_Val0_0_0_MAX
                     If (ch_Teki1_1_D_V1_Val0_0_0_active(Kazu0, Kazu1) = 1) Then
                         Dim mg As New Drawing2D.Matrix
                         mg.RotateAt(CInt(180 + ch_Teki1_1_D_V1_Val0_0_0_dr(Kazu0, Kazu1) * 180 / Math.PI), New Point(ch_Teki1_1_D_V1_Val0_0_0_x(Kazu0, Kazu1), ch_Teki1_1_D_V1_Val0_0_0_y(Kazu0, Kazu1)))
@@ -223,7 +223,7 @@ Partial Public Class Form1
             Next
 
             For Kazu0 = 25 To 28
-                For Kazu1 = 0 To 19
+                For Kazu1 = 0 To ch_Teki1_1_D_V1_Val0_0_0_MAX
                     If (ch_Teki1_1_D_V1_Val0_0_0_active(Kazu0, Kazu1) = 1) Then
                         Dim mg As New Drawing2D.Matrix
                         mg.RotateAt(CInt(180 + ch_Teki1_1_D_V1_Val0_0_0_dr(Kazu0, Kazu1) * 180 / Math.PI), New Point(ch_Teki1_1_D_V1_Val0_0_0_x(Kazu0, Kazu1), ch_Teki1_1_D_V1_Val0_0_0_y(Kazu0, Kazu1)))
@@ -247,7 +247,7 @@ Partial Public Class Form1
     Sub InitTeki1_1_U_V1_Val0_0_0()
 
         For Kazu0 = 0 To ch_Teki1_1_MAX
-            For Kazu1 = 0 To 19
+            For Kazu1 = 0 To ch_Teki1_1_U_V1_Val0_0_0_MAX
                 ch_Teki1_1_U_V1_Val0_0_0_x(Kazu0, Kazu1) = 3830
                 ch_Teki1_1_U_V1_Val0_0_0_y(Kazu0, Kazu1) = 355
                 ch_Teki1_1_U_V1_Val0_0_0_dx(Kazu0, Kazu1) = 0
@@ -448,7 +448,7 @@ Partial Public Class Form1
             Dim Kazu0 As Integer
 
             For Kazu0 = 3 To 6
-                For Kazu1 = 0 To 19
+                For Kazu1 = 0 To ch_Teki1_1_U_V1_Val0_0_0_MAX
                     If (ch_Teki1_1_U_V1_Val0_0_0_active(Kazu0, Kazu1) = 1) Then
                         Dim mg As New Drawing2D.Matrix
                         mg.RotateAt(CInt(180 + ch_Teki1_1_U_V1_Val0_0_0_dr(Kazu0, Kazu1) * 180 / Math.PI), New Point(ch_Teki1_1_U_V1_Val0_0_0_x(Kazu0, Kazu1), ch_Teki1_1_U_V1_Val0_0_0_y(Kazu0, Kazu1)))
@@ -462,7 +462,7 @@ Partial Public Class Form1
             Next
 
             For Kazu0 = 12 To 17
-                For Kazu1 = 0 To 19
+                For Kazu1 = 0 To ch_Teki1_1_U_V1_Val0_0_0_MAX
                     If (ch_Teki1_1_U_V1_Val0_0_0_active(Kazu0, Kazu1) = 1) Then
                         Dim mg As New Drawing2D.Matrix
                         mg.RotateAt(CInt(180 + ch_Teki1_1_U_V1_Val0_0_0_dr(Kazu0, Kazu1) * 180 / Math.PI), New Point(ch_Teki1_1_U_V1_Val0_0_0_x(Kazu0, Kazu1), ch_Teki1_1_U_V1_Val0_0_0_y(Kazu0, Kazu1)))
@@ -486,7 +486,7 @@ Partial Public Class Form1
     Sub InitTeki1_1_V18_108_En_Val0_0_0()
 
         For Kazu0 = 0 To ch_Teki1_1_MAX
-            For Kazu1 = 0 To 107
+            For Kazu1 = 0 To ch_Teki1_1_V18_108_En_Val0_0_0_MAX
                 ch_Teki1_1_V18_108_En_Val0_0_0_x(Kazu0, Kazu1) = 3830
                 ch_Teki1_1_V18_108_En_Val0_0_0_y(Kazu0, Kazu1) = 360
                 ch_Teki1_1_V18_108_En_Val0_0_0_dx(Kazu0, Kazu1) = 0

@@ -69,7 +69,7 @@ Partial Public Class Form1
     ''' </summary>
     Public Sub MoveTeki1_1_V18_108_En_Val2_0_0()
         For I = 0 To ch_Teki1_1_MAX
-            For J = 0 To 107
+            For J = 0 To ch_Teki1_1_V18_108_En_Val2_0_0_MAX
                 If ch_Teki1_1_V18_108_En_Val2_0_0_active(I, J) = 1 Then
                     ' Same motion rule as the MJ mines: 16 pixels per move along dr.
                     ch_Teki1_1_V18_108_En_Val2_0_0_x(I, J) += ch_Teki1_1_V18_108_En_Val2_0_0_dx(I, J) * Math.Cos(ch_Teki1_1_V18_108_En_Val2_0_0_dr(I, J))
@@ -111,7 +111,7 @@ Partial Public Class Form1
 
         If m_Back_No >= 1 And m_Back_No <= 7 Then
             For I = ch_Teki1_1_MAX To ch_Teki1_1_MAX
-                For J = 0 To 107
+                For J = 0 To ch_Teki1_1_V18_108_En_Val2_0_0_MAX
 
                     If ch_Teki1_1_V18_108_En_Val2_0_0_active(I, J) = 1 Then
                         Dim myMatrix As New Drawing2D.Matrix()
@@ -141,7 +141,7 @@ Partial Public Class Form1
         ' counter is set to 0, so the next Set call starts the launch schedule from count 1.
         For I = 0 To ch_Teki1_1_MAX
 
-            For J = 0 To 107
+            For J = 0 To ch_Teki1_1_MJ_V18_108_En_Val2_0_0_MAX
                 ch_Teki1_1_MJ_V18_108_En_Val2_0_0_x(I, J) = 3830
                 ch_Teki1_1_MJ_V18_108_En_Val2_0_0_y(I, J) = 360
                 ch_Teki1_1_MJ_V18_108_En_Val2_0_0_dx(I, J) = 0
@@ -291,7 +291,7 @@ Partial Public Class Form1
         ' Every enemy index is moved, although only index ch_Teki1_1_MAX is launched and drawn
         ' here.
         For I = 0 To ch_Teki1_1_MAX
-            For J = 0 To 107
+            For J = 0 To ch_Teki1_1_MJ_V18_108_En_Val2_0_0_MAX
                 If ch_Teki1_1_MJ_V18_108_En_Val2_0_0_active(I, J) = 1 Then
                     ' x and y use separate speed factors with the same angle. While dx equals dy
                     ' the path follows dr exactly.
@@ -340,7 +340,7 @@ Partial Public Class Form1
             ' Only the index that Set launches is drawn. Mines of other indexes would still move
             ' and hit without being shown.
             For I = ch_Teki1_1_MAX To ch_Teki1_1_MAX
-                For J = 0 To 107
+                For J = 0 To ch_Teki1_1_MJ_V18_108_En_Val2_0_0_MAX
 
                     If ch_Teki1_1_MJ_V18_108_En_Val2_0_0_active(I, J) = 1 Then
                         Dim myMatrix As New Drawing2D.Matrix()
@@ -378,7 +378,7 @@ Partial Public Class Form1
         ' back to 0.
         For I = 0 To ch_Teki1_1_MAX
 
-            For J = 0 To 107
+            For J = 0 To ch_Teki1_1_V18_108_En_Val3_0_0_MAX
                 ch_Teki1_1_V18_108_En_Val3_0_0_x(I, J) = 3830
                 ch_Teki1_1_V18_108_En_Val3_0_0_y(I, J) = 360
                 ch_Teki1_1_V18_108_En_Val3_0_0_dx(I, J) = 0
@@ -515,7 +515,7 @@ Partial Public Class Form1
     End Sub
     Public Sub MoveTeki1_1_V18_108_En_Val3_0_0()
         For I = 0 To ch_Teki1_1_MAX
-            For J = 0 To 107
+            For J = 0 To ch_Teki1_1_V18_108_En_Val3_0_0_MAX
                 If ch_Teki1_1_V18_108_En_Val3_0_0_active(I, J) = 1 Then
                     ' Same motion, 60-pixel off-screen margin and contact box as the other mines.
                     ch_Teki1_1_V18_108_En_Val3_0_0_x(I, J) += ch_Teki1_1_V18_108_En_Val3_0_0_dx(I, J) * Math.Cos(ch_Teki1_1_V18_108_En_Val3_0_0_dr(I, J))

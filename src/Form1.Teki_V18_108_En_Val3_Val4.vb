@@ -30,7 +30,7 @@ Partial Public Class Form1
             'ステージ２！
             '波動攻撃：FbsV18_108_En_Val3_0_0(全方向8度)(8球)
             For ky = ch_Teki1_1_MAX To ch_Teki1_1_MAX
-                For kx = 0 To 107
+                For kx = 0 To ch_Teki1_1_V18_108_En_Val3_0_0_MAX
                     If ch_Teki1_1_V18_108_En_Val3_0_0_active(ky, kx) = 1 Then
                         ' A fresh Matrix is made for each bullet, so each rotation starts from
                         ' identity instead of stacking on the previous bullet's angle.
@@ -69,7 +69,7 @@ Partial Public Class Form1
 		
 		'共通の初期化============================================================================
         For ky = 0 To ch_Teki1_1_MAX
-            For kx = 0 To 107
+            For kx = 0 To ch_Teki1_1_MJ_V18_108_En_Val3_0_0_MAX
                 ' At x = 3830 a parked slot lies far right of the 1280-pixel play area, so it
                 ' cannot be seen.
                 ch_Teki1_1_MJ_V18_108_En_Val3_0_0_x(ky, kx) = 3830
@@ -257,14 +257,14 @@ Partial Public Class Form1
 		
 		'キャラクターを移動させます
         For ky = 0 To ch_Teki1_1_MAX
-            For kx = 0 To 107
+            For kx = 0 To ch_Teki1_1_MJ_V18_108_En_Val3_0_0_MAX
                 '使用中なら
                 If ch_Teki1_1_MJ_V18_108_En_Val3_0_0_active(ky, kx) = 1 Then
                     '新しいキャラクターの座標をセットする
                     ch_Teki1_1_MJ_V18_108_En_Val3_0_0_x(ky, kx) = ch_Teki1_1_MJ_V18_108_En_Val3_0_0_x(ky, kx) + ch_Teki1_1_MJ_V18_108_En_Val3_0_0_dx(ky, kx) * Math.Cos(ch_Teki1_1_MJ_V18_108_En_Val3_0_0_dr(ky, kx))
                     ch_Teki1_1_MJ_V18_108_En_Val3_0_0_y(ky, kx) = ch_Teki1_1_MJ_V18_108_En_Val3_0_0_y(ky, kx) + ch_Teki1_1_MJ_V18_108_En_Val3_0_0_dy(ky, kx) * Math.Sin(ch_Teki1_1_MJ_V18_108_En_Val3_0_0_dr(ky, kx))
                     '画面外に出たら、非表示に設定する。
-                    If ch_Teki1_1_MJ_V18_108_En_Val3_0_0_x(ky, kx) <= -60 Or ch_Teki1_1_MJ_V18_108_En_Val3_0_0_x(ky, kx) >= (1280 + 60) Or ch_Teki1_1_MJ_V18_108_En_Val3_0_0_y(ky, kx) <= -60 Or ch_Teki1_1_MJ_V18_108_En_Val3_0_0_y(ky, kx) >= (720 + 60) Then
+                    If ch_Teki1_1_MJ_V18_108_En_Val3_0_0_x(ky, kx) <= -60 Or ch_Teki1_1_MJ_V18_108_En_Val3_0_0_x(ky, kx) >= (B1280 + 60) Or ch_Teki1_1_MJ_V18_108_En_Val3_0_0_y(ky, kx) <= -60 Or ch_Teki1_1_MJ_V18_108_En_Val3_0_0_y(ky, kx) >= (B720 + 60) Then
                         ' A bullet more than 60 pixels outside the 1280x720 area is parked with
                         ' zero speed and marked free, so a later volley can reuse its slot.
                         ch_Teki1_1_MJ_V18_108_En_Val3_0_0_x(ky, kx) = 3830
@@ -313,7 +313,7 @@ Partial Public Class Form1
             'ステージ２！
             '波動攻撃：FbsV18_108_En_Val3_0_0(全方向8度)(8球)
             For ky = ch_Teki1_1_MAX To ch_Teki1_1_MAX
-                For kx = 0 To 107
+                For kx = 0 To ch_Teki1_1_MJ_V18_108_En_Val3_0_0_MAX
                     If ch_Teki1_1_MJ_V18_108_En_Val3_0_0_active(ky, kx) = 1 Then
                         ' A new Matrix is needed for each bullet so that angles do not accumulate
                         ' across bullets.
@@ -350,7 +350,7 @@ Partial Public Class Form1
 		
 		'共通の初期化============================================================================
         For ky = 0 To ch_Teki1_1_MAX
-            For kx = 0 To 107
+            For kx = 0 To ch_Teki1_1_V18_108_En_Val4_0_0_MAX
                 ch_Teki1_1_V18_108_En_Val4_0_0_x(ky, kx) = 3830
                 ch_Teki1_1_V18_108_En_Val4_0_0_y(ky, kx) = 360
                 ch_Teki1_1_V18_108_En_Val4_0_0_dx(ky, kx) = 0
@@ -527,14 +527,14 @@ Partial Public Class Form1
 		
 		'キャラクターを移動させます
         For ky = 0 To ch_Teki1_1_MAX
-            For kx = 0 To 107
+            For kx = 0 To ch_Teki1_1_V18_108_En_Val4_0_0_MAX
                 '使用中なら
                 If ch_Teki1_1_V18_108_En_Val4_0_0_active(ky, kx) = 1 Then
                     '新しいキャラクターの座標をセットする
                     ch_Teki1_1_V18_108_En_Val4_0_0_x(ky, kx) = ch_Teki1_1_V18_108_En_Val4_0_0_x(ky, kx) + ch_Teki1_1_V18_108_En_Val4_0_0_dx(ky, kx) * Math.Cos(ch_Teki1_1_V18_108_En_Val4_0_0_dr(ky, kx))
                     ch_Teki1_1_V18_108_En_Val4_0_0_y(ky, kx) = ch_Teki1_1_V18_108_En_Val4_0_0_y(ky, kx) + ch_Teki1_1_V18_108_En_Val4_0_0_dy(ky, kx) * Math.Sin(ch_Teki1_1_V18_108_En_Val4_0_0_dr(ky, kx))
                     '画面外に出たら、非表示に設定する。
-                    If ch_Teki1_1_V18_108_En_Val4_0_0_x(ky, kx) <= -60 Or ch_Teki1_1_V18_108_En_Val4_0_0_x(ky, kx) >= (1280 + 60) Or ch_Teki1_1_V18_108_En_Val4_0_0_y(ky, kx) <= -60 Or ch_Teki1_1_V18_108_En_Val4_0_0_y(ky, kx) >= (720 + 60) Then
+                    If ch_Teki1_1_V18_108_En_Val4_0_0_x(ky, kx) <= -60 Or ch_Teki1_1_V18_108_En_Val4_0_0_x(ky, kx) >= (B1280 + 60) Or ch_Teki1_1_V18_108_En_Val4_0_0_y(ky, kx) <= -60 Or ch_Teki1_1_V18_108_En_Val4_0_0_y(ky, kx) >= (B720 + 60) Then
                         ' The parked position is well outside the 60-pixel margin, and speed is
                         ' zeroed, so a retired slot stays put until the next launch.
                         ch_Teki1_1_V18_108_En_Val4_0_0_x(ky, kx) = 3830
@@ -582,7 +582,7 @@ Partial Public Class Form1
             'ステージ２！
             '誘導弾：V18_108_En_Val4_0_0(2列)(8球)
             For ky = ch_Teki1_1_MAX To ch_Teki1_1_MAX
-                For kx = 0 To 107
+                For kx = 0 To ch_Teki1_1_V18_108_En_Val4_0_0_MAX
                     If ch_Teki1_1_V18_108_En_Val4_0_0_active(ky, kx) = 1 Then
                         myMatrix = New System.Drawing.Drawing2D.Matrix()
                         'キャラクターの座標を中心に25度回転する。
@@ -615,7 +615,7 @@ Partial Public Class Form1
 		
 		'共通の初期化============================================================================
         For ky = 0 To ch_Teki1_1_MAX
-            For kx = 0 To 107
+            For kx = 0 To ch_Teki1_1_MJ_V18_108_En_Val4_0_0_MAX
                 ch_Teki1_1_MJ_V18_108_En_Val4_0_0_x(ky, kx) = 3830
                 ch_Teki1_1_MJ_V18_108_En_Val4_0_0_y(ky, kx) = 360
                 ch_Teki1_1_MJ_V18_108_En_Val4_0_0_dx(ky, kx) = 0

@@ -140,7 +140,7 @@ Partial Public Class Form1
         ' bounds of at least (56, 39). Only row 33 is steered; active shots in other rows fly
         ' straight.
         For i As Integer = 0 To ch_Teki1_1_MAX
-            For j As Integer = 0 To 39
+            For j As Integer = 0 To ch_Teki1_1_V2_Val1_0_0_MAX
                 If ch_Teki1_1_V2_Val1_0_0_active(i, j) = 1 Then
 
 
@@ -204,7 +204,7 @@ Partial Public Class Form1
 
             ' Only row 33 is drawn, matching the only row that is spawned and steered.
             For i As Integer = 33 To 33
-                For j As Integer = 0 To 39
+                For j As Integer = 0 To ch_Teki1_1_V2_Val1_0_0_MAX
                     If ch_Teki1_1_V2_Val1_0_0_active(i, j) = 1 Then
                         Dim g1 As Graphics
                         Dim myMatrix As New Drawing2D.Matrix()
@@ -239,7 +239,7 @@ Partial Public Class Form1
     Sub InitTeki1_1_MJ_V2_Val1_0_0()
 
         For i As Integer = 0 To ch_Teki1_1_MAX
-            For j As Integer = 0 To 39
+            For j As Integer = 0 To ch_Teki1_1_MJ_V2_Val1_0_0_MAX
 
 
                 ch_Teki1_1_MJ_V2_Val1_0_0_x(i, j) = (3830)
@@ -375,7 +375,7 @@ Partial Public Class Form1
     Sub MoveTeki1_1_MJ_V2_Val1_0_0()
 
         For i As Integer = 0 To ch_Teki1_1_MAX
-            For j As Integer = 0 To 39
+            For j As Integer = 0 To ch_Teki1_1_MJ_V2_Val1_0_0_MAX
                 If ch_Teki1_1_MJ_V2_Val1_0_0_active(i, j) = 1 Then
 
 
@@ -427,7 +427,7 @@ Partial Public Class Form1
         If m_Back_No >= 1 And m_Back_No <= 7 Then
 
             For i As Integer = 33 To 33
-                For j As Integer = 0 To 39
+                For j As Integer = 0 To ch_Teki1_1_MJ_V2_Val1_0_0_MAX
                     If ch_Teki1_1_MJ_V2_Val1_0_0_active(i, j) = 1 Then
                         Dim g1 As Graphics
                         Dim myMatrix As New Drawing2D.Matrix()
@@ -456,7 +456,7 @@ Partial Public Class Form1
     Sub InitTeki1_1_V3_Val0_0_0()
 
         For i As Integer = 0 To ch_Teki1_1_MAX
-            For j As Integer = 0 To 59
+            For j As Integer = 0 To ch_Teki1_1_V3_Val0_0_0_MAX
 
 
                 ch_Teki1_1_V3_Val0_0_0_x(i, j) = (3830)

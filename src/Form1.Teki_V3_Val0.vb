@@ -384,7 +384,7 @@ Partial Public Class Form1
                     ' The bullet leaves once x <= -60 or x >= 1340, or y <= -600 or y >= 1320. It
                     ' is parked at (3830, 355) with zero speed, the same state Init gives.
                     If ch_Teki1_1_V3_Val0_0_0_x(ie0, ie1) <= 0 - 60 Or
-                        ch_Teki1_1_V3_Val0_0_0_x(ie0, ie1) >= 1280 + 60 Or
+                        ch_Teki1_1_V3_Val0_0_0_x(ie0, ie1) >= B1280 + 60 Or
                         ch_Teki1_1_V3_Val0_0_0_y(ie0, ie1) <= 0 - 600 Or
                         ch_Teki1_1_V3_Val0_0_0_y(ie0, ie1) >= 1280 + 40 Then
                         ch_Teki1_1_V3_Val0_0_0_x(ie0, ie1) = 3830

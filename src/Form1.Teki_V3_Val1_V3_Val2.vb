@@ -158,7 +158,7 @@ Partial Public Class Form1
     ''' </summary>
     Public Sub MoveTeki1_1_V3_Val1_0_0()
         For ie0 As Integer = 0 To ch_Teki1_1_MAX
-            For ie1 As Integer = 0 To 59
+            For ie1 As Integer = 0 To ch_Teki1_1_V3_Val1_0_0_MAX
                 If ch_Teki1_1_V3_Val1_0_0_active(ie0, ie1) = 1 Then
 
                     ' Outside stages 1 to 7, drt is not advanced, so shots fly straight on their
@@ -253,7 +253,7 @@ Partial Public Class Form1
             Dim ie1 As Integer
             Dim ie0 As Integer = 18
             Do
-                For ie1 = 0 To 59
+                For ie1 = 0 To ch_Teki1_1_V3_Val1_0_0_MAX
                     If ch_Teki1_1_V3_Val1_0_0_active(ie0, ie1) = 1 Then
 
                         Dim Mtx20 As New System.Drawing.Drawing2D.Matrix
@@ -291,7 +291,7 @@ Partial Public Class Form1
             Dim ie1b As Integer
             Dim ie0b As Integer = 21
             Do
-                For ie1b = 0 To 59
+                For ie1b = 0 To ch_Teki1_1_V3_Val1_0_0_MAX
                     If ch_Teki1_1_V3_Val1_0_0_active(ie0b, ie1b) = 1 Then
 
                         Dim Mtx20 As New System.Drawing.Drawing2D.Matrix
@@ -338,7 +338,7 @@ Partial Public Class Form1
             Dim ie1c As Integer
             Dim ie0c As Integer = 33
             Do
-                For ie1c = 0 To 59
+                For ie1c = 0 To ch_Teki1_1_V3_Val1_0_0_MAX
                     If ch_Teki1_1_V3_Val1_0_0_active(ie0c, ie1c) = 1 Then
                         Dim Mtx20 As New System.Drawing.Drawing2D.Matrix
                         Mtx20.RotateAt(CInt(180 + ch_Teki1_1_V3_Val1_0_0_dr(ie0c, ie1c) * 180 / Math.PI),
@@ -386,7 +386,7 @@ Partial Public Class Form1
     ''' </summary>
     Public Sub InitTeki1_1_V3_Val2_0_0()
         For ie0 As Integer = 0 To ch_Teki1_1_MAX
-            For ie1 As Integer = 0 To 59
+            For ie1 As Integer = 0 To ch_Teki1_1_V3_Val2_0_0_MAX
                 ch_Teki1_1_V3_Val2_0_0_x(ie0, ie1) = 3830
                 ch_Teki1_1_V3_Val2_0_0_y(ie0, ie1) = 355
                 ch_Teki1_1_V3_Val2_0_0_dx(ie0, ie1) = 0

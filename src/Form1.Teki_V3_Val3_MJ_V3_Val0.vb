@@ -5,7 +5,7 @@ Partial Public Class Form1
 
     Public Sub MoveTeki1_1_V3_Val2_0_0()
         For ie0 As Integer = 0 To ch_Teki1_1_MAX
-            For ie1 As Integer = 0 To 59
+            For ie1 As Integer = 0 To ch_Teki1_1_V3_Val2_0_0_MAX
                 If ch_Teki1_1_V3_Val2_0_0_active(ie0, ie1) = 1 Then
 
                     If m_Back_No >= 1 And m_Back_No <= 7 Then
@@ -58,7 +58,7 @@ Partial Public Class Form1
     Public Sub DrawTeki1_1_V3_Val2_0_0(ByVal CanvasWork As Bitmap)
         If m_Back_No >= 1 And m_Back_No <= 7 Then
             For ie0 As Integer = 33 To 33
-                For ie1 As Integer = 0 To 59
+                For ie1 As Integer = 0 To ch_Teki1_1_V3_Val2_0_0_MAX
                     If ch_Teki1_1_V3_Val2_0_0_active(ie0, ie1) = 1 Then
                         Dim matrix As New System.Drawing.Drawing2D.Matrix
                         ' dr is in radians. The sprite is turned by dr in degrees plus 180 about
@@ -85,7 +85,7 @@ Partial Public Class Form1
     ''' </summary>
     Public Sub InitTeki1_1_V3_Val3_0_0()
         For ie0 As Integer = 0 To ch_Teki1_1_MAX
-            For ie1 As Integer = 0 To 59
+            For ie1 As Integer = 0 To ch_Teki1_1_V3_Val3_0_0_MAX
                 ch_Teki1_1_V3_Val3_0_0_x(ie0, ie1) = 3830
                 ch_Teki1_1_V3_Val3_0_0_y(ie0, ie1) = 355
                 ch_Teki1_1_V3_Val3_0_0_dx(ie0, ie1) = 0
@@ -203,7 +203,7 @@ Partial Public Class Form1
     End Sub
     Public Sub MoveTeki1_1_V3_Val3_0_0()
         For ie0 As Integer = 0 To ch_Teki1_1_MAX
-            For ie1 As Integer = 0 To 59
+            For ie1 As Integer = 0 To ch_Teki1_1_V3_Val3_0_0_MAX
                 If ch_Teki1_1_V3_Val3_0_0_active(ie0, ie1) = 1 Then
 
                     If m_Back_No >= 1 And m_Back_No <= 7 Then
@@ -252,7 +252,7 @@ Partial Public Class Form1
     Public Sub DrawTeki1_1_V3_Val3_0_0(ByVal CanvasWork As Bitmap)
         If m_Back_No >= 1 And m_Back_No <= 7 Then
             For ie0 As Integer = 33 To 33
-                For ie1 As Integer = 0 To 59
+                For ie1 As Integer = 0 To ch_Teki1_1_V3_Val3_0_0_MAX
 
                     If ch_Teki1_1_V3_Val3_0_0_active(ie0, ie1) = 1 Then
                         ' Same rotation and centring as the Val2 drawing, and it uses the same
@@ -274,7 +274,7 @@ Partial Public Class Form1
     End Sub
     Public Sub InitTeki1_1_MJ_V3_Val0_0_0()
         For ie0 As Integer = 0 To ch_Teki1_1_MAX
-            For ie1 As Integer = 0 To 59
+            For ie1 As Integer = 0 To ch_Teki1_1_MJ_V3_Val0_0_0_MAX
                 ch_Teki1_1_MJ_V3_Val0_0_0_x(ie0, ie1) = 3830
                 ch_Teki1_1_MJ_V3_Val0_0_0_y(ie0, ie1) = 355
                 ch_Teki1_1_MJ_V3_Val0_0_0_dx(ie0, ie1) = 0
@@ -364,7 +364,7 @@ Partial Public Class Form1
     End Sub
     Public Sub MoveTeki1_1_MJ_V3_Val0_0_0()
         For ie0 As Integer = 0 To ch_Teki1_1_MAX
-            For ie1 As Integer = 0 To 59
+            For ie1 As Integer = 0 To ch_Teki1_1_MJ_V3_Val0_0_0_MAX
                 If ch_Teki1_1_MJ_V3_Val0_0_0_active(ie0, ie1) = 1 Then
 
                     If m_Back_No >= 1 And m_Back_No <= 7 Then

@@ -12,7 +12,7 @@ Partial Public Class Form1
         If m_Back_No >= 1 And m_Back_No <= 7 Then
 
             For Kazu0 As Integer = 29 To 32
-                For Kazu1 As Integer = 0 To 59
+                For Kazu1 As Integer = 0 To ch_Teki1_1_MJ_V3_Val0_0_0_MAX
                     If ch_Teki1_1_MJ_V3_Val0_0_0_active(Kazu0, Kazu1) = 1 Then
                         Dim rot As Drawing2D.Matrix = New Drawing2D.Matrix
                         ' The 180° offset means a heading of π is drawn unrotated (360°). CInt
@@ -37,7 +37,7 @@ Partial Public Class Form1
             Next
 
             For Kazu0 As Integer = 36 To 37
-                For Kazu1 As Integer = 0 To 59
+                For Kazu1 As Integer = 0 To ch_Teki1_1_MJ_V3_Val0_0_0_MAX
                     If ch_Teki1_1_MJ_V3_Val0_0_0_active(Kazu0, Kazu1) = 1 Then
                         Dim rot As Drawing2D.Matrix = New Drawing2D.Matrix
                         rot.RotateAt(CInt(180 + ch_Teki1_1_MJ_V3_Val0_0_0_dr(Kazu0, Kazu1) * 180 / Math.PI), New Point(CInt(ch_Teki1_1_MJ_V3_Val0_0_0_x(Kazu0, Kazu1)), CInt(ch_Teki1_1_MJ_V3_Val0_0_0_y(Kazu0, Kazu1))))
@@ -60,7 +60,7 @@ Partial Public Class Form1
         ' Every slot is parked at (3830, 355), beyond the 1340 removal edge, with zero speed, and
         ' each group's volley counter is cleared.
         For Kazu0 As Integer = 0 To ch_Teki1_1_MAX
-            For Kazu1 As Integer = 0 To 99
+            For Kazu1 As Integer = 0 To ch_Teki1_1_V5_Val0_0_0_MAX
                 ch_Teki1_1_V5_Val0_0_0_x(Kazu0, Kazu1) = 3830
                 ch_Teki1_1_V5_Val0_0_0_y(Kazu0, Kazu1) = 355
 
@@ -187,7 +187,7 @@ Partial Public Class Form1
 
     Public Sub MoveTeki1_1_V5_Val0_0_0()
         For Kazu0 As Integer = 0 To ch_Teki1_1_MAX
-            For Kazu1 As Integer = 0 To 99
+            For Kazu1 As Integer = 0 To ch_Teki1_1_V5_Val0_0_0_MAX
                 If ch_Teki1_1_V5_Val0_0_0_active(Kazu0, Kazu1) = 1 Then
 
                     If m_Back_No >= 1 And m_Back_No <= 7 Then
@@ -296,7 +296,7 @@ Partial Public Class Form1
                     ' so a sprite of this width is fully gone before removal. Vertically the band
                     ' runs from -600 to 1320. A removed shot is parked at (3830, 355) with no
                     ' speed, the same state Init uses.
-                    If ch_Teki1_1_V5_Val0_0_0_x(Kazu0, Kazu1) <= -60 Or ch_Teki1_1_V5_Val0_0_0_x(Kazu0, Kazu1) >= 1280 + 60 Or ch_Teki1_1_V5_Val0_0_0_y(Kazu0, Kazu1) <= -600 Or ch_Teki1_1_V5_Val0_0_0_y(Kazu0, Kazu1) >= 1320 Then
+                    If ch_Teki1_1_V5_Val0_0_0_x(Kazu0, Kazu1) <= -60 Or ch_Teki1_1_V5_Val0_0_0_x(Kazu0, Kazu1) >= B1280 + 60 Or ch_Teki1_1_V5_Val0_0_0_y(Kazu0, Kazu1) <= -600 Or ch_Teki1_1_V5_Val0_0_0_y(Kazu0, Kazu1) >= 1320 Then
                         ch_Teki1_1_V5_Val0_0_0_x(Kazu0, Kazu1) = 3830
                         ch_Teki1_1_V5_Val0_0_0_y(Kazu0, Kazu1) = 355
                         ch_Teki1_1_V5_Val0_0_0_dx(Kazu0, Kazu1) = 0
@@ -335,7 +335,7 @@ Partial Public Class Form1
             ' Only groups 29-32, 34-35 and ch_Teki1_1_MAX are drawn, and only when m_Back_No is 1
             ' to 7. The mover still advances every active slot in every group.
             For Kazu0 As Integer = 29 To 32
-                For Kazu1 As Integer = 0 To 99
+                For Kazu1 As Integer = 0 To ch_Teki1_1_V5_Val0_0_0_MAX
                     If ch_Teki1_1_V5_Val0_0_0_active(Kazu0, Kazu1) = 1 Then
                         Dim rot As Drawing2D.Matrix = New Drawing2D.Matrix
                         rot.RotateAt(CInt(180 + ch_Teki1_1_V5_Val0_0_0_dr(Kazu0, Kazu1) * 180 / Math.PI), New Point(CInt(ch_Teki1_1_V5_Val0_0_0_x(Kazu0, Kazu1)), CInt(ch_Teki1_1_V5_Val0_0_0_y(Kazu0, Kazu1))))
@@ -352,7 +352,7 @@ Partial Public Class Form1
             Next
 
             For Kazu0 As Integer = 34 To 35
-                For Kazu1 As Integer = 0 To 99
+                For Kazu1 As Integer = 0 To ch_Teki1_1_V5_Val0_0_0_MAX
                     If ch_Teki1_1_V5_Val0_0_0_active(Kazu0, Kazu1) = 1 Then
                         Dim rot As Drawing2D.Matrix = New Drawing2D.Matrix
                         rot.RotateAt(CInt(180 + ch_Teki1_1_V5_Val0_0_0_dr(Kazu0, Kazu1) * 180 / Math.PI), New Point(CInt(ch_Teki1_1_V5_Val0_0_0_x(Kazu0, Kazu1)), CInt(ch_Teki1_1_V5_Val0_0_0_y(Kazu0, Kazu1))))
@@ -369,7 +369,7 @@ Partial Public Class Form1
             Next
 
             For Kazu0 As Integer = ch_Teki1_1_MAX To ch_Teki1_1_MAX
-                For Kazu1 As Integer = 0 To 99
+                For Kazu1 As Integer = 0 To ch_Teki1_1_V5_Val0_0_0_MAX
                     If ch_Teki1_1_V5_Val0_0_0_active(Kazu0, Kazu1) = 1 Then
                         Dim rot As Drawing2D.Matrix = New Drawing2D.Matrix
                         rot.RotateAt(CInt(180 + ch_Teki1_1_V5_Val0_0_0_dr(Kazu0, Kazu1) * 180 / Math.PI), New Point(CInt(ch_Teki1_1_V5_Val0_0_0_x(Kazu0, Kazu1)), CInt(ch_Teki1_1_V5_Val0_0_0_y(Kazu0, Kazu1))))
@@ -391,7 +391,7 @@ Partial Public Class Form1
 
     Public Sub InitTeki1_1_V5_Val1_0_0()
         For Kazu0 As Integer = 0 To ch_Teki1_1_MAX
-            For Kazu1 As Integer = 0 To 99
+            For Kazu1 As Integer = 0 To ch_Teki1_1_V5_Val1_0_0_MAX
                 ch_Teki1_1_V5_Val1_0_0_x(Kazu0, Kazu1) = 3830
                 ch_Teki1_1_V5_Val1_0_0_y(Kazu0, Kazu1) = 355
 

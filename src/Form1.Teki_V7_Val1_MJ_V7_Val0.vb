@@ -13,7 +13,7 @@ Partial Public Class Form1
         ' The loops run to both bounds inclusive, 57 enemies by 140 slots. Every array here must
         ' be sized to at least (ch_Teki1_1_MAX, 139).
         For i0 = 0 To ch_Teki1_1_MAX 'ch_Teki1_1
-            For i1 = 0 To 139
+            For i1 = 0 To ch_Teki1_1_V7_Val1_0_0_MAX
                 ' (3830, 355) is the parking spot for idle slots. Move uses the same values when a
                 ' bullet leaves the screen.
                 ch_Teki1_1_V7_Val1_0_0_x(i0, i1) = 3830.0
@@ -127,7 +127,7 @@ Partial Public Class Form1
 
         For i0 = 0 To ch_Teki1_1_MAX 'ch_Teki1_1
 
-            For i1 = 0 To 139
+            For i1 = 0 To ch_Teki1_1_V7_Val1_0_0_MAX
                 If ch_Teki1_1_V7_Val1_0_0_active(i0, i1) = 1 Then
 
                     If m_Back_No >= 1 And m_Back_No <= 7 Then
@@ -211,7 +211,7 @@ Partial Public Class Form1
             ' Only enemies 21 to 23 launch this volley, so only their rows are drawn.
             For i0 = 21 To 23 'ch_Teki1_1_Bkf1_1_Hn1_1_MAX
 
-                For i1 = 0 To 139
+                For i1 = 0 To ch_Teki1_1_V7_Val1_0_0_MAX
                     If ch_Teki1_1_V7_Val1_0_0_active(i0, i1) = 1 Then
 
                         Dim m As New Matrix()
@@ -245,7 +245,7 @@ Partial Public Class Form1
         Dim i0, i1 As Integer
 
         For i0 = 0 To ch_Teki1_1_MAX 'ch_Teki1_1
-            For i1 = 0 To 139
+            For i1 = 0 To ch_Teki1_1_MJ_V7_Val0_0_0_MAX
                 ch_Teki1_1_MJ_V7_Val0_0_0_x(i0, i1) = 3830.0
                 ch_Teki1_1_MJ_V7_Val0_0_0_y(i0, i1) = 355.0
                 ch_Teki1_1_MJ_V7_Val0_0_0_dx(i0, i1) = 0
@@ -344,7 +344,7 @@ Partial Public Class Form1
 
         For i0 = 0 To ch_Teki1_1_MAX 'ch_Teki1_1
 
-            For i1 = 0 To 139
+            For i1 = 0 To ch_Teki1_1_MJ_V7_Val0_0_0_MAX
                 If ch_Teki1_1_MJ_V7_Val0_0_0_active(i0, i1) = 1 Then
 
                     If m_Back_No >= 1 And m_Back_No <= 7 Then
@@ -420,7 +420,7 @@ Partial Public Class Form1
             ' change with that constant.
             For i0 = 56 To 56 'ch_Teki1_1
 
-                For i1 = 0 To 139
+                For i1 = 0 To ch_Teki1_1_MJ_V7_Val0_0_0_MAX
                     If ch_Teki1_1_MJ_V7_Val0_0_0_active(i0, i1) = 1 Then
 
                         Dim m As New Matrix()
@@ -451,7 +451,7 @@ Partial Public Class Form1
         For i0 = 0 To ch_Teki1_1_MAX 'ch_Teki1_1
             ' This volley has 180 slots per enemy instead of 140, so its arrays need a second
             ' upper bound of at least 179.
-            For i1 = 0 To 179
+            For i1 = 0 To ch_Teki1_1_V9_Val0_0_0_MAX
                 ch_Teki1_1_V9_Val0_0_0_x(i0, i1) = 3830.0
                 ch_Teki1_1_V9_Val0_0_0_y(i0, i1) = 355.0
                 ch_Teki1_1_V9_Val0_0_0_dx(i0, i1) = 0

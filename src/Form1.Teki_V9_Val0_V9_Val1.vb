@@ -127,7 +127,7 @@ Partial Public Class Form1
 	End Sub
 	Public Sub MoveTeki1_1_V9_Val0_0_0() 'Åöà⁄ìÆÇ∑ÇÈ
 		For ie0 As Integer = 0 To ch_Teki1_1_MAX
-			For ie1 As Integer = 0 To 179
+			For ie1 As Integer = 0 To ch_Teki1_1_V9_Val0_0_0_MAX
 				If ch_Teki1_1_V9_Val0_0_0_active(ie0, ie1) = 1 Then
 					If m_Back_No >= 1 And m_Back_No <= 7 Then
 
@@ -214,7 +214,7 @@ Partial Public Class Form1
 		If m_Back_No >= 1 And m_Back_No <= 7 Then 'Å§Å®∑
 			'SFS5
 			For ie0 As Integer = 24 To 24
-				For ie1 As Integer = 0 To 179
+				For ie1 As Integer = 0 To ch_Teki1_1_V9_Val0_0_0_MAX
 					If ch_Teki1_1_V9_Val0_0_0_active(ie0, ie1) = 1 Then
 						wMatrix = New System.Drawing.Drawing2D.Matrix
 						' Rotation is 180 plus the heading in degrees, about the shot centre. A
@@ -235,7 +235,7 @@ Partial Public Class Form1
 			
 			'SFS4
 			For ie0 As Integer = 29 To 32 'SFS4
-				For ie1 As Integer = 0 To 179
+				For ie1 As Integer = 0 To ch_Teki1_1_V9_Val0_0_0_MAX
 					If ch_Teki1_1_V9_Val0_0_0_active(ie0, ie1) = 1 Then
 						wMatrix = New System.Drawing.Drawing2D.Matrix
 						wMatrix.RotateAt(CInt(180 + (ch_Teki1_1_V9_Val0_0_0_dr(ie0, ie1) * 180 / Math.PI)), New Point(ch_Teki1_1_V9_Val0_0_0_x(ie0, ie1), ch_Teki1_1_V9_Val0_0_0_y(ie0, ie1)))
@@ -253,7 +253,7 @@ Partial Public Class Form1
 			
 			'SFS2
 			For ie0 As Integer = 33 To 33 'SFS2
-				For ie1 As Integer = 0 To 179
+				For ie1 As Integer = 0 To ch_Teki1_1_V9_Val0_0_0_MAX
 					If ch_Teki1_1_V9_Val0_0_0_active(ie0, ie1) = 1 Then
 						wMatrix = New System.Drawing.Drawing2D.Matrix
 						wMatrix.RotateAt(CInt(180 + (ch_Teki1_1_V9_Val0_0_0_dr(ie0, ie1) * 180 / Math.PI)), New Point(ch_Teki1_1_V9_Val0_0_0_x(ie0, ie1), ch_Teki1_1_V9_Val0_0_0_y(ie0, ie1)))
@@ -271,7 +271,7 @@ Partial Public Class Form1
 			
 			'FBS2
 			For ie0 As Integer = ch_Teki1_1_MAX To ch_Teki1_1_MAX 'FBS2
-				For ie1 As Integer = 0 To 179
+				For ie1 As Integer = 0 To ch_Teki1_1_V9_Val0_0_0_MAX
 					If ch_Teki1_1_V9_Val0_0_0_active(ie0, ie1) = 1 Then
 						wMatrix = New System.Drawing.Drawing2D.Matrix
 						wMatrix.RotateAt(CInt(180 + (ch_Teki1_1_V9_Val0_0_0_dr(ie0, ie1) * 180 / Math.PI)), New Point(ch_Teki1_1_V9_Val0_0_0_x(ie0, ie1), ch_Teki1_1_V9_Val0_0_0_y(ie0, ie1)))
@@ -294,7 +294,7 @@ Partial Public Class Form1
 	''' </summary>
 	Public Sub InitTeki1_1_V9_Val1_0_0() 'Åöèâä˙âªÇ∑ÇÈ
 		For ie0 As Integer = 0 To ch_Teki1_1_MAX
-			For ie1 As Integer = 0 To 179
+			For ie1 As Integer = 0 To ch_Teki1_1_V9_Val1_0_0_MAX
 				ch_Teki1_1_V9_Val1_0_0_x(ie0, ie1) = 3830
 				ch_Teki1_1_V9_Val1_0_0_y(ie0, ie1) = 355
 				ch_Teki1_1_V9_Val1_0_0_dx(ie0, ie1) = 0
