@@ -18,11 +18,11 @@ Partial Public Class Form1
     Sub MovePtnTeki1_1_MJ_BW_U_V3_Val0_0_0_n56(ByVal ie0 As Integer, ByVal ie1 As Integer, ByVal Suuji1 As Integer, ByVal Suuji2 As Integer)
         ' For frames 1 to 5 the heading is set outright, so any earlier turning is discarded.
         If (ch_Teki1_1_MJ_BW_U_V3_Val0_0_0_drt(ie0, ie1) >= 1 And ch_Teki1_1_MJ_BW_U_V3_Val0_0_0_drt(ie0, ie1) <= 5) Then
-            ch_Teki1_1_MJ_BW_U_V3_Val0_0_0_dr(ie0, ie1) = CDbl(Suuji1 * PI / 180.0)
+            ch_Teki1_1_MJ_BW_U_V3_Val0_0_0_dr(ie0, ie1) = Suuji1 * PI / 180.0
         End If
         ' For frames 6 to 300 the heading turns by Suuji2 degrees each frame.
         If (ch_Teki1_1_MJ_BW_U_V3_Val0_0_0_drt(ie0, ie1) >= 6 And ch_Teki1_1_MJ_BW_U_V3_Val0_0_0_drt(ie0, ie1) <= 300) Then
-            ch_Teki1_1_MJ_BW_U_V3_Val0_0_0_dr(ie0, ie1) += CDbl(Suuji2 * PI / 180.0)
+            ch_Teki1_1_MJ_BW_U_V3_Val0_0_0_dr(ie0, ie1) += Suuji2 * PI / 180.0
         End If
         ' At 301 the count restarts, so on the next frame the heading snaps back to Suuji1.
         If (ch_Teki1_1_MJ_BW_U_V3_Val0_0_0_drt(ie0, ie1) >= 301) Then
@@ -36,16 +36,16 @@ Partial Public Class Form1
     ''' </summary>
     Sub MovePtnTeki1_1_MJ_BW_U_V3_Val0_0_0_n56_p2(ByVal ie0 As Integer, ByVal ie1 As Integer, ByVal Suuji1 As Integer, ByVal Suuji2 As Integer, ByVal Suuji3 As Integer)
         If (ch_Teki1_1_MJ_BW_U_V3_Val0_0_0_drt(ie0, ie1) >= 1 And ch_Teki1_1_MJ_BW_U_V3_Val0_0_0_drt(ie0, ie1) <= 3) Then
-            ch_Teki1_1_MJ_BW_U_V3_Val0_0_0_dr(ie0, ie1) = CDbl(Suuji1 * PI / 180.0)
+            ch_Teki1_1_MJ_BW_U_V3_Val0_0_0_dr(ie0, ie1) = Suuji1 * PI / 180.0
         End If
         ' If ch_Teki1_1_Bkf1_1_Hn1_1_MAX is below 4, this window is empty and the Suuji2 turn
         ' never happens.
         If (ch_Teki1_1_MJ_BW_U_V3_Val0_0_0_drt(ie0, ie1) >= 4 And ch_Teki1_1_MJ_BW_U_V3_Val0_0_0_drt(ie0, ie1) <= ch_Teki1_1_Bkf1_1_Hn1_1_MAX) Then
-            ch_Teki1_1_MJ_BW_U_V3_Val0_0_0_dr(ie0, ie1) += CDbl(Suuji2 * PI / 180.0)
+            ch_Teki1_1_MJ_BW_U_V3_Val0_0_0_dr(ie0, ie1) += Suuji2 * PI / 180.0
         End If
         ' This window can overlap the one above, and then both turns apply in the same frame.
         If (ch_Teki1_1_MJ_BW_U_V3_Val0_0_0_drt(ie0, ie1) >= 24 And ch_Teki1_1_MJ_BW_U_V3_Val0_0_0_drt(ie0, ie1) <= 400) Then
-            ch_Teki1_1_MJ_BW_U_V3_Val0_0_0_dr(ie0, ie1) += CDbl(Suuji3 * PI / 180.0)
+            ch_Teki1_1_MJ_BW_U_V3_Val0_0_0_dr(ie0, ie1) += Suuji3 * PI / 180.0
         End If
         If (ch_Teki1_1_MJ_BW_U_V3_Val0_0_0_drt(ie0, ie1) >= 401) Then
             ch_Teki1_1_MJ_BW_U_V3_Val0_0_0_drt(ie0, ie1) = 0
@@ -88,8 +88,8 @@ Partial Public Class Form1
 
                     ' dx and dy are per-frame speeds along the heading dr in radians. At 14 and a
                     ' heading of 0 the bullet moves 14 pixels right each frame.
-                    ch_Teki1_1_MJ_BW_U_V3_Val0_0_0_x(i, i2) += CDbl(ch_Teki1_1_MJ_BW_U_V3_Val0_0_0_dx(i, i2) * Cos(ch_Teki1_1_MJ_BW_U_V3_Val0_0_0_dr(i, i2)))
-                    ch_Teki1_1_MJ_BW_U_V3_Val0_0_0_y(i, i2) += CDbl(ch_Teki1_1_MJ_BW_U_V3_Val0_0_0_dy(i, i2) * Sin(ch_Teki1_1_MJ_BW_U_V3_Val0_0_0_dr(i, i2)))
+                    ch_Teki1_1_MJ_BW_U_V3_Val0_0_0_x(i, i2) += ch_Teki1_1_MJ_BW_U_V3_Val0_0_0_dx(i, i2) * Cos(ch_Teki1_1_MJ_BW_U_V3_Val0_0_0_dr(i, i2))
+                    ch_Teki1_1_MJ_BW_U_V3_Val0_0_0_y(i, i2) += ch_Teki1_1_MJ_BW_U_V3_Val0_0_0_dy(i, i2) * Sin(ch_Teki1_1_MJ_BW_U_V3_Val0_0_0_dr(i, i2))
                     ' The cull box is wider than the play area, so a bullet is removed only after
                     ' it has fully left the screen.
                     If (ch_Teki1_1_MJ_BW_U_V3_Val0_0_0_x(i, i2) <= -60 _
@@ -216,7 +216,7 @@ Partial Public Class Form1
                     ch_Teki1_1_BW_D_V3_Val0_0_0_dy(Kazu0, Kazu1) = 14
                     ' The start heading points outward along that same radius. The pattern
                     ' overwrites it from the first moved frame.
-                    ch_Teki1_1_BW_D_V3_Val0_0_0_dr(Kazu0, Kazu1) = CDbl(-0.8 * ch_Teki1_1_Rtk1_2(Kazu0) * PI / 180.0)
+                    ch_Teki1_1_BW_D_V3_Val0_0_0_dr(Kazu0, Kazu1) = -0.8 * ch_Teki1_1_Rtk1_2(Kazu0) * PI / 180.0
                 End If
 
             End If
@@ -274,7 +274,7 @@ Partial Public Class Form1
     ''' </summary>
     Sub MovePtnTeki1_1_BW_D_V3_Val0_0_0_n24_25(ByVal ie0 As Integer, ByVal ie1 As Integer, ByVal Suuji1 As Integer)
         If (ch_Teki1_1_BW_D_V3_Val0_0_0_drt(ie0, ie1) >= 1 And ch_Teki1_1_BW_D_V3_Val0_0_0_drt(ie0, ie1) <= 300) Then
-            ch_Teki1_1_BW_D_V3_Val0_0_0_dr(ie0, ie1) = CDbl(Suuji1 * PI / 180.0)
+            ch_Teki1_1_BW_D_V3_Val0_0_0_dr(ie0, ie1) = Suuji1 * PI / 180.0
         End If
         If (ch_Teki1_1_BW_D_V3_Val0_0_0_drt(ie0, ie1) >= 301) Then
             ch_Teki1_1_BW_D_V3_Val0_0_0_drt(ie0, ie1) = 0
@@ -283,10 +283,10 @@ Partial Public Class Form1
 
     Sub MovePtnTeki1_1_BW_D_V3_Val0_0_0_n56(ByVal ie0 As Integer, ByVal ie1 As Integer, ByVal Suuji1 As Integer, ByVal Suuji2 As Integer)
         If (ch_Teki1_1_BW_D_V3_Val0_0_0_drt(ie0, ie1) >= 1 And ch_Teki1_1_BW_D_V3_Val0_0_0_drt(ie0, ie1) <= 5) Then
-            ch_Teki1_1_BW_D_V3_Val0_0_0_dr(ie0, ie1) = CDbl(Suuji1 * PI / 180.0)
+            ch_Teki1_1_BW_D_V3_Val0_0_0_dr(ie0, ie1) = Suuji1 * PI / 180.0
         End If
         If (ch_Teki1_1_BW_D_V3_Val0_0_0_drt(ie0, ie1) >= 6 And ch_Teki1_1_BW_D_V3_Val0_0_0_drt(ie0, ie1) <= 300) Then
-            ch_Teki1_1_BW_D_V3_Val0_0_0_dr(ie0, ie1) += CDbl(Suuji2 * PI / 180.0)
+            ch_Teki1_1_BW_D_V3_Val0_0_0_dr(ie0, ie1) += Suuji2 * PI / 180.0
         End If
         If (ch_Teki1_1_BW_D_V3_Val0_0_0_drt(ie0, ie1) >= 301) Then
             ch_Teki1_1_BW_D_V3_Val0_0_0_drt(ie0, ie1) = 0
@@ -295,13 +295,13 @@ Partial Public Class Form1
 
     Sub MovePtnTeki1_1_BW_D_V3_Val0_0_0_n56_p2(ByVal ie0 As Integer, ByVal ie1 As Integer, ByVal Suuji1 As Integer, ByVal Suuji2 As Integer, ByVal Suuji3 As Integer)
         If (ch_Teki1_1_BW_D_V3_Val0_0_0_drt(ie0, ie1) >= 1 And ch_Teki1_1_BW_D_V3_Val0_0_0_drt(ie0, ie1) <= 3) Then
-            ch_Teki1_1_BW_D_V3_Val0_0_0_dr(ie0, ie1) = CDbl(Suuji1 * PI / 180.0)
+            ch_Teki1_1_BW_D_V3_Val0_0_0_dr(ie0, ie1) = Suuji1 * PI / 180.0
         End If
         If (ch_Teki1_1_BW_D_V3_Val0_0_0_drt(ie0, ie1) >= 4 And ch_Teki1_1_BW_D_V3_Val0_0_0_drt(ie0, ie1) <= ch_Teki1_1_Bkf1_1_Hn1_1_MAX) Then
-            ch_Teki1_1_BW_D_V3_Val0_0_0_dr(ie0, ie1) += CDbl(Suuji2 * PI / 180.0)
+            ch_Teki1_1_BW_D_V3_Val0_0_0_dr(ie0, ie1) += Suuji2 * PI / 180.0
         End If
         If (ch_Teki1_1_BW_D_V3_Val0_0_0_drt(ie0, ie1) >= 24 And ch_Teki1_1_BW_D_V3_Val0_0_0_drt(ie0, ie1) <= 400) Then
-            ch_Teki1_1_BW_D_V3_Val0_0_0_dr(ie0, ie1) += CDbl(Suuji3 * PI / 180.0)
+            ch_Teki1_1_BW_D_V3_Val0_0_0_dr(ie0, ie1) += Suuji3 * PI / 180.0
         End If
         If (ch_Teki1_1_BW_D_V3_Val0_0_0_drt(ie0, ie1) >= 401) Then
             ch_Teki1_1_BW_D_V3_Val0_0_0_drt(ie0, ie1) = 0
@@ -337,8 +337,8 @@ Partial Public Class Form1
 
                     End If
 
-                    ch_Teki1_1_BW_D_V3_Val0_0_0_x(i, i2) += CDbl(ch_Teki1_1_BW_D_V3_Val0_0_0_dx(i, i2) * Cos(ch_Teki1_1_BW_D_V3_Val0_0_0_dr(i, i2)))
-                    ch_Teki1_1_BW_D_V3_Val0_0_0_y(i, i2) += CDbl(ch_Teki1_1_BW_D_V3_Val0_0_0_dy(i, i2) * Sin(ch_Teki1_1_BW_D_V3_Val0_0_0_dr(i, i2)))
+                    ch_Teki1_1_BW_D_V3_Val0_0_0_x(i, i2) += ch_Teki1_1_BW_D_V3_Val0_0_0_dx(i, i2) * Cos(ch_Teki1_1_BW_D_V3_Val0_0_0_dr(i, i2))
+                    ch_Teki1_1_BW_D_V3_Val0_0_0_y(i, i2) += ch_Teki1_1_BW_D_V3_Val0_0_0_dy(i, i2) * Sin(ch_Teki1_1_BW_D_V3_Val0_0_0_dr(i, i2))
                     If (ch_Teki1_1_BW_D_V3_Val0_0_0_x(i, i2) <= -60 _
                         Or ch_Teki1_1_BW_D_V3_Val0_0_0_x(i, i2) >= 1340 _
                         Or ch_Teki1_1_BW_D_V3_Val0_0_0_y(i, i2) <= -600 _
@@ -444,7 +444,7 @@ Partial Public Class Form1
                     ch_Teki1_1_MJ_BW_D_V3_Val0_0_0_y(Kazu0, Kazu1) = ch_Teki1_1_Py(Kazu0) - 45 + 60 + 118 + (278 * Sin(0.8 * ch_Teki1_1_Rtk1_2(Kazu0) * PI / 180.0))
                     ch_Teki1_1_MJ_BW_D_V3_Val0_0_0_dx(Kazu0, Kazu1) = 14
                     ch_Teki1_1_MJ_BW_D_V3_Val0_0_0_dy(Kazu0, Kazu1) = 14
-                    ch_Teki1_1_MJ_BW_D_V3_Val0_0_0_dr(Kazu0, Kazu1) = CDbl(0 + 0.8 * ch_Teki1_1_Rtk1_2(Kazu0) * PI / 180.0)
+                    ch_Teki1_1_MJ_BW_D_V3_Val0_0_0_dr(Kazu0, Kazu1) = 0 + 0.8 * ch_Teki1_1_Rtk1_2(Kazu0) * PI / 180.0
                 End If
 
             End If
@@ -492,7 +492,7 @@ Partial Public Class Form1
 
     Sub MovePtnTeki1_1_MJ_BW_D_V3_Val0_0_0_n24_25(ByVal ie0 As Integer, ByVal ie1 As Integer, ByVal Suuji1 As Integer)
         If (ch_Teki1_1_MJ_BW_D_V3_Val0_0_0_drt(ie0, ie1) >= 1 And ch_Teki1_1_MJ_BW_D_V3_Val0_0_0_drt(ie0, ie1) <= 300) Then
-            ch_Teki1_1_MJ_BW_D_V3_Val0_0_0_dr(ie0, ie1) = CDbl(Suuji1 * PI / 180.0)
+            ch_Teki1_1_MJ_BW_D_V3_Val0_0_0_dr(ie0, ie1) = Suuji1 * PI / 180.0
         End If
         If (ch_Teki1_1_MJ_BW_D_V3_Val0_0_0_drt(ie0, ie1) >= 301) Then
             ch_Teki1_1_MJ_BW_D_V3_Val0_0_0_drt(ie0, ie1) = 0
@@ -501,10 +501,10 @@ Partial Public Class Form1
 
     Sub MovePtnTeki1_1_MJ_BW_D_V3_Val0_0_0_n56(ByVal ie0 As Integer, ByVal ie1 As Integer, ByVal Suuji1 As Integer, ByVal Suuji2 As Integer)
         If (ch_Teki1_1_MJ_BW_D_V3_Val0_0_0_drt(ie0, ie1) >= 1 And ch_Teki1_1_MJ_BW_D_V3_Val0_0_0_drt(ie0, ie1) <= 5) Then
-            ch_Teki1_1_MJ_BW_D_V3_Val0_0_0_dr(ie0, ie1) = CDbl(Suuji1 * PI / 180.0)
+            ch_Teki1_1_MJ_BW_D_V3_Val0_0_0_dr(ie0, ie1) = Suuji1 * PI / 180.0
         End If
         If (ch_Teki1_1_MJ_BW_D_V3_Val0_0_0_drt(ie0, ie1) >= 6 And ch_Teki1_1_MJ_BW_D_V3_Val0_0_0_drt(ie0, ie1) <= 300) Then
-            ch_Teki1_1_MJ_BW_D_V3_Val0_0_0_dr(ie0, ie1) += CDbl(Suuji2 * PI / 180.0)
+            ch_Teki1_1_MJ_BW_D_V3_Val0_0_0_dr(ie0, ie1) += Suuji2 * PI / 180.0
         End If
         If (ch_Teki1_1_MJ_BW_D_V3_Val0_0_0_drt(ie0, ie1) >= 301) Then
             ch_Teki1_1_MJ_BW_D_V3_Val0_0_0_drt(ie0, ie1) = 0

@@ -214,8 +214,8 @@ Partial Public Class Form1
                     ' dx and dy scale the cosine and sine separately. With dx = dy = 9 and dr = PI
                     ' the step is (-9, 0). As dr grows past PI the sine goes negative and y falls,
                     ' so the shot bends upward on screen.
-                    ch_Teki1_1_C_V1_Val1_0_0_x(ie0, ie1) += CDbl(ch_Teki1_1_C_V1_Val1_0_0_dx(ie0, ie1)) * Math.Cos(ch_Teki1_1_C_V1_Val1_0_0_dr(ie0, ie1))
-                    ch_Teki1_1_C_V1_Val1_0_0_y(ie0, ie1) += CDbl(ch_Teki1_1_C_V1_Val1_0_0_dy(ie0, ie1)) * Math.Sin(ch_Teki1_1_C_V1_Val1_0_0_dr(ie0, ie1))
+                    ch_Teki1_1_C_V1_Val1_0_0_x(ie0, ie1) += ch_Teki1_1_C_V1_Val1_0_0_dx(ie0, ie1) * Math.Cos(ch_Teki1_1_C_V1_Val1_0_0_dr(ie0, ie1))
+                    ch_Teki1_1_C_V1_Val1_0_0_y(ie0, ie1) += ch_Teki1_1_C_V1_Val1_0_0_dy(ie0, ie1) * Math.Sin(ch_Teki1_1_C_V1_Val1_0_0_dr(ie0, ie1))
 
                     ' The removal bounds are the 1280 x 720 area plus 130 px each side in x and 60
                     ' px in y, so a slot is freed only once its shot is well outside that area.
@@ -441,8 +441,8 @@ Partial Public Class Form1
 
                     ' At 172 degrees and 15 px the step is about (-14.9, +2.1). Turning -1 degree
                     ' a tick, the shot points straight down (90 degrees) after 82 turning ticks.
-                    ch_Teki1_1_V2_Val0_0_0_x(ie0, ie1) += CDbl(ch_Teki1_1_V2_Val0_0_0_dx(ie0, ie1)) * Math.Cos(ch_Teki1_1_V2_Val0_0_0_dr(ie0, ie1))
-                    ch_Teki1_1_V2_Val0_0_0_y(ie0, ie1) += CDbl(ch_Teki1_1_V2_Val0_0_0_dy(ie0, ie1)) * Math.Sin(ch_Teki1_1_V2_Val0_0_0_dr(ie0, ie1))
+                    ch_Teki1_1_V2_Val0_0_0_x(ie0, ie1) += ch_Teki1_1_V2_Val0_0_0_dx(ie0, ie1) * Math.Cos(ch_Teki1_1_V2_Val0_0_0_dr(ie0, ie1))
+                    ch_Teki1_1_V2_Val0_0_0_y(ie0, ie1) += ch_Teki1_1_V2_Val0_0_0_dy(ie0, ie1) * Math.Sin(ch_Teki1_1_V2_Val0_0_0_dr(ie0, ie1))
 
                     ' The margins here are 60 px in x and 600 px in y, so shots curving far above
                     ' or below the area stay alive.
