@@ -981,7 +981,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub JikiTYpe3ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
+    Private Sub JikiType3ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
     Handles JikiType3ToolStripMenuItem.Click
 
         If JikiType3ToolStripMenuItem.Checked = True Then
