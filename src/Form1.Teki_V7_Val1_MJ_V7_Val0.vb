@@ -209,7 +209,7 @@ Partial Public Class Form1
         If m_Back_No >= 1 And m_Back_No <= 7 Then
 
             ' Only enemies 21 to 23 launch this volley, so only their rows are drawn.
-            For i0 = 21 To 23 'ch_Teki1_1_Bkf1_1_Hn1_1_MAX
+            For i0 = 21 To ch_Teki1_1_Bkf1_1_Hn1_1_MAX
 
                 For i1 = 0 To ch_Teki1_1_V7_Val1_0_0_MAX
                     If ch_Teki1_1_V7_Val1_0_0_active(i0, i1) = 1 Then
@@ -416,9 +416,8 @@ Partial Public Class Form1
 
         If m_Back_No >= 1 And m_Back_No <= 7 Then
 
-            ' The literal 56 equals ch_Teki1_1_MAX, the only enemy that fires this volley. It must
-            ' change with that constant.
-            For i0 = 56 To 56 'ch_Teki1_1
+            ' Only enemy ch_Teki1_1_MAX fires this volley.
+            For i0 = ch_Teki1_1_MAX To ch_Teki1_1_MAX
 
                 For i1 = 0 To ch_Teki1_1_MJ_V7_Val0_0_0_MAX
                     If ch_Teki1_1_MJ_V7_Val0_0_0_active(i0, i1) = 1 Then
