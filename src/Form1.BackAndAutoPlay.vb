@@ -188,22 +188,21 @@ Partial Public Class Form1
             End If
 
             If m_GameTime >= -201 - B1280 * 0 And m_GameTime <= 200 + B1280 * 0 Then
-                ' While the ship enters, X is capped at BW1280 - 800, which is 480 with BW1280 at
-                ' 1280 (B1280).
-                If ch_Jiki1_1_Px >= BW1280 - 800 Then ch_Jiki1_1_Px = BW1280 - 800 'Ｘ開始後停止
+                ' While the ship enters, X is capped at B1280 - 800, which is 480.
+                If ch_Jiki1_1_Px >= B1280 - 800 Then ch_Jiki1_1_Px = B1280 - 800 'Ｘ開始後停止
             End If
 
-            ' From 201 to 4300, X may reach at most BW1280 - 480. The left limit of 0 only applies
+            ' From 201 to 4300, X may reach at most B1280 - 480. The left limit of 0 only applies
             ' from 221.
             If m_GameTime >= 201 - B1280 * 0 And m_GameTime <= 4300 Then
-                If ch_Jiki1_1_Px >= BW1280 - 480 Then ch_Jiki1_1_Px = BW1280 - 480 'Ｘ開始後停止
+                If ch_Jiki1_1_Px >= B1280 - 480 Then ch_Jiki1_1_Px = B1280 - 480 'Ｘ開始後停止
             End If
 
 
-            ' The Y limits apply at any game time, so the ship stays between 40 and BH720 - 90.
+            ' The Y limits apply at any game time, so the ship stays between 40 and B720 - 90.
             If ch_Jiki1_1_Py <= 40 Then ch_Jiki1_1_Py = 40 'Ｙ開始後停止
 
-            If ch_Jiki1_1_Py >= BH720 - 40 - 50 Then ch_Jiki1_1_Py = BH720 - 40 - 50 'Ｙ開始後停止
+            If ch_Jiki1_1_Py >= B720 - 40 - 50 Then ch_Jiki1_1_Py = B720 - 40 - 50 'Ｙ開始後停止
         End If
     End Sub
 #End Region
@@ -212,7 +211,7 @@ Partial Public Class Form1
 
     Sub InitJiki1_1()
         ' X starts at -800, off the left of the screen. The clamps in AutoPlay_Jiki1_1 stop it at
-        ' BW1280 - 800 and later at BW1280 - 480.
+        ' B1280 - 800 and later at B1280 - 480.
         ch_Jiki1_1_Px = -800 : ch_Jiki1_1_Py = 330
         ch_Jiki1_1_Dx = 0 : ch_Jiki1_1_Dy = 0
         ch_Jiki1_1_Sx1_1 = 0 : ch_Jiki1_1_Sx1_2 = 0 : ch_Jiki1_1_Sy1_1 = 0 : ch_Jiki1_1_Sy1_2 = 0
